@@ -1,0 +1,4 @@
+Partial Public Class ZMain
+    Inherits System.Windows.Forms.Form
+
+End Class
