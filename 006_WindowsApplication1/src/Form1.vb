@@ -1494,16 +1494,14 @@ skipit:
             notebooks = System.IO.Directory.GetFiles(pubfoldertoSearch, "*.txt")
 
             For Each inputfile2 As String In backupfiles
-                ' Directory.GetFiles returns full paths that begin with the searched folder
-                ' string, so cutting off that many characters leaves only the file name. For
-                ' example, a folder ending in "\" and the file "TranFile1.dat" in it leaves
-                ' "TranFile1.dat", which Path.Combine then joins to the target folder.
-                maybe = inputfile2.Substring(pubfoldertoSearch.Length)
+                ' Only the file name is kept, e.g. "TranFile1.dat", which Path.Combine then joins
+                ' to the target folder.
+                maybe = System.IO.Path.GetFileName(inputfile2)
                 ' True overwrites any file of the same name already in the target folder.
                 System.IO.File.Copy(System.IO.Path.Combine(pubfoldertoSearch, maybe), System.IO.Path.Combine(pubtocopyto, maybe), True)
             Next
             For Each inputfile3 As String In notebooks
-                maybe = inputfile3.Substring(pubfoldertoSearch.Length)
+                maybe = System.IO.Path.GetFileName(inputfile3)
                 System.IO.File.Copy(System.IO.Path.Combine(pubfoldertoSearch, maybe), System.IO.Path.Combine(pubtocopyto, maybe), True)
             Next
 

@@ -28,7 +28,7 @@ Public Class Form3
     Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
 
-        ' Clears all 21 entries; zero in pubOptions(0) selects the posdata\ layout in setPaths.
+        ' Clears all 21 entries; zero in pubOptions(0) selects the POSData\ layout in setPaths.
         For i = 0 To 20
             pubOptions(i) = 0
 
@@ -52,7 +52,7 @@ Public Class Form3
         pubrootpathCE = pubpathtoCE
         pubUpdateCEPath = pubpathtoCE
         If pubOptions(0) = 0 Then
-            pubpathtoCE = pubpathtoCE & "posdata\"
+            pubpathtoCE = pubpathtoCE & "POSData\"
         Else
             pubpathtoCE = pubpathtoCE & "Store2\" & "B"
         End If
@@ -66,7 +66,7 @@ Public Class Form3
         End If
         pubrootpathLite = pubpathtoLite
         If pubOptions(0) = 0 Then
-            pubpathtoLite = pubpathtoLite & "posdata\"
+            pubpathtoLite = pubpathtoLite & "POSData\"
         Else
             pubpathtoLite = pubpathtoLite & "Store2\" & "B"
 

@@ -1,0 +1,11 @@
+CREATE TABLE IF NOT EXISTS Variables (
+  Identifier INTEGER PRIMARY KEY, Vsys INTEGER, ByteVar INTEGER DEFAULT 0, IntegerVar INTEGER DEFAULT 0, DecimalVar NUMERIC DEFAULT 0,
+  StringVar TEXT DEFAULT '');
+-- Rows 1..1000 (Vsys = Identifier), which 006's conversion updates.
+INSERT OR IGNORE INTO Variables (Identifier, Vsys)
+  WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i + 1 FROM n WHERE i < 1000) SELECT i, i FROM n;
+-- Printer names in StringVar: 10097 receipt printer, 10098 report printer (read by 008).
+INSERT OR IGNORE INTO Variables (Identifier, Vsys) VALUES (10097, 10097), (10098, 10098);
+-- Department names in StringVar: Vsys 12001..12099 for departments 1..99 (read by 007); 141 holds 007's open count.
+INSERT OR IGNORE INTO Variables (Identifier, Vsys)
+  WITH RECURSIVE n(i) AS (SELECT 12001 UNION ALL SELECT i + 1 FROM n WHERE i < 12099) SELECT i, i FROM n;

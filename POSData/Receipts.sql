@@ -1,0 +1,4 @@
+CREATE TABLE IF NOT EXISTS ReceiptCopys (TransNumber INTEGER, ReceiptInfo TEXT, TransDate TEXT, Sequence INTEGER);
+CREATE TABLE IF NOT EXISTS SavedTransInfo (
+  TransNumber INTEGER PRIMARY KEY, TransDate TEXT, PastTfileExtension INTEGER, PastTransLocation INTEGER, PastPCName TEXT,
+  CustomerCode TEXT);
