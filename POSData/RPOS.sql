@@ -9,3 +9,8 @@ INSERT OR IGNORE INTO Variables (Identifier, Vsys) VALUES (10097, 10097), (10098
 -- Department names in StringVar: Vsys 12001..12099 for departments 1..99 (read by 007); 141 holds 007's open count.
 INSERT OR IGNORE INTO Variables (Identifier, Vsys)
   WITH RECURSIVE n(i) AS (SELECT 12001 UNION ALL SELECT i + 1 FROM n WHERE i < 12099) SELECT i, i FROM n;
+-- 004's drawer totals per computer, by tender 0..12.
+CREATE TABLE IF NOT EXISTS DrawersNet (PCName TEXT PRIMARY KEY, Tender0 NUMERIC DEFAULT 0, Tender1 NUMERIC DEFAULT 0,
+  Tender2 NUMERIC DEFAULT 0, Tender3 NUMERIC DEFAULT 0, Tender4 NUMERIC DEFAULT 0, Tender5 NUMERIC DEFAULT 0, Tender6 NUMERIC DEFAULT 0,
+  Tender7 NUMERIC DEFAULT 0, Tender8 NUMERIC DEFAULT 0, Tender9 NUMERIC DEFAULT 0, Tender10 NUMERIC DEFAULT 0, Tender11 NUMERIC DEFAULT 0,
+  Tender12 NUMERIC DEFAULT 0);

@@ -40,7 +40,7 @@ Partial Public Class MainCR
             myhtml = "Your BriraRo Version 4.0.6.1 is out of date.  Our FREE Upgrade patches provide new features and fixes for any reported problems.  They only take a minute "
             myhtml = myhtml & "to download and install and will not affect your existing data." & vbCrLf & vbCrLf & "Do you want to go to the Download Page Now?"
             If MessageBox.Show(myhtml, "BriraRo's Current Version is " & myversion, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                MessageBox.Show("After downloading, you will need to exit out of BriraRo before you can install the upgrade.", "BriraRo Plus", 0, 64)
+                MessageBox.Show("After downloading, you will need to exit out of BriraRo before you can install the upgrade.", "BriraRo Plus", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Process.Start("www.pos-vendor.example/patch.htm")
             End If
         Catch

@@ -487,7 +487,7 @@ Partial Public Class MainCR
                     ' When remoting, and not for a carry-along item, the added quantity is
                     ' everything after the first character of PassBackFromFormString. For example,
                     ' "*1.5" gives 1.5.
-                    tempString = Right(PassBackFromFormString, Len(PassBackFromFormString) - 1)
+                    tempString = Strings.Right(PassBackFromFormString, Len(PassBackFromFormString) - 1)
                     wpQuantity(LinesInTrans + 1) = CDec(tempString)
                 End If
                 wpQuantity(i) = wpQuantity(i) + wpQuantity(LinesInTrans + 1)

@@ -479,9 +479,9 @@ Restart:
         Logon.ShowDialog()
         Logon.Dispose()
         If PassBackFromFormByte = 1 Then
-            ' While pass(30) is above zero a failed logon returns to the logon dialog, so the
+            ' While pwtest(30, 1) is 1 a failed logon returns to the logon dialog, so the
             ' register stays locked; otherwise the byte is set to 12 and the form closes.
-            If pass(30) > 0 Then GoTo Restart
+            If pwtest(30, 1) = 1 Then GoTo Restart
             PassBackFromFormByte = 12
             Me.Close()
         Else

@@ -39,7 +39,7 @@ Partial Public Class MainCR
             pubCurrency = NumberFormatInfo.CurrentInfo.CurrencySymbol.ToString
             If Globalization.CultureInfo.CurrentCulture.ToString = "en-ZA" Then pubDecimalDivider = "."    'To Correct an error in .NET Culture
             ' A trailing dot is dropped from the currency symbol, so "kr." becomes "kr".
-            If Right(pubCurrency, 1) = "." Then pubCurrency = Left(pubCurrency, Len(pubCurrency) - 1)
+            If Strings.Right(pubCurrency, 1) = "." Then pubCurrency = Strings.Left(pubCurrency, Len(pubCurrency) - 1)
 
             GetAllSYSVariables(0)
             ScreenResolution()
@@ -145,7 +145,7 @@ Partial Public Class MainCR
             ' name is cut to 20 characters.
             pubPCName = Environment.GetEnvironmentVariable("COMPUTERNAME").ToString
             If Len(pubPCName) > 20 Then
-                pubPCName = Left(pubPCName, 20)
+                pubPCName = Strings.Left(pubPCName, 20)
                 Trim(pubPCName)
             End If
 

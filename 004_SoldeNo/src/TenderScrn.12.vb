@@ -258,14 +258,14 @@ Partial Public Class TenderScrn
 
     End Sub
 
-    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         ' clssSTOPduplicateTrns is reset to 0 first, and then the exit runs through the same
         ' handler as Button2.
         clssSTOPduplicateTrns = 0
         Call Button2_Click(sender, New System.EventArgs)
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton3.Click
 
         RcptLines.ShowDialog()
         ' A form shown with ShowDialog is not disposed when it closes, so it is released here.

@@ -304,7 +304,7 @@ L1:
 
                             MessageBox.Show(Usrans, "Card Processing Result", MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information)
 
-                            PrintMWSlip(0)
+                            PrintPayGuardSlip(0)
 
                             retII = 1
 
@@ -332,7 +332,7 @@ L1:
                                 ret = 1
                             Else
                                 wpcomment(Lcnt) = "   (REFID=" & pubholdLastRefNum & ")"
-                                PrintMWSlip(1)
+                                PrintPayGuardSlip(1)
                                 pubholdLastRefNum = ""
                                 retII = 1
                             End If
