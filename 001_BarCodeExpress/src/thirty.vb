@@ -22,7 +22,7 @@ Public Class thirty
     ''' toggled. Example: 3.5 formats as "3.50" when the symbol is off.
     ''' </summary>
     Dim ClassDollarSign As String = "$########0.00"
-    Dim clssDollarSignYesorNo As Integer
+    Friend Shared clssDollarSignYesorNo As Integer
 
 
     Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
@@ -248,7 +248,7 @@ stoper:
     ''' Searches only the direct children of pobjParent, not nested containers, and returns the
     ''' first match or Nothing.
     ''' </summary>
-    Public Function GetControlByName(ByVal pobjParent As Control, ByVal pstrCtlName As String) As Control
+    Public Shared Function GetControlByName(ByVal pobjParent As Control, ByVal pstrCtlName As String) As Control
         Dim objCtl As Control
 
         For Each objCtl In pobjParent.Controls
@@ -642,6 +642,7 @@ bumpout:
 
 
         drTextFormat.Alignment = StringAlignment.Center
+        PrinterUnits(args.Graphics, drTextFormat)
 
 
 
@@ -851,7 +852,7 @@ bumpout:
 
     End Sub
 
-    Private Sub WriteOptions()
+    Friend Shared Sub WriteOptions()
         Dim myfile As Integer
         Dim HoldJunk As Integer
         HoldJunk = 0
@@ -934,7 +935,7 @@ bumpout:
 
     End Sub
 
-    Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripButton.Click
+    Private Sub NewToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripButton.Click, ToolStripMenuItem3.Click
         ClearAll()
 
     End Sub
