@@ -526,15 +526,15 @@ Public Class DBMain
     End Sub
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
-        SendKeys.Send("^{X}")
+        SendKeys.Send("^x")
     End Sub
 
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
-        SendKeys.Send("^{C}")
+        SendKeys.Send("^c")
     End Sub
 
     Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem.Click
-        SendKeys.Send("^{V}")
+        SendKeys.Send("^v")
     End Sub
 
     Private Sub DeleteSelectedRowsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteSelectedRowsToolStripMenuItem.Click
@@ -543,10 +543,10 @@ Public Class DBMain
         Dim ARow As DataGridViewRow
         ' SelectedRows is built as a new collection on each call, so removing rows does not
         ' disturb the loop. Removed rows become deletes that only reach the Stock table on the
-        ' next save.
+        ' next save. The bound row is deleted from the table (Mono's Rows.Remove leaves it there).
         For Each row As DataGridViewRow In dgv.SelectedRows()
             ARow = CType(row, DataGridViewRow)
-            dgv.Rows.Remove(ARow)
+            CType(ARow.DataBoundItem, DataRowView).Delete()
 
         Next
         clssChangeWasMade = 1
@@ -598,15 +598,15 @@ Public Class DBMain
     End Sub
 
     Private Sub CutToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripButton.Click
-        SendKeys.Send("^{X}")
+        SendKeys.Send("^x")
     End Sub
 
     Private Sub CopyToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripButton.Click
-        SendKeys.Send("^{C}")
+        SendKeys.Send("^c")
     End Sub
 
     Private Sub PasteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripButton.Click
-        SendKeys.Send("^{V}")
+        SendKeys.Send("^v")
     End Sub
 
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click

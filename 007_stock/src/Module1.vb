@@ -161,7 +161,7 @@ Module Module1
         Dim dbCon As New SQLiteConnection(Connection)
         Dim dbCmd As New SQLiteCommand(SelectQuery, dbCon)
         dbCon.Open()
-        dbCmd.Parameters.AddWithValue("@findIt", findIt)
+        dbCmd.Parameters.AddWithValue("@findit", findIt)
         myReader = dbCmd.ExecuteReader
         If Not myReader.HasRows Then
             PassBackFromFormByte = 1

@@ -21,6 +21,7 @@ Public Class Startup
         ' Database file names are appended to this folder path later, for example "RPOS.db3" and
         ' "Inventory.db3".
         pubConnection = "Data Source=" & POSPath
+        GetAllSYSVariables(0)
         qFormat = QuantityFix()
         Button1.Text = "Start a New Inventory Session for All Products"
         Button2.Text = "Start a New Inventory Session for a Specific Department"
@@ -155,6 +156,7 @@ Public Class Startup
         ' 1.005 into 1.01.
         grandttl = Math.Round(grandttl, CInt(sys(11)), MidpointRounding.AwayFromZero)
         ' False overwrites any earlier report instead of appending to it.
+        System.IO.Directory.CreateDirectory(LocalPath & "\TempData")
         objWriter = New System.IO.StreamWriter(LocalPath & "\TempData\deptrpt.txt", False)
         Dim dateString As String
         ' In a .NET custom format, "/" is replaced by the current culture's date separator, and

@@ -273,7 +273,7 @@ TryAgain:
         PrintLine(bad_file, next_line)
         FileClose(bad_file)
         ' From here an Input error means the temp line ran out of fields; error 62 is Input past
-        ' end of file.
+        ' end of file (Mono's run-time raises it as 5).
         On Error GoTo ReadTooMuch
         bad_file = FreeFile()
         FileOpen(bad_file, b_file, OpenMode.Input)
@@ -298,7 +298,7 @@ TryAgain:
 ReadTooMuch:
 
         If good_file = False Then Resume errex
-        If Err.Number = 62 Then
+        If Err.Number = 62 Or Err.Number = 5 Then
             FileClose(bad_file)
             ' col past num_cols means both fields were read and only the third read failed, so the
             ' line is good.

@@ -4,12 +4,13 @@ Module Viewer
     Sub Main(ByVal args() As String)
         Dim line As String = String.Join(" ", args)
         Dim cut As Integer = line.LastIndexOf(" /")
-        Dim fileName As String = If(cut > 0, line.Substring(0, cut), line).TrimStart("/"c).Trim()
+        If cut < 0 Then cut = line.Length
+        Dim fileName As String = line.Substring(1, cut - 1).Trim()
         If Not IO.File.Exists(fileName) Then fileName = fileName.Replace("\", "/")
         Dim f As New Form With {.Text = IO.Path.GetFileName(fileName), .Width = 800, .Height = 600}
         Dim t As New TextBox With {.Multiline = True, .ReadOnly = True, .WordWrap = False, .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill}
         Try
-            If cut > 0 Then t.Font = CType(New FontConverter().ConvertFromInvariantString(line.Substring(cut + 2).Trim()), Font)
+            If cut < line.Length Then t.Font = CType(New FontConverter().ConvertFromInvariantString(line.Substring(cut + 2).Trim()), Font)
         Catch ex As Exception
         End Try
         Try
