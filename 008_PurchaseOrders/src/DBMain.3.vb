@@ -379,7 +379,8 @@ Partial Public Class DBMain
         ' Removing a bound row deletes it from ds.Tables(0). The delete reaches the database only
         ' on the next save.
         For Each row As DataGridViewRow In dgv.SelectedRows
-            dgv.Rows.Remove(row)
+            ' Mono's grid removes only its own row, so the bound row is deleted.
+            CType(row.DataBoundItem, DataRowView).Delete()
         Next
         clssChangeWasMade = 1
     End Sub

@@ -210,15 +210,16 @@ Partial Public Class DBMain
         NewconInvos = pubConnection & "PO.db3"
         cn = New SQLiteConnection(NewconInvos)
 
-        ' The WHERE clause matches ProductCode alone, so every PO row with this code gets the
-        ' adjustment added. For example, stored 5 plus 3 gives 8.
+        ' Only this PO's row with this code gets the adjustment added. For example, stored 5
+        ' plus 3 gives 8.
         sql = "UPDATE PO SET QuantityOrdered = QuantityOrdered + @QtyAdjustment" & _
-            " WHERE ProductCode= @ProductCode"
+            " WHERE ProductCode= @ProductCode AND PONumber = @PONumber"
         cn.Open()
         Try
             cmd = New SQLiteCommand(sql, cn)
             cmd.Parameters.AddWithValue("@QtyAdjustment", QtyAdjustment)
             cmd.Parameters.AddWithValue("@ProductCode", pubPC)
+            cmd.Parameters.AddWithValue("@PONumber", pubPONumber)
             cmd.ExecuteNonQuery()
             cmd.Dispose()
         Catch ex As Exception
@@ -308,7 +309,8 @@ ErrHandle:
         'test first for two many fields and show the record number--that is the error number not found in count test
         'to get the error number need to set on error goto--save record number--if the count does not get above
         'then show message about record and fewer fields.
-        If Err.Number = 62 Then
+        ' Mono's VB runtime raises 5, not 62, for input past end of file.
+        If Err.Number = 62 Or Err.Number = 5 Then
             FileClose(nFileNumO)
             If nch <= nFieldCount Then
                 MessageBox.Show("Not enough fields in record: " & Str(i) & Chr(13) & strCurrentRecord, msg, MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -363,7 +363,7 @@ Partial Public Class DBMain
     End Sub
 
 
-    Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripMenuItem.Click
+    Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripMenuItem.Click, PrintToolStripButton.Click
         Try
             ' The inventory column is removed so it does not appear on the printout.
             dgv.Columns.Remove("CurrentInv")
@@ -434,6 +434,8 @@ Partial Public Class DBMain
         ' The add-rows setting is saved because it is forced on just below. This is needed so
         ' NewRowIndex has a row to move to.
         boolUserToAddRowState = dgv1.AllowUserToAddRows
+        ' Mono cancels a pending row edit when AllowUserToAddRows changes, so it is ended first.
+        dgv1.BindingContext(dgv1.DataSource).EndCurrentEdit()
         intCurrentRowIndex = dgv1.CurrentRow.Index
 
         dgv1.AllowUserToAddRows = True

@@ -232,7 +232,7 @@ Module Module1
         Dim OneConnection As New SQLiteConnection(TheConnection)
         Dim OneCommand As New SQLiteCommand(strPO, OneConnection)
         OneConnection.Open()
-        OneCommand.Parameters.AddWithValue("@findIt", findIt)
+        OneCommand.Parameters.AddWithValue("@findit", findIt)
         Dim ProductReader As SQLiteDataReader = OneCommand.ExecuteReader
         ' No match sets PassBackFromFormByte to 0 and leaves the pub product fields as they were.
         ' A match fills those fields from the first row only and leaves PassBackFromFormByte
@@ -269,7 +269,7 @@ Module Module1
         Dim OneCommand As New SQLiteCommand(strPO, OneConnection)
         Try
             OneConnection.Open()
-            OneCommand.Parameters.AddWithValue("@findIt", findIt)
+            OneCommand.Parameters.AddWithValue("@findit", findIt)
             OneCommand.Parameters.AddWithValue("@ThisPONumber", ThisPONumber)
             Dim ProductReader As SQLiteDataReader = OneCommand.ExecuteReader
             ' 1 means this product is already on this PO. If the query throws, the flag keeps its

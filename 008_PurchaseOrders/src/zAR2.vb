@@ -724,7 +724,6 @@ Public Class zAR2
             SetInvoiceTotal(g)
             PageNo = 0
         End If
-        g.Dispose()
     End Sub
 
     Private Sub SetInvoiceTotal(ByVal g As Graphics)
@@ -785,6 +784,8 @@ Public Class zAR2
     ''' </summary>
     Private Sub PrintReport()
         Try
+            ' Mono's preview leaves its preview controller on the document, so printing resets it.
+            prnDocument.PrintController = New StandardPrintController()
             prnDocument.Print()
         Catch ex As Exception
             MessageBox.Show(ex.ToString())
