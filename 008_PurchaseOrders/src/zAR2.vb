@@ -864,6 +864,12 @@ Public Class zAR2
 
     End Sub
     Private Sub prnDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        ' Mono prints text in points but lines in 1/100 inch, on one Graphics for all pages: set
+        ' points scaled by 0.72 so both land where Windows puts them (the text prints 0.72 the size).
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not prnDocument.PrintController.IsPreview Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
+        End If
         ' Start the statement Entry here
         leftMargin = CInt(e.MarginBounds.Left)
         rightMargin = CInt(e.MarginBounds.Right)

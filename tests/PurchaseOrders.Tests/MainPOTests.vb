@@ -182,5 +182,6 @@ Public Class MainPOTests
         Dim byCode = pages.Single(Function(t) t.Contains("Product Code"))
         Assert.Single(pages, Function(t) t.Contains("SKU-A") AndAlso Not t.Contains("Product Code"))
         Assert.Contains("My Shop", byCode) : Assert.Contains("Acme Supply", byCode) : Assert.DoesNotContain("SKU-A", byCode)
+        Assert.Contains("Extended", byCode) : Assert.Contains("Purchase Order Total", byCode)
     End Sub
 End Class
