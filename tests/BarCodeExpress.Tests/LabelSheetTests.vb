@@ -37,18 +37,9 @@ Public Class LabelSheetTests
 
     ''' <summary>Runs a print job and returns the text of the PDF, made by the PDF printer, that shows the code.</summary>
     Private Shared Function PrintedText(code As String, print As Action) As String
-        Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim before = If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf"), {})
+        Dim since = Date.UtcNow.AddSeconds(-1)
         print()
-        For wait = 1 To 120
-            Threading.Thread.Sleep(500)
-            For Each made In If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf"), {}).Except(before)
-                Dim reader = Process.Start(New ProcessStartInfo("pdftotext", """" & made & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                Dim text = reader.StandardOutput.ReadToEnd()
-                If text.Contains(code) Then Return text
-            Next
-        Next
-        Return ""
+        Return Printed(code, since).DefaultIfEmpty("").First()
     End Function
 
     <Fact>

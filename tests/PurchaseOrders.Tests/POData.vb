@@ -61,25 +61,6 @@ Module PO
                End Sub
     End Function
 
-    ''' <summary>Texts of the PDFs printed since a time that hold the marker (waits for count of them).</summary>
-    Function Printed(marker As String, since As Date, Optional count As Integer = 1) As List(Of String)
-        Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim found As New List(Of String)
-        For tries = 1 To 60
-            found.Clear()
-            For Each pdf In If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf"), {})
-                If File.GetLastWriteTimeUtc(pdf) < since Then Continue For
-                Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                Dim text = p.StandardOutput.ReadToEnd()
-                p.WaitForExit()
-                If text.Contains(marker) Then found.Add(text)
-            Next
-            If found.Count >= count Then Exit For
-            Threading.Thread.Sleep(500)
-        Next
-        Return found
-    End Function
-
     Sub CloseAll()
         Using New ModalAnswers(DialogResult.Yes)
             For Each form In Application.OpenForms.Cast(Of Form)().ToList()

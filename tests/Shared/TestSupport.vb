@@ -87,6 +87,28 @@ Public Module Suite
         Return folder & Path.DirectorySeparatorChar
     End Function
 
+    ''' <summary>
+    ''' Texts (pdftotext -layout) of the PDFs the PDF printer wrote in ~/PDF since a UTC time that hold the
+    ''' marker; waits up to 30 seconds for count of them.
+    ''' </summary>
+    Public Function Printed(marker As String, since As Date, Optional count As Integer = 1) As List(Of String)
+        Dim folder = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim found As New List(Of String)
+        For tries = 1 To 60
+            found.Clear()
+            For Each pdf In If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf"), {})
+                If File.GetLastWriteTimeUtc(pdf) < since Then Continue For
+                Dim reader = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                Dim text = reader.StandardOutput.ReadToEnd()
+                reader.WaitForExit()
+                If text.Contains(marker) Then found.Add(text)
+            Next
+            If found.Count >= count Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Return found
+    End Function
+
     ''' <summary>Runs SQL on a database file; returns the first column of the first row (Nothing if none).</summary>
     Public Function Sql(databaseFile As String, text As String, ParamArray values() As Object) As Object
         Using db As New SQLiteConnection("Data Source=" & databaseFile)

@@ -204,7 +204,7 @@ Public Class StockTests
 
     <Fact>
     Public Sub PrintSendsTheGridToTheReportPrinter()
-        Dim started = DateTime.Now.AddSeconds(-1)
+        Dim started = Date.UtcNow.AddSeconds(-1)
         Dim form = Grid()
         pubReportPrinter = "PDF" : pubReceiptPrinter = ""
         Using boxes As New ModalAnswers()
@@ -212,17 +212,7 @@ Public Class StockTests
             Assert.Empty(boxes.Texts)
         End Using
         form.Close()
-        Dim pdfs = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Dim text As String = ""
-        For i = 1 To 100
-            For Each pdf In If(Directory.Exists(pdfs), Directory.GetFiles(pdfs, "*.pdf"), {}).Where(Function(n) File.GetLastWriteTime(n) >= started)
-                Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                Dim t = p.StandardOutput.ReadToEnd()
-                If t.Contains("Cheese") Then text = t
-            Next
-            If text <> "" Then Exit For
-            Threading.Thread.Sleep(200)
-        Next
+        Dim text = Printed("Cheese", started).DefaultIfEmpty("").First()
         Assert.Matches("B2 +Bread +-2 +0 +2", text)
     End Sub
 
