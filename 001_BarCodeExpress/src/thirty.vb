@@ -1001,32 +1001,32 @@ bumpout:
     End Sub
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
-        ' SendKeys acts on whichever control currently has focus.
-        System.Windows.Forms.SendKeys.Send("^{X}") 'cut contents of contol
+        ' Acts on the text box that has focus.
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut() 'cut contents of contol
 
     End Sub
 
     Private Sub CutToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripButton.Click
-        System.Windows.Forms.SendKeys.Send("^{X}") 'cut contents of contol
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut() 'cut contents of contol
 
     End Sub
 
     Private Sub CopyToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripButton.Click
-        System.Windows.Forms.SendKeys.Send("^{C}") 'copy contents of control
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy() 'copy contents of control
 
     End Sub
 
     Private Sub PasteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripButton.Click
-        System.Windows.Forms.SendKeys.Send("^{V}") 'paste contents of control
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Paste() 'paste contents of control
 
     End Sub
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
-        System.Windows.Forms.SendKeys.Send("^{C}") 'copy contents of control
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy() 'copy contents of control
 
     End Sub
 
     Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem.Click
-        System.Windows.Forms.SendKeys.Send("^{V}") 'paste contents of control
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Paste() 'paste contents of control
 
     End Sub
 

@@ -113,7 +113,7 @@ Partial Public Class ZMain
                 Process.Start(POSPath & "eDMSR.txt")
             Else
                 Dim test3 As String = LocalPath & "\regitpad.exe"
-                Process.Start(test3, "/" & POSPath & "eDMSR.txt /"" " & pubFont & """")
+                Process.Start(test3, "/" & (POSPath & "eDMSR.txt").Replace("\"c, IO.Path.DirectorySeparatorChar) & " /"" " & pubFont & """")
             End If
 
         Catch

@@ -383,7 +383,7 @@ Partial Public Class ZMain
             Else
                 ' The argument has the form /path\deptrpt.txt /" Courier", with a space after the
                 ' quote and pubFont as the font name.
-                Process.Start(LocalPath & "\regitpad.exe", "/" & file & " /"" " & pubFont & """")
+                Process.Start(LocalPath & "\regitpad.exe", "/" & file.Replace("\"c, IO.Path.DirectorySeparatorChar) & " /"" " & pubFont & """")
             End If
 
         Catch ex As Exception

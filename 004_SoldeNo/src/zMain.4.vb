@@ -144,7 +144,7 @@ Partial Public Class ZMain
             FullPath = LocalPath & "\regitpad.exe"
             ' The argument is built as slash, path, space, slash, quote, space, font, quote. With
             ' fn = C:\POS\dmsr.txt and pubFont = Arial it is /C:\POS\dmsr.txt /" Arial".
-            System.Diagnostics.Process.Start(FullPath, "/" & fn & " /"" " & pubFont & """")
+            System.Diagnostics.Process.Start(FullPath, "/" & fn.Replace("\"c, IO.Path.DirectorySeparatorChar) & " /"" " & pubFont & """")
         End If
 
 

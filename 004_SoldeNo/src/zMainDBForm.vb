@@ -708,15 +708,15 @@ Public Class zMainDBForm
     End Sub
 
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
-        ' The grid's ClipboardCopyMode is Disable outside export, so these keys copy only while a
+        ' The grid's ClipboardCopyMode is Disable outside export, so these items copy only while a
         ' cell is being edited.
-        System.Windows.Forms.SendKeys.Send("^{C}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy()
 
     End Sub
 
     Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem.Click
 
-        System.Windows.Forms.SendKeys.Send("^{V}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Paste()
 
     End Sub
 
@@ -726,26 +726,26 @@ Public Class zMainDBForm
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
 
-        System.Windows.Forms.SendKeys.Send("^{X}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut()
 
     End Sub
 
     Private Sub CopyToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem1.Click
 
-        System.Windows.Forms.SendKeys.Send("^{C}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy()
 
 
     End Sub
 
     Private Sub CutToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem1.Click
 
-        System.Windows.Forms.SendKeys.Send("^{X}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut()
 
     End Sub
 
     Private Sub PasteToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem1.Click
 
-        System.Windows.Forms.SendKeys.Send("^{V}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Paste()
 
     End Sub
 
@@ -786,19 +786,19 @@ Public Class zMainDBForm
 
     Private Sub CutToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripButton.Click
 
-        System.Windows.Forms.SendKeys.Send("^{X}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut()
 
     End Sub
 
     Private Sub CopyToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripButton.Click
 
-        System.Windows.Forms.SendKeys.Send("^{C}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy()
 
     End Sub
 
     Private Sub PasteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripButton.Click
 
-        System.Windows.Forms.SendKeys.Send("^{V}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Paste()
 
     End Sub
 
@@ -1215,11 +1215,15 @@ Public Class zMainDBForm
                 dgv.SelectAll()
             End If
 
+            ' Mono also copies the selected cells of hidden columns, and the hidden row headers as an empty first field.
+            For Each cell As DataGridViewCell In dgv.SelectedCells.Cast(Of DataGridViewCell)().Where(Function(c) Not c.Visible).ToList() : cell.Selected = False : Next
             Clipboard.SetDataObject(dgv.GetClipboardContent())
 
             'If your cursor isn't in the max column then the min column will header still show, even when you used SelectAll()
             'copy content to csv file.
-            File.WriteAllText(filename, Clipboard.GetText(TextDataFormat.CommaSeparatedValue))
+            Dim csv As String = Clipboard.GetText(TextDataFormat.CommaSeparatedValue)
+            If Not dgv.RowHeadersVisible AndAlso csv.StartsWith(",") Then csv = System.Text.RegularExpressions.Regex.Replace(csv, "(?m)^,", "")
+            File.WriteAllText(filename, csv)
 
             dgv.ClearSelection()
             dgv.RowHeadersVisible = True

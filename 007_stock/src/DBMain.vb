@@ -110,7 +110,7 @@ Public Class DBMain
         End If
 
         dgv.Font = New System.Drawing.Font("Arial", pubGridFont, System.Drawing.FontStyle.Regular)
-
+        dgv.DefaultCellStyle.Font = dgv.Font
 
         GetUpdate3(0, "")
 
@@ -526,15 +526,15 @@ Public Class DBMain
     End Sub
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
-        SendKeys.Send("^x")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut()
     End Sub
 
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
-        SendKeys.Send("^c")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy()
     End Sub
 
     Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem.Click
-        SendKeys.Send("^v")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Paste()
     End Sub
 
     Private Sub DeleteSelectedRowsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteSelectedRowsToolStripMenuItem.Click
@@ -598,15 +598,15 @@ Public Class DBMain
     End Sub
 
     Private Sub CutToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripButton.Click
-        SendKeys.Send("^x")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut()
     End Sub
 
     Private Sub CopyToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripButton.Click
-        SendKeys.Send("^c")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy()
     End Sub
 
     Private Sub PasteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripButton.Click
-        SendKeys.Send("^v")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Paste()
     End Sub
 
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
@@ -640,6 +640,7 @@ Public Class DBMain
             changes = ds.GetChanges()
             If Not changes Is Nothing Then
                 adapter.Update(changes)
+                ds.AcceptChanges()
                 changes = Nothing
 
             End If
@@ -1042,8 +1043,12 @@ Public Class DBMain
             ' The CSV comes from the grid's clipboard text, so the caller's clipboard is saved
             ' above and restored in Finally. Hiding row headers keeps them out of the header-text
             ' export.
+            ' Mono also copies the selected cells of hidden columns, and the hidden row headers as an empty first field.
+            For Each cell As DataGridViewCell In dgv.SelectedCells.Cast(Of DataGridViewCell)().Where(Function(c) Not c.Visible).ToList() : cell.Selected = False : Next
             Clipboard.SetDataObject(dgv.GetClipboardContent())
-            File.WriteAllText(filename, Clipboard.GetText(TextDataFormat.CommaSeparatedValue))
+            Dim csv As String = Clipboard.GetText(TextDataFormat.CommaSeparatedValue)
+            If Not dgv.RowHeadersVisible AndAlso csv.StartsWith(",") Then csv = System.Text.RegularExpressions.Regex.Replace(csv, "(?m)^,", "")
+            File.WriteAllText(filename, csv)
             dgv.ClearSelection()
             dgv.RowHeadersVisible = True
 
@@ -1080,6 +1085,15 @@ Public Class DBMain
 
 
     Private Sub DataGridView1_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgv.DataError
+        ' Mono parses the edited text before CellValidating runs, so a non-number typed in a numeric
+        ' column comes here instead: it gets CellValidating's numeric check.
+        If ColumnDataType(e.ColumnIndex) <> 0 AndAlso Not IsNumeric(dgv(e.ColumnIndex, e.RowIndex).EditedFormattedValue) Then
+            dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "0"
+            dgv.Rows(e.RowIndex).ErrorText = "Must be a numeric data type."
+            MessageBox.Show("Please Enter a numeric value.", "Not a Number", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            dgv.CancelEdit()
+            Exit Sub
+        End If
 
         MessageBox.Show("Error happened " & e.Context.ToString(), "Data Type Entry Error")
 
@@ -1145,6 +1159,7 @@ Public Class DBMain
         dgv.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedCells
         pubGridFont = pubGridFont + 2
         dgv.Font = New System.Drawing.Font("Arial", pubGridFont, System.Drawing.FontStyle.Regular)
+        dgv.DefaultCellStyle.Font = dgv.Font
         dgv.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
         Cursor.Current = Cursors.Default
 
@@ -1158,6 +1173,7 @@ Public Class DBMain
         Cursor.Current = Cursors.WaitCursor
         pubGridFont = pubGridFont - 2
         dgv.Font = New System.Drawing.Font("Arial", pubGridFont, System.Drawing.FontStyle.Regular)
+        dgv.DefaultCellStyle.Font = dgv.Font
         dgv.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
         Cursor.Current = Cursors.Default
     End Sub

@@ -89,7 +89,7 @@ Public Class Startup
             If sys(136) = 3 Then Process.Start("wordpad", LocalPath & "TempData\deptrpt.txt") : Exit Sub 'Wordpad 
             If sys(136) = 1 Then Process.Start("notepad", LocalPath & "TempData\deptrpt.txt") : Exit Sub 'Notepad 
             If sys(136) = 2 Then Process.Start(LocalPath & "TempData\deptrpt.txt") : Exit Sub 'Windows Associated App.
-            Process.Start(LocalPath & "regitpad.exe", "/" & LocalPath & "TempData\deptrpt.txt" & " /" & Chr(34) & " " & pubFont & Chr(34)) : Exit Sub
+            Process.Start(LocalPath & "regitpad.exe", "/" & (LocalPath & "TempData\deptrpt.txt").Replace("\"c, IO.Path.DirectorySeparatorChar) & " /" & Chr(34) & " " & pubFont & Chr(34)) : Exit Sub
         Catch ex As Exception
             MessageBox.Show(ex.Message() & vbCrLf & vbCrLf & "At:   RenviTro-42", "Error") 'check 5/25/2015
         Finally

@@ -43,6 +43,7 @@ Partial Public Class DBMain
 
         ' Grid font size comes from pubGridFont.
         dgv.Font = New System.Drawing.Font("Arial", pubGridFont, FontStyle.Regular)
+        dgv.DefaultCellStyle.Font = dgv.Font
         GetUpdate3()
         ' Cleared after the load so the initial fill doesn't count as an unsaved change.
         clssChangeWasMade = 0
@@ -216,8 +217,12 @@ Partial Public Class DBMain
             End If
 
             ' copy to the clipboard and save the content of the clipboard to file
+            ' Mono also copies the selected cells of hidden columns, and the hidden row headers as an empty first field.
+            For Each cell As DataGridViewCell In dgv.SelectedCells.Cast(Of DataGridViewCell)().Where(Function(c) Not c.Visible).ToList() : cell.Selected = False : Next
             Clipboard.SetDataObject(dgv.GetClipboardContent())
-            File.WriteAllText(filename, Clipboard.GetText(TextDataFormat.CommaSeparatedValue))
+            Dim csv As String = Clipboard.GetText(TextDataFormat.CommaSeparatedValue)
+            If Not dgv.RowHeadersVisible AndAlso csv.StartsWith(",") Then csv = System.Text.RegularExpressions.Regex.Replace(csv, "(?m)^,", "")
+            File.WriteAllText(filename, csv)
             dgv.ClearSelection()
             dgv.RowHeadersVisible = True
             MessageBox.Show("Exported data saved to:  " + filename, "Export Completed", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
@@ -261,6 +266,7 @@ Partial Public Class DBMain
             changes = ds.GetChanges()
             If Not changes Is Nothing Then
                 adapter.Update(changes)
+                ds.AcceptChanges()
                 changes = Nothing
             End If
             Application.DoEvents()
@@ -364,15 +370,15 @@ Partial Public Class DBMain
     End Sub
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
-        SendKeys.Send("^{X}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut()
     End Sub
 
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
-        SendKeys.Send("^{C}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy()
     End Sub
 
     Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem.Click
-        SendKeys.Send("^{V}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Paste()
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
@@ -535,15 +541,15 @@ Partial Public Class DBMain
     End Sub
 
     Private Sub CutToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripButton.Click
-        SendKeys.Send("^{X}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut()
     End Sub
 
     Private Sub CopyToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripButton.Click
-        SendKeys.Send("^{C}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy()
     End Sub
 
     Private Sub PasteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripButton.Click
-        SendKeys.Send("^{V}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Paste()
     End Sub
 
     Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
@@ -591,15 +597,15 @@ Partial Public Class DBMain
     End Sub
 
     Private Sub CutToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem1.Click
-        SendKeys.Send("^{X}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut()
     End Sub
 
     Private Sub CopyToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem1.Click
-        SendKeys.Send("^{C}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy()
     End Sub
 
     Private Sub PasteToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem1.Click
-        SendKeys.Send("^{V}")
+        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Paste()
     End Sub
 
     Private Sub RefreshResetDBTableToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshResetDBTableToolStripMenuItem.Click

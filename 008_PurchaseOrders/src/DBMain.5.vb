@@ -347,6 +347,7 @@ OpenFastError:
         dgv.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedCells
         pubGridFont = pubGridFont + 2
         dgv.Font = New Font("Arial", pubGridFont, System.Drawing.FontStyle.Regular)
+        dgv.DefaultCellStyle.Font = dgv.Font
         dgv.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub
@@ -360,6 +361,7 @@ OpenFastError:
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         pubGridFont = pubGridFont - 2
         dgv.Font = New Font("Arial", pubGridFont, System.Drawing.FontStyle.Regular)
+        dgv.DefaultCellStyle.Font = dgv.Font
         dgv.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub
@@ -378,7 +380,14 @@ OpenFastError:
     ''' Handling this event keeps the grid's default data error dialog from appearing.
     ''' </summary>
     Private Sub dgv_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs) Handles dgv.DataError
-
+        ' Mono parses the edited text before CellValidating runs, so a non-number typed in a numeric
+        ' column comes here instead: it gets CellValidating's numeric check.
+        If ColumnDataType(e.ColumnIndex) <> 0 AndAlso Not IsNumeric(dgv(e.ColumnIndex, e.RowIndex).EditedFormattedValue) Then
+            dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "0"
+            dgv.Rows(e.RowIndex).ErrorText = "Must be a numeric data type."
+            MessageBox.Show("Please Enter a numeric value.", "Not a Number", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            dgv.CancelEdit()
+        End If
     End Sub
 
 

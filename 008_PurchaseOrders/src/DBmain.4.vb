@@ -431,8 +431,7 @@ Partial Public Class DBMain
         Dim boolUserToAddRowState As Boolean
         Dim intCurrentRowIndex As Integer
 
-        ' The add-rows setting is saved because it is forced on just below. This is needed so
-        ' NewRowIndex has a row to move to.
+        ' The add-rows setting is saved because it is forced on just below.
         boolUserToAddRowState = dgv1.AllowUserToAddRows
         ' Mono cancels a pending row edit when AllowUserToAddRows changes, so it is ended first.
         dgv1.BindingContext(dgv1.DataSource).EndCurrentEdit()
@@ -441,9 +440,8 @@ Partial Public Class DBMain
         dgv1.AllowUserToAddRows = True
         dgv1.SuspendLayout()
 
-        ' The current cell moves to the new row and back to the original one. CurrentRow must not
-        ' be Nothing when this method is entered.
-        dgv1.CurrentCell = dgv1.Rows(dgv1.NewRowIndex).Cells(0)
+        ' The current cell moves to the original row's first cell, not by way of the new row: Mono's
+        ' grid writes a blank row into the table on leaving it. CurrentRow must not be Nothing here.
         dgv1.CurrentCell = dgv1.Rows(intCurrentRowIndex).Cells(0)
 
         ' The caller's add-rows setting is restored only after the current cell is back on the

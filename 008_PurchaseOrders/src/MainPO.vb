@@ -19,6 +19,7 @@ Public Class MainPO
         End If
 
 
+        pubOrderorReceive = 0 ' the PO grid that NewPO opens is in order mode too
         NewPO.ShowDialog()
         NewPO.Dispose()
 

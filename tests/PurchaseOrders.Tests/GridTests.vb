@@ -39,14 +39,24 @@ Public Class GridTests
         Fresh()
         Line("P1", "A", 10) : Line("P1", "B", 2)
         Dim grid = PO.Grid("P1")
+        grid.dgv.CurrentCell = grid.dgv.Rows(0).Cells(5)
+        grid.dgv.BeginEdit(True)
+        grid.dgv.EditingControl.Text = "x"
+        Using boxes As New ModalAnswers()
+            grid.dgv.EndEdit()
+            Assert.Equal({"Please Enter a numeric value."}, boxes.Texts)
+        End Using
+        Assert.Equal({"0", "Must be a numeric data type."}, {grid.dgv.Rows(0).Cells(5).FormattedValue, grid.dgv.Rows(0).ErrorText})
         grid.dgv.Rows(0).Cells(5).Value = 7
         Using New ModalAnswers()
             Press(grid.SaveToolStripButton)
             grid.dgv.Rows(1).Cells(5).Value = 3
+            Press(grid.SaveToolStripButton)
             Press(grid.ToolStripMenuItem11)
         End Using
         Assert.Equal(7D, Ordered("P1", "A"))
         Assert.Equal(3D, Ordered("P1", "B"))
+        Assert.Equal(2L, Sql(Db("PO"), "SELECT COUNT(*) FROM PO"))
         Assert.False(grid.Visible)
     End Sub
 
@@ -114,6 +124,7 @@ Public Class GridTests
         Press(grid.ToolStripMenuItem3)
         Using New ModalAnswers()
             Press(grid.SaveToolStripMenuItem)
+            Press(grid.SaveToolStripMenuItem)
         End Using
         Assert.Null(Ordered("P1", "A"))
         Assert.Equal(2D, Ordered("P1", "B"))
@@ -127,9 +138,9 @@ Public Class GridTests
         Press(grid.ToolStripMenuItem23)
         Assert.Equal(6D, grid.dgv.Rows(0).Cells("CurrentInv").Value)
         Press(grid.ToolStripButton1)
-        Assert.Equal(10.0!, grid.dgv.Font.Size)
+        Assert.Equal(10.0!, grid.dgv.Rows(0).Cells(0).InheritedStyle.Font.Size)
         Press(grid.ToolStripButton8)
-        Assert.Equal(8.0!, grid.dgv.Font.Size)
+        Assert.Equal(8.0!, grid.dgv.Rows(0).Cells(0).InheritedStyle.Font.Size)
     End Sub
 
     <Fact>
@@ -154,8 +165,8 @@ Public Class GridTests
             Press(PO.Grid("P1").ToolStripMenuItem16)
         End Using
         Dim text = File.ReadAllText(csv)
-        Assert.Contains("ProductCode", text)
-        Assert.Contains("Item A", text)
+        Assert.StartsWith("ProductCode,Description,SalesUnit,SKU,CostPerItem,QuantityOrdered,PONumber,VendorCode" & vbLf & "A,Item A,EA,SKU-A,2.50,", text)
+        Assert.Equal(8, text.Split({vbLf}, StringSplitOptions.None)(1).Split(","c).Length)
         Assert.DoesNotContain("Item B", text)
     End Sub
 

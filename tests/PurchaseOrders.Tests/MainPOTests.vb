@@ -48,14 +48,20 @@ Public Class MainPOTests
         Product("D", 0, reorder:=5, upTo:=20, typeCode:=1)          ' not a stocked item
         Product("E", 3, reorder:=5)                                 ' no order-up-to: quantity 0
         Product("F", 4, reorder:=5, upTo:=10, inQtyOf:=4, dueIn:=1) ' 5 short: two packs of 4
+        pubOrderorReceive = 1 ' as a Receive PO leaves it
+        Dim title = ""
         Using New ModalAnswers("P2", Later(Sub(f)
                                                Dim form = DirectCast(f, NewPO)
                                                form.RadioButton3.Checked = True
                                                form.RadioButton1.Checked = True
                                                Press(form.Button1)
-                                           End Sub), DialogResult.OK, DialogResult.Cancel, DialogResult.Cancel)
+                                           End Sub), DialogResult.OK, New Action(Of Form)(Sub(f)
+                                                                                              title = f.Text
+                                                                                              f.Close()
+                                                                                          End Sub), DialogResult.Cancel)
             Press(New MainPO().Button1)
         End Using
+        Assert.Equal("Editing Purchase Order:  P2", title)
         Assert.Equal(18D, Ordered("P2", "A"))
         Assert.Equal(0D, Ordered("P2", "E"))
         Assert.Equal(8D, Ordered("P2", "F"))

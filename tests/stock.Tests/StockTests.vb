@@ -136,6 +136,14 @@ Public Class StockTests
     <Fact>
     Public Sub SaveWritesTheEditedCountAndSaveAndExitCloses()
         Dim form = Grid()
+        form.dgv.CurrentCell = form.dgv(3, 1)
+        form.dgv.BeginEdit(True)
+        form.dgv.EditingControl.Text = "x"
+        Using boxes As New ModalAnswers()
+            form.dgv.EndEdit()
+            Assert.Equal({"Please Enter a numeric value."}, boxes.Texts)
+        End Using
+        Assert.Equal({0D, "Must be a numeric data type."}, {form.dgv(3, 1).Value, form.dgv.Rows(1).ErrorText})
         form.dgv(3, 1).Value = 5D
         Using boxes As New ModalAnswers()
             Fire(form, "SaveToolStripMenuItem_Click")
@@ -231,7 +239,7 @@ Public Class StockTests
             Fire(form, "ToolStripMenuItem6_Click")
             Assert.Equal("SELECT ProductCode,StockPerInventory FROM Stock", pubpassXportSQL)
         End Using
-        Assert.Contains("ProductCode,StockPerInventory" & vbLf & ",A1,12", File.ReadAllText(csv))
+        Assert.StartsWith("ProductCode,StockPerInventory" & vbLf & "A1,12", File.ReadAllText(csv))
         Assert.Equal(7, form.dgv.ColumnCount)
         Using boxes As New ModalAnswers(DialogResult.Cancel)
             Fire(form, "ToolStripMenuItem6_Click")
@@ -316,6 +324,7 @@ Public Class StockTests
             form.dgv.Rows(0).Selected = True
             Fire(form, "DeleteSelectedRowsToolStripMenuItem_Click")
             Fire(form, "SaveToolStripMenuItem_Click")
+            Fire(form, "SaveToolStripMenuItem_Click")
         End Using
         Assert.Equal("B2,C3", Codes())
         form.Close()
@@ -336,7 +345,7 @@ Public Class StockTests
         pubGridFont = 8
         Fire(form, "ToolStripButton7_Click")
         Fire(form, "ToolStripButton8_Click")
-        Assert.Equal(10.0F, form.dgv.Font.Size)
+        Assert.Equal(10.0F, form.dgv.Rows(0).Cells(0).InheritedStyle.Font.Size)
         Fire(form, "ToolStripButton1_Click")
         Assert.Equal(8, pubGridFont)
         form.Close()
