@@ -372,7 +372,7 @@ Partial Public Class ZMain
             Else
                 ' The file path and the quoted font name are passed to regitpad.exe, each after a
                 ' slash.
-                Diagnostics.Process.Start(LocalPath & "\regitpad.exe", "/" & LocalPath & "\TempData\profitrpt.txt /"" " & pubFont & """")
+                Diagnostics.Process.Start(LocalPath & "\regitpad.exe", "/" & (LocalPath & "\TempData\profitrpt.txt").Replace("\"c, IO.Path.DirectorySeparatorChar) & " /"" " & pubFont & """")
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message + vbNewLine + vbNewLine + "At:   REOne-42", "BriraRo Error Message")
@@ -395,7 +395,7 @@ Partial Public Class ZMain
             ElseIf sys(136) = 2 Then
                 Diagnostics.Process.Start(LocalPath & "\TempData\valuerpt.txt")
             Else
-                Diagnostics.Process.Start(LocalPath & "\regitpad.exe", "/" & LocalPath & "\TempData\valuerpt.txt /"" " & pubFont & """")
+                Diagnostics.Process.Start(LocalPath & "\regitpad.exe", "/" & (LocalPath & "\TempData\valuerpt.txt").Replace("\"c, IO.Path.DirectorySeparatorChar) & " /"" " & pubFont & """")
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message + vbNewLine + vbNewLine + "At:   REOne-43", "BriraRo Error Message")

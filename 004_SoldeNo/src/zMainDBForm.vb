@@ -159,6 +159,7 @@ Public Class zMainDBForm
         End If
 
         dgv.Font = New System.Drawing.Font("Arial", pubGridFont, FontStyle.Regular)
+        dgv.DefaultCellStyle.Font = dgv.Font
 
         clssChangeWasMade = 0
     End Sub
@@ -1456,6 +1457,7 @@ Public Class zMainDBForm
             pubGridFont = pubGridFont + 2
 
             dgv.Font = New System.Drawing.Font("Arial", pubGridFont, FontStyle.Regular)
+            dgv.DefaultCellStyle.Font = dgv.Font
             dgv.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
             Cursor.Current = Cursors.Default
         End If
@@ -1468,6 +1470,7 @@ Public Class zMainDBForm
             Cursor.Current = Cursors.WaitCursor
             pubGridFont = pubGridFont - 2
             dgv.Font = New System.Drawing.Font("Arial", pubGridFont, FontStyle.Regular)
+            dgv.DefaultCellStyle.Font = dgv.Font
 
             dgv.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
             Cursor.Current = Cursors.Default
