@@ -1,11 +1,12 @@
 CREATE TABLE IF NOT EXISTS TransactionLog (
   TransactionNumber INTEGER, TransactionDate TEXT, TransactionTime TEXT, TransactionTotal NUMERIC, SalesTotal NUMERIC,
   ProductSales NUMERIC, ServiceSales NUMERIC, TotalTaxCollected NUMERIC, Tax1Collected NUMERIC, Tax2Collected NUMERIC,
-  Tax3Collected NUMERIC, TenderType TEXT, CustomerCode TEXT, CashierID TEXT, SequenceNumber INTEGER, ComputerName TEXT);
+  Tax3Collected NUMERIC, TenderType TEXT, CustomerCode TEXT, CashierID TEXT, SequenceNumber INTEGER, ComputerName TEXT,
+  PaidToAccount NUMERIC);
 CREATE TABLE IF NOT EXISTS ProductHistory (
   ProductCode TEXT, DescriptionOne TEXT, TransactionNumber INTEGER, Quantity NUMERIC, SalesValue NUMERIC, TransactionDate TEXT,
   TransactionTime TEXT, DepartmentNumber INTEGER, TypeCode INTEGER, CashierID TEXT, CustomerCode TEXT, SequenceNumber INTEGER,
-  ComputerName TEXT);
+  ComputerName TEXT, SyncFlag INTEGER, SerialNumber TEXT);
 CREATE TABLE IF NOT EXISTS CardInfo (
   TransactionNumber INTEGER, TransactionDate TEXT, TransactionTime TEXT, Amount NUMERIC,
   CardData_1 TEXT, CardData_2 TEXT, CardData_3 TEXT, CardData_4 TEXT, CardData_5 TEXT, CardData_6 TEXT, CardData_7 TEXT,

@@ -259,7 +259,7 @@ Module DBCommands
     ''' Receipt words: the stock words, or with sys(111) = 1 the own words saved by receipt setup.
     ''' </summary>
     Public Sub ReceiptWords()
-        Dim words() As String = {"Date:", "Time:", "SubTotal", "Total", "Tendered", "Change", "Balance Due", "Tax Exempt #", "Sales Receipt", "Items", "Copy"}
+        Dim words() As String = {"Date:", "Time:", "SubTotal", "Total", "Refunded", "Tendered", "Change", "Tax Exempt #", "Sales Receipt", "Items", "Copy"}
         Dim rows As New Dictionary(Of Integer, Object())
         Try
             If sys(111) = 1 Then rows = GetVariables(10070, 10080)

@@ -666,6 +666,17 @@ Partial Public Class MainCR
         Me.BringToFront()
     End Sub
 
+    Private Sub MainCR_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
+        pubmyScreens = Screen.AllScreens
+        StartUp()
+        If IsDisposed Then Exit Sub
+        If pubmyScreens.Length > 1 And sys(32) = 0 Then
+            MM.Location = pubmyScreens(1).Bounds.Location
+            MM.Show()
+        End If
+        LogIn()
+    End Sub
+
     Private Sub MainCR_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseClick
         TextBox1.Focus()
     End Sub

@@ -141,9 +141,8 @@ Partial Public Class MainCR
                 OpenSerialPort(1)
             End If
 
-            ' When COMPUTERNAME is not set, ToString throws and the Catch closes the form. The
-            ' name is cut to 20 characters.
-            pubPCName = Environment.GetEnvironmentVariable("COMPUTERNAME").ToString
+            ' The name is cut to 20 characters.
+            pubPCName = Environment.MachineName
             If Len(pubPCName) > 20 Then
                 pubPCName = Strings.Left(pubPCName, 20)
                 Trim(pubPCName)
