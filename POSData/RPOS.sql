@@ -1,6 +1,8 @@
 CREATE TABLE IF NOT EXISTS Variables (
   Identifier INTEGER PRIMARY KEY, Vsys INTEGER, ByteVar INTEGER DEFAULT 0, IntegerVar INTEGER DEFAULT 0, DecimalVar NUMERIC DEFAULT 0,
   StringVar TEXT DEFAULT '');
+-- 004's receipt printing on in a new store: sys(17) a printer, sys(126) customer copy, sys(127) receipts.
+INSERT OR IGNORE INTO Variables (Identifier, Vsys, ByteVar) VALUES (17, 17, 1), (126, 126, 1), (127, 127, 1);
 -- Rows 1..1000 (Vsys = Identifier), which 006's conversion updates.
 INSERT OR IGNORE INTO Variables (Identifier, Vsys)
   WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i + 1 FROM n WHERE i < 1000) SELECT i, i FROM n;

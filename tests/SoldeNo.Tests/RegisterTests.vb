@@ -126,7 +126,6 @@ Public Class RegisterTests
     Public Sub CashSaleOfTwoTypedItemsIsRecordedAndPrinted()
         Dim since = Date.UtcNow
         Dim register = StartRegister(Sub(store)
-                                         SetSys(store, 17, 1, 126, 1, 127, 1)
                                          AddProduct(store, "MUG1", "R2 MUG MARKER", 4.5D)
                                          AddProduct(store, "TEA2", "R2 TEA", 2.25D)
                                      End Sub)
@@ -159,6 +158,8 @@ Public Class RegisterTests
             Assert.Equal(2L, Sql(Store & "History.db3", "SELECT COUNT(*) FROM ProductHistory"))
             Assert.Equal(12D, Sql(db, "SELECT CurrentTotals FROM SalesTotals WHERE Record = 1"))
             Assert.Equal(1L, Sql(Store & "Receipts.db3", "SELECT COUNT(*) FROM ReceiptCopys"))
+            Assert.Equal(1L, Sql(Store & "Receipts.db3", "SELECT COUNT(*) FROM SavedTransInfo"))
+            Assert.Equal(12D, Sql(Store & "RPOS.db3", "SELECT Tender0 FROM DrawersNet WHERE PCName = @p0", pubPCName))
             Dim receipt = Printed("R2 MUG MARKER", since).Single()
             Assert.Contains("R2 TEA", receipt)
             Assert.Contains("12.00", receipt)
