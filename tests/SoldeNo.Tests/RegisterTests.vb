@@ -58,8 +58,9 @@ Friend Module RegisterFixture
         Next
     End Sub
 
-    Public Sub AddProduct(store As String, code As String, description As String, price As Decimal)
-        Sql(store & "Inventory.db3", "INSERT INTO Products (ProductCode, DescriptionOne, StandardPrice, StandardSalesQty, TypeCode, TaxCode, DepartmentNumber, InventoryQuantity) VALUES (@p0, @p1, @p2, 1, 0, 0, 1, 10)", code, description, price)
+    ''' <summary>A stock item of department 1, untaxed, 10 on hand; sales quantity 0 asks the quantity.</summary>
+    Public Sub AddProduct(store As String, code As String, description As String, price As Decimal, Optional salesQuantity As Decimal = 1D)
+        Sql(store & "Inventory.db3", "INSERT INTO Products (ProductCode, DescriptionOne, StandardPrice, StandardSalesQty, TypeCode, TaxCode, DepartmentNumber, InventoryQuantity) VALUES (@p0, @p1, @p2, @p3, 0, 0, 1, 10)", code, description, price, salesQuantity)
     End Sub
 
     Public Sub AddCashier(store As String, id As String, password As String, level As Integer)
@@ -164,6 +165,23 @@ Public Class RegisterTests
             Assert.Contains("R2 TEA", receipt)
             Assert.Contains("12.00", receipt)
             Assert.Matches("Change +\S*8\.00", receipt)
+        Finally
+            CloseRegister(register)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnItemWithNoQuantityOrPriceAsksForThemAndACancelledPriceDropsIt()
+        Dim register = StartRegister(Sub(store) AddProduct(store, "BULK", "BULK NUTS", 0D, 0D))
+        Try
+            Using boxes As New ModalAnswers("3", "1.50", "1", DialogResult.Cancel)
+                Enter(register, "BULK")
+                Enter(register, "BULK")
+            End Using
+            Assert.Equal(1, LinesInTrans)
+            Assert.Equal(3D, wpQuantity(1))
+            Assert.Equal(1.5D, wpPrice(1))
+            Assert.Contains("4.50", register.Label7.Text)
         Finally
             CloseRegister(register)
         End Try
