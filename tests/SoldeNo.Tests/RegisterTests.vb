@@ -47,7 +47,7 @@ Friend Module RegisterFixture
             Application.DoEvents()
         End Using
         Array.Clear(sys, 0, sys.Length)
-        pubExpired = 0 : EmployID = "" : EmployeeName = "" : EmployeeLevel = 0 : pubManagerOverRide = 0
+        pubExpired = 0 : pubRegistrationNo = "" : EmployID = "" : EmployeeName = "" : EmployeeLevel = 0 : pubManagerOverRide = 0
         LinesInTrans = 0 : OnLine = 0 : PassBackFromFormByte = 0 : PassBackFromFormInteger = 0
     End Sub
 
