@@ -12,6 +12,8 @@ Friend Module RegisterFixture
     Public Store As String
     ''' <summary>What the dialogs of the start said, in order.</summary>
     Public StartTexts As List(Of String)
+    ''' <summary>The answer to the trial prompt of a new store (OK starts the trial).</summary>
+    Public TrialAnswer As DialogResult = DialogResult.OK
 
     ''' <summary>
     ''' Makes a fresh store the program folder, lets prepare write into its POSData folder (RPOS
@@ -30,7 +32,7 @@ Friend Module RegisterFixture
         pubTrainMode = ""
         If prepare IsNot Nothing Then prepare(Store)
         Dim register = DirectCast(CreateMainForm(New SoldeNo.My.MyApplication()), MainCR)
-        Using boxes As New ModalAnswers({DialogResult.OK, DialogResult.OK}.Cast(Of Object)().Concat(answers).ToArray())
+        Using boxes As New ModalAnswers({TrialAnswer, DialogResult.OK}.Cast(Of Object)().Concat(answers).ToArray())
             register.Show()
             For i = 1 To 20
                 Application.DoEvents()
@@ -118,6 +120,19 @@ Public Class RegisterTests
             Assert.Equal(Today.AddDays(30), Date.Parse(getExpirationDate(0), Globalization.CultureInfo.InvariantCulture).Date)
             Assert.Equal(Environment.MachineName, pubPCName)
             Assert.Equal("CASH", wpwptend(0))
+        Finally
+            CloseRegister(register)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DecliningTheTrialClosesTheRegisterAndStoresNoTrial()
+        TrialAnswer = DialogResult.Cancel
+        Dim register = StartRegister(Nothing)
+        TrialAnswer = DialogResult.OK
+        Try
+            Assert.True(register.IsDisposed)
+            Assert.Equal("", getExpirationDate(0))
         Finally
             CloseRegister(register)
         End Try
