@@ -25,7 +25,6 @@ Partial Class CustDisplayPrefs
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CustDisplayPrefs))
         Me.RadioButton1 = New System.Windows.Forms.RadioButton
         Me.RadioButton2 = New System.Windows.Forms.RadioButton
-        Me.RadioButton3 = New System.Windows.Forms.RadioButton
         Me.CheckBox1 = New System.Windows.Forms.CheckBox
         Me.Label1 = New System.Windows.Forms.Label
         Me.TextBox1 = New System.Windows.Forms.TextBox
@@ -42,7 +41,7 @@ Partial Class CustDisplayPrefs
         Me.RadioButton1.Name = "RadioButton1"
         Me.RadioButton1.Size = New System.Drawing.Size(340, 20)
         Me.RadioButton1.TabIndex = 0
-        Me.RadioButton1.Text = "Standard screen with message"
+        Me.RadioButton1.Text = "Message and total area"
         Me.RadioButton1.UseVisualStyleBackColor = True
         '
         'RadioButton2
@@ -51,17 +50,8 @@ Partial Class CustDisplayPrefs
         Me.RadioButton2.Name = "RadioButton2"
         Me.RadioButton2.Size = New System.Drawing.Size(340, 20)
         Me.RadioButton2.TabIndex = 1
-        Me.RadioButton2.Text = "More lines, no touch buttons"
+        Me.RadioButton2.Text = "No message area (more lines)"
         Me.RadioButton2.UseVisualStyleBackColor = True
-        '
-        'RadioButton3
-        '
-        Me.RadioButton3.Location = New System.Drawing.Point(20, 65)
-        Me.RadioButton3.Name = "RadioButton3"
-        Me.RadioButton3.Size = New System.Drawing.Size(340, 20)
-        Me.RadioButton3.TabIndex = 2
-        Me.RadioButton3.Text = "Touch buttons"
-        Me.RadioButton3.UseVisualStyleBackColor = True
         '
         'CheckBox1
         '
@@ -142,7 +132,6 @@ Partial Class CustDisplayPrefs
         Me.Controls.Add(Me.TextBox1)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.CheckBox1)
-        Me.Controls.Add(Me.RadioButton3)
         Me.Controls.Add(Me.RadioButton2)
         Me.Controls.Add(Me.RadioButton1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -160,7 +149,6 @@ Partial Class CustDisplayPrefs
     End Sub
     Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox

@@ -1,15 +1,15 @@
 ''' <summary>
-''' Register screen preferences: the layout (sys(40)), whether the message scrolls (sys(41)),
-''' the message and its speed. PassBackFromFormByte comes back 0 when they were applied, 1 on
-''' cancel.
+''' Register screen preferences: the message and total area on (sys(40) 0) or off, whether the
+''' message scrolls (sys(41)), the message and its speed. Off comes back as 3, which the register
+''' turns into its layout without the area (1, or the touch layout 2 kept). PassBackFromFormByte
+''' comes back 0 when they were applied, 1 on cancel.
 ''' </summary>
 Public Class CustDisplayPrefs
 
     Private Sub CustDisplayPrefs_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         PassBackFromFormByte = 1
         RadioButton1.Checked = (sys(40) = 0)
-        RadioButton2.Checked = (sys(40) <> 0 And sys(40) <> 2)
-        RadioButton3.Checked = (sys(40) = 2)
+        RadioButton2.Checked = (sys(40) <> 0)
         CheckBox1.Checked = (sys(41) = 1)
         TextBox1.Text = pubScrollingText
         NumericUpDown1.Value = Math.Max(NumericUpDown1.Minimum, Math.Min(NumericUpDown1.Maximum, pubScrollSpeed))
@@ -17,13 +17,13 @@ Public Class CustDisplayPrefs
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If RadioButton1.Checked Then sys(40) = 0
-        If RadioButton2.Checked Then sys(40) = 1
-        If RadioButton3.Checked Then sys(40) = 2
+        If RadioButton2.Checked And sys(40) = 0 Then sys(40) = 1
         sys(41) = CByte(IIf(CheckBox1.Checked, 1, 0))
         pubScrollingText = TextBox1.Text
         pubScrollSpeed = CInt(NumericUpDown1.Value)
         PutCRVariables(2)
         PutCRVariables(0)
+        If RadioButton2.Checked Then sys(40) = 3
         PassBackFromFormByte = 0
         Me.Close()
     End Sub

@@ -33,9 +33,9 @@ Public Class MM
             Me.PictureBox1.Height = Me.Height - 30
             Me.PictureBox1.Left = (Me.Width / 2) + 145
 
-            ' Image.FromFile keeps the file open while the image is in use, so the picture cannot
-            ' be replaced while this form shows it.
-            imgStandardAD = Image.FromFile(LocalPath & "\Images\" & PubLocalMMImage)
+            ' The picture is read from a file stream that stays open while the image is in use, so
+            ' the picture cannot be replaced while this form shows it.
+            imgStandardAD = Image.FromStream(IO.File.OpenRead(LocalPath & "\Images\" & PubLocalMMImage))
 
             Me.PictureBox1.Image = imgStandardAD
             Me.PictureBox1.SizeMode = PictureBoxSizeMode.Zoom

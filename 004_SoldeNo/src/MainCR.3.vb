@@ -445,7 +445,7 @@ Partial Public Class MainCR
             ' The image is optional; a missing file leaves the button without a background.
             If File.Exists(LocalPath & "\images\" & btnImage(btncounter)) Then
                 btn.BackgroundImageLayout = ImageLayout.Stretch
-                btn.BackgroundImage = Image.FromFile(LocalPath & "\images\" & btnImage(btncounter))
+                btn.BackgroundImage = Image.FromStream(File.OpenRead(LocalPath & "\images\" & btnImage(btncounter)))
             End If
 
             ' Values of sys(143) other than 0, 1 or 2 leave the default alignment.
@@ -481,10 +481,8 @@ Partial Public Class MainCR
                 Beep()
             Else
                 TextBox1.Text = btnPCode(btn.Tag)
-                ' SendKeys.Send does not wait for the key to be handled. The Finally moves focus
-                ' to TextBox1 first, so the ENTER is processed in the entry box with the product
-                ' code.
-                SendKeys.Send("{ENTER}")
+                ' The code is entered the way Enter in the entry box enters it.
+                TextBox1_Click(sender, New System.EventArgs())
                 ' With sys(145) = 1, a level other than A lasts for one product only, then the
                 ' buttons reload level A.
                 If sys(145) = 1 And clssTouchLevel <> 0 Then

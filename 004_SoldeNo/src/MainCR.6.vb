@@ -254,12 +254,9 @@ Partial Public Class MainCR
             ProductLookup.Dispose()
         End If
         If pubPassLookups <> "" Then
-            ' The box is cleared first so the chosen code plus Enter reaches it as if typed on its
-            ' own.
-            TextBox1.Text = ""
-            SendKeys.Send(pubPassLookups & "{Enter}")
-            ' Lets the queued keystrokes be handled before the lookup value is cleared.
-            Application.DoEvents()
+            ' The chosen code replaces the box and is entered as if typed and Enter pressed.
+            TextBox1.Text = pubPassLookups
+            TextBox1_Click(sender, New System.EventArgs())
             pubPassLookups = ""
         End If
     End Sub

@@ -48,6 +48,7 @@ Partial Public Class MainCR
             GetAllAlphaVariables(0)
             ReceiptWords()
             MultMonitorWords()
+            If pubmyScreens.Length > 1 And sys(32) = 0 Then MM.Location = pubmyScreens(1).Bounds.Location : MM.Show()
             If Trim(TouchColors(0)) = "" Then   'Moved here from MainModule
                 'Do this in case patch was not properly applied so variables were not added to a.
                 TouchColors(0) = "Color [A=255, R=0, G=0, B=0]"
@@ -335,10 +336,10 @@ Partial Public Class MainCR
             MessageBox.Show("Scale Error", "Scale Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
-        ' The weight goes to the focused control as typed keys, "=" then the scale text then
-        ' Enter, so it must stay exactly as the scale sent it.
-        SendKeys.Send("=" & Temp1 & "{Enter}")
-        Application.DoEvents()
+        ' The weight is entered as "=" then the scale text then Enter, so it must stay exactly as
+        ' the scale sent it.
+        TextBox1.Text = "=" & Temp1
+        TextBox1_Click(sender, New System.EventArgs())
     End Sub
 
     Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
