@@ -444,6 +444,7 @@ Partial Public Class MainCR
     Private Sub ResetDefaultColorsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetDefaultColorsToolStripMenuItem.Click
 
         Call DefaultColors()
+        SetAllColors()
         PutCRVariables(0)
 
     End Sub

@@ -33,7 +33,7 @@ Friend Module ItemEntryFixture
     Sub CloseTill()
         Global.SoldeNo.My.MyProject.Forms.MainCR = Nothing
         Global.SoldeNo.My.MyProject.Forms.MM = Nothing
-        LinesInTrans = 0 : OnLine = 0
+        LinesInTrans = 0 : OnLine = 0 : pubScrollingText = ""
         pubTax1Rate = 0 : pubTax2Rate = 0 : pubTax3Rate = 0 : pubNoTaxFlag = 0 : pubCustIDed = 0 : pubCustPriceCode = ""
         pubmyScreens = Screen.AllScreens
         Array.Copy(savedSys, sys, savedSys.Length)
@@ -527,6 +527,7 @@ Public Class ItemEntryTests
             Assert.Equal("Color [A=255, R=10, G=20, B=30]", Sql(POSPath & "RPOS.db3", "SELECT StringVar FROM Variables WHERE Vsys = 10001"))
             ClickOn(register.ResetDefaultColorsToolStripMenuItem)
             Assert.Equal("Color [A=255, R=255, G=255, B=192]", Sql(POSPath & "RPOS.db3", "SELECT StringVar FROM Variables WHERE Vsys = 10001"))
+            Assert.Equal(Color.FromArgb(255, 255, 255, 192).ToArgb(), register.TextBox1.BackColor.ToArgb())
         Finally
             CloseTill()
         End Try
