@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Register screen preferences: the message and total area on (sys(40) 0) or off, whether the
-''' message scrolls (sys(41)), the message and its speed. Off comes back as 3, which the register
-''' turns into its layout without the area (1, or the touch layout 2 kept). PassBackFromFormByte
-''' comes back 0 when they were applied, 1 on cancel.
+''' message scrolls (sys(41)), the message and its speed. Turning the area off comes back as 3,
+''' which the register lays out as 1. PassBackFromFormByte comes back 0 when they were applied, 1
+''' on cancel.
 ''' </summary>
 Public Class CustDisplayPrefs
 
@@ -16,6 +16,7 @@ Public Class CustDisplayPrefs
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim turnedOff As Boolean = RadioButton2.Checked And sys(40) = 0
         If RadioButton1.Checked Then sys(40) = 0
         If RadioButton2.Checked And sys(40) = 0 Then sys(40) = 1
         sys(41) = CByte(IIf(CheckBox1.Checked, 1, 0))
@@ -23,7 +24,7 @@ Public Class CustDisplayPrefs
         pubScrollSpeed = CInt(NumericUpDown1.Value)
         PutCRVariables(2)
         PutCRVariables(0)
-        If RadioButton2.Checked Then sys(40) = 3
+        If turnedOff Then sys(40) = 3
         PassBackFromFormByte = 0
         Me.Close()
     End Sub

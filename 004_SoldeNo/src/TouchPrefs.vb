@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Touch button preferences: buttons on or off (sys(40) 2), text size (sys(142)), text position
-''' (sys(143)), last level (sys(144)) and back to level A after each product (sys(145)). Buttons
-''' off come back as 3, which the register turns into its layout without them.
+''' (sys(143)), last level (sys(144)) and back to level A after each product (sys(145)). Turning
+''' the buttons off comes back as 3, which the register lays out as 1.
 ''' PassBackFromFormByte comes back 0 when they were applied, 1 on cancel.
 ''' </summary>
 Public Class TouchPrefs
@@ -21,6 +21,7 @@ Public Class TouchPrefs
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim turnedOff As Boolean = Not CheckBox1.Checked And sys(40) = 2
         If CheckBox1.Checked Then
             sys(40) = 2
         ElseIf sys(40) = 2 Then
@@ -31,7 +32,7 @@ Public Class TouchPrefs
         sys(144) = CByte(ComboBox3.SelectedIndex)
         sys(145) = CByte(IIf(CheckBox2.Checked, 1, 0))
         PutCRVariables(2)
-        If Not CheckBox1.Checked Then sys(40) = 3
+        If turnedOff Then sys(40) = 3
         PassBackFromFormByte = 0
         Me.Close()
     End Sub
