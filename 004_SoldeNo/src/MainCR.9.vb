@@ -334,10 +334,10 @@ Partial Public Class MainCR
             MessageBox.Show("Scale Error", "Scale Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
-        ' The weight goes to the focused control as typed keys, "=" then the scale text then
-        ' Enter, so it must stay exactly as the scale sent it.
-        SendKeys.Send("=" & Temp1 & "{Enter}")
-        Application.DoEvents()
+        ' The weight is entered as "=" then the scale text then Enter, so it must stay exactly as
+        ' the scale sent it.
+        TextBox1.Text = "=" & Temp1
+        TextBox1_Click(sender, New System.EventArgs())
     End Sub
 
     Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
