@@ -69,6 +69,7 @@ Friend Class Taxmanl
         Select Case e.KeyChar
             Case Chr(Keys.Enter)
                 e.Handled = True
+                Button1.Focus()
                 Button1_Click(Sender, New System.EventArgs())
             Case Chr(Keys.Escape)
                 e.Handled = True

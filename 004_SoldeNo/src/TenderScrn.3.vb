@@ -226,9 +226,9 @@ Partial Public Class TenderScrn
             recalcALLTender()
 
             WriteAllTendTxtBoxes()
-            ' "%{C}" queues Alt+C, which is handled after Load returns. KeyDown ignores the Alt
+            ' "%C" queues Alt+C, which is handled after Load returns. KeyDown ignores the Alt
             ' modifier for C, so this puts focus on the cash box (row 0).
-            SendKeys.Send("%{C}")
+            SendKeys.Send("%C")
             showtotals(0) ' this is the opening of the screen
 
             ' Every check from here down only disables rows and never re-enables them, so any one
