@@ -4,8 +4,6 @@ Imports SoldeNo
 ''' <summary>A register on a fresh store with one product and two customers, and the answers that drive its dialogs.</summary>
 Friend Module CustomerFixture
 
-    Public Store As String
-
     ''' <summary>
     ''' Shows the register (default instance) on a fresh store: tax 1 is 10%; P1 sells at 10.00 (8.00 at customer
     ''' level B); Smith (C1) buys at level B with exempt ID EX-77; Jones (C2) is tax exempt whenever identified.
@@ -32,7 +30,7 @@ Friend Module CustomerFixture
         Return form
     End Function
 
-    Public Sub CloseRegister()
+    Public Sub CloseCustomerRegister()
         Run(SoldeNo.My.MyProject.Forms.MainCR, "ClearTransActionInfo", CByte(1))
         SoldeNo.My.MyProject.Forms.MainCR = Nothing
         pubTax1Rate = 0 : pubTax1OnOff = 0 : pubTaxXNum = "" : pubCustPriceCode = ""
@@ -47,17 +45,11 @@ Friend Module CustomerFixture
         Run(form, handler, form, EventArgs.Empty)
     End Sub
 
-    ''' <summary>Types a code into the entry box and presses Enter.</summary>
-    Public Sub Enter(form As MainCR, text As String)
-        form.TextBox1.Text = text
-        Run(form, "MainCR_KeyPress", form, New KeyPressEventArgs(ChrW(13)))
-    End Sub
-
     ''' <summary>
     ''' An answer that fills the dialog (setup), then clicks its button once the answer returns (a dialog the click
     ''' opens gets the next answer); closeAfter closes the dialog after the click.
     ''' </summary>
-    Public Function Press(button As String, Optional setup As Action(Of Form) = Nothing, Optional closeAfter As Boolean = False) As Action(Of Form)
+    Public Function PressButton(button As String, Optional setup As Action(Of Form) = Nothing, Optional closeAfter As Boolean = False) As Action(Of Form)
         Return Sub(f As Form)
                    If setup IsNot Nothing Then setup(f)
                    f.BeginInvoke(Sub()
@@ -69,7 +61,7 @@ Friend Module CustomerFixture
 
     ''' <summary>Picks the customer found by the text in CustSelect.</summary>
     Public Function PickCustomer(text As String) As Action(Of Form)
-        Return Press("Button1", Sub(f) DirectCast(f, CustSelect).TextBox1.Text = text)
+        Return PressButton("Button1", Sub(f) DirectCast(f, CustSelect).TextBox1.Text = text)
     End Function
 
     ''' <summary>Types a value into a box of the dialog and presses Enter there.</summary>
@@ -105,7 +97,7 @@ Public Class CustomerTests
             Assert.Equal("EX-77", pubTaxXNum)
             Assert.Equal(0.8D, pubTotalAllTax)
             ' Identified, F3 opens CstmrMngr: changing to Jones (exempt whenever identified) takes level B off and the tax
-            Using boxes As New ModalAnswers(Press("Button3", closeAfter:=True), PickCustomer("C2"))
+            Using boxes As New ModalAnswers(PressButton("Button3", closeAfter:=True), PickCustomer("C2"))
                 form.ToolStripButton13.PerformClick()
             End Using
             Assert.Equal(10D, wpPrice(1))
@@ -113,7 +105,7 @@ Public Class CustomerTests
             Assert.Equal(0D, pubTotalAllTax)
             Assert.Equal("Sales Tax: TEA  ", form.Button3.Text)
         Finally
-            CloseRegister()
+            CloseCustomerRegister()
         End Try
     End Sub
 
@@ -129,13 +121,13 @@ Public Class CustomerTests
                            DirectCast(f, CstmrMngr).TextPriceCode.Text = ""
                            DirectCast(f, CstmrMngr).TextPhone.Text = "555-0101"
                        End Sub
-            Using boxes As New ModalAnswers(Press("Button1", edit))
+            Using boxes As New ModalAnswers(PressButton("Button1", edit))
                 form.ToolStripButton13.PerformClick()
             End Using
             Assert.Equal("555-0101", Sql(Store & "Inventory.db3", "SELECT Phone FROM Customers WHERE CustomerCode = 'C1'"))
             Assert.Equal(10D, wpPrice(1))             ' the level taken off the customer leaves the standard price
 
-            Using boxes As New ModalAnswers(Press("Button4"))    ' take the customer off the sale
+            Using boxes As New ModalAnswers(PressButton("Button4"))    ' take the customer off the sale
                 form.ToolStripButton13.PerformClick()
             End Using
             Assert.Equal(0, pubCustIDed)
@@ -147,7 +139,7 @@ Public Class CustomerTests
                                                  m.Button1.PerformClick()
                                              End Sub)
                            End Sub
-            Using boxes As New ModalAnswers(Press("Button4", Sub(f) DirectCast(f, CustSelect).TextBox1.Text = "C1"), addTwice)
+            Using boxes As New ModalAnswers(PressButton("Button4", Sub(f) DirectCast(f, CustSelect).TextBox1.Text = "C1"), addTwice)
                 form.ToolStripButton13.PerformClick()
                 Assert.Contains("Customer Code C1 is already in use.", boxes.Texts)
             End Using
@@ -155,7 +147,7 @@ Public Class CustomerTests
             Assert.Equal("C3", CustCode)
             Assert.Equal(0D, Sql(Store & "Inventory.db3", "SELECT LifeSales FROM Customers WHERE CustomerCode = 'C3'"))
         Finally
-            CloseRegister()
+            CloseCustomerRegister()
         End Try
     End Sub
 
@@ -178,7 +170,7 @@ Public Class CustomerTests
             Assert.Equal(0, pubCustIDed)
             Assert.False(form.Button2.Visible)
         Finally
-            CloseRegister()
+            CloseCustomerRegister()
         End Try
     End Sub
 
@@ -188,14 +180,14 @@ Public Class CustomerTests
         sys(22) = 2
         Try
             Enter(form, "P1")
-            Using boxes As New ModalAnswers(DialogResult.OK, Press("Button2"))
+            Using boxes As New ModalAnswers(DialogResult.OK, PressButton("Button2"))
                 form.ToolStripButton12.PerformClick()
                 Assert.Equal({"System Options require customer identification.", "Select Customer"}, boxes.Texts)
             End Using
             Assert.Equal(1, LinesInTrans)             ' the sale waits; no tender screen was opened
         Finally
             sys(22) = 0
-            CloseRegister()
+            CloseCustomerRegister()
         End Try
     End Sub
 
@@ -204,7 +196,7 @@ Public Class CustomerTests
         Dim form = OpenRegister()
         Try
             Enter(form, "P1")
-            Using boxes As New ModalAnswers(Press("Button5"), Press("Button1", Sub(f) DirectCast(f, TaxX).Check1.Checked = True))
+            Using boxes As New ModalAnswers(PressButton("Button5"), PressButton("Button1", Sub(f) DirectCast(f, TaxX).Check1.Checked = True))
                 form.ToolStripButton3.PerformClick()
             End Using
             Assert.Equal(0D, pubTotalAllTax)
@@ -215,7 +207,7 @@ Public Class CustomerTests
             Assert.Equal("EX-77", Sql(Store & "Inventory.db3", "SELECT TaxXID FROM TaxExempt WHERE CustomerCode = 'C1' AND ProductCode = 'P1' AND Amount = 8"))
             Assert.Equal(8D, Sql(Store & "Inventory.db3", "SELECT LifeSales FROM Customers WHERE CustomerCode = 'C1'"))
         Finally
-            CloseRegister()
+            CloseCustomerRegister()
         End Try
     End Sub
 
@@ -225,13 +217,13 @@ Public Class CustomerTests
         Try
             Enter(form, "P1")
             Assert.Equal(1D, pubTotalAllTax)
-            Using boxes As New ModalAnswers(Press("Button4"), Press("Button1", Sub(f) DirectCast(f, TaxNon).Check1.Checked = True))
+            Using boxes As New ModalAnswers(PressButton("Button4"), PressButton("Button1", Sub(f) DirectCast(f, TaxNon).Check1.Checked = True))
                 form.ToolStripButton3.PerformClick()
             End Using
             Assert.Equal(1, pubNoTaxFlag)
             Assert.Equal(0D, pubTotalAllTax)
             Assert.Equal("Sales Tax: NTA  ", form.Button3.Text)
-            Using boxes As New ModalAnswers(Press("Button6"), TypeAndEnter("Text1", "0.55", "Taxmanl_KeyPress"))
+            Using boxes As New ModalAnswers(PressButton("Button6"), TypeAndEnter("Text1", "0.55", "Taxmanl_KeyPress"))
                 form.ToolStripButton3.PerformClick()
             End Using
             Assert.Equal(0.55D, pubManualTax1)
@@ -239,7 +231,7 @@ Public Class CustomerTests
             Assert.Equal(0.55D, pubTotalAllTax)
             Assert.Equal("Total:  10.55", form.Label7.Text)
         Finally
-            CloseRegister()
+            CloseCustomerRegister()
         End Try
     End Sub
 
@@ -256,7 +248,7 @@ Public Class CustomerTests
                                stayedOpen = d.Visible AndAlso pubTransDiscount = 0
                                d.TextBox1.Text = "10"
                            End Sub
-            Using boxes As New ModalAnswers(Press("Button7"), Press("Button1", typeOver))
+            Using boxes As New ModalAnswers(PressButton("Button7"), PressButton("Button1", typeOver))
                 form.ToolStripButton3.PerformClick()
             End Using
             Assert.True(stayedOpen)
@@ -265,7 +257,7 @@ Public Class CustomerTests
             Assert.Equal("Total:  9.90", form.Label7.Text)
             Assert.Equal("Discount: 10%", form.Button1.Text)
         Finally
-            CloseRegister()
+            CloseCustomerRegister()
         End Try
     End Sub
 
@@ -290,7 +282,7 @@ Public Class CustomerTests
             Assert.Equal(0D, pubTransDiscount)
         Finally
             sys(12) = 0 : EmployeeLevel = 0 : pubPassLevels(20) = 0
-            CloseRegister()
+            CloseCustomerRegister()
         End Try
     End Sub
 
@@ -298,7 +290,7 @@ Public Class CustomerTests
     Public Sub SalesReturnIsRecordedNegative()
         Dim form = OpenRegister()
         Try
-            Using boxes As New ModalAnswers(Press("Button3", closeAfter:=True))
+            Using boxes As New ModalAnswers(PressButton("Button3", closeAfter:=True))
                 form.ToolStripButton3.PerformClick()
             End Using
             Assert.Equal(1, pubReturnFlag)
@@ -312,7 +304,7 @@ Public Class CustomerTests
             Assert.Equal(51D, Sql(Store & "Inventory.db3", "SELECT InventoryQuantity FROM Products"))
             Assert.Equal(0, pubReturnFlag)
         Finally
-            CloseRegister()
+            CloseCustomerRegister()
         End Try
     End Sub
 End Class
