@@ -1,5 +1,5 @@
 CREATE TABLE IF NOT EXISTS Products (
-  ItemID INTEGER PRIMARY KEY AUTOINCREMENT, ProductCode TEXT UNIQUE, DescriptionOne TEXT, DescriptionTwo TEXT, StandardPrice NUMERIC, InventoryQuantity NUMERIC,
+  ProductCode TEXT UNIQUE, DescriptionOne TEXT, DescriptionTwo TEXT, StandardPrice NUMERIC, InventoryQuantity NUMERIC,
   TypeCode INTEGER, TaxCode INTEGER, DepartmentNumber INTEGER, DepartmentName TEXT, StandardSalesQty NUMERIC, SalesUnit TEXT,
   CurrentCost NUMERIC, AverageCost NUMERIC, SKU TEXT, ReorderQtyPoint NUMERIC, PromotionalPrice NUMERIC, PromotionalOnOff INTEGER,
   VendorCode TEXT, Location TEXT, DateLastSale TEXT, LastTransNumber INTEGER, DayQty NUMERIC, MonthQty NUMERIC, YearQty NUMERIC, LifeQty NUMERIC,
@@ -8,7 +8,8 @@ CREATE TABLE IF NOT EXISTS Products (
   OpenNumber1 NUMERIC, OpenNumber2 NUMERIC, OpenText1 TEXT, OpenText2 TEXT, BarCodeQuantity INTEGER,
   CustomerAPrice NUMERIC, CustomerBPrice NUMERIC, CustomerCPrice NUMERIC, CustomerDPrice NUMERIC,
   SerialNumberItem INTEGER, CommissionCode INTEGER, CashierID TEXT, ListPrice NUMERIC, ListDiscount NUMERIC, DueIn NUMERIC DEFAULT 0,
-  ReorderUpTo NUMERIC, OrderQuantity NUMERIC, OrderInQuantityOf NUMERIC, ProductImage TEXT);
+  ReorderUpTo NUMERIC, OrderQuantity NUMERIC, OrderInQuantityOf NUMERIC, ProductImage TEXT,
+  ItemID INTEGER PRIMARY KEY AUTOINCREMENT);
 CREATE TABLE IF NOT EXISTS Customers (
   CustomerCode TEXT PRIMARY KEY, LastName TEXT, FirstName TEXT, Company TEXT, Address TEXT, City TEXT, State TEXT,
   PostalCode TEXT, Phone TEXT, Email TEXT, DateLastTrans TEXT, LastTransNumber INTEGER, MonthToDateSales NUMERIC, YearToDateSales NUMERIC,

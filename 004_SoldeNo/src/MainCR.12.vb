@@ -35,7 +35,23 @@ Partial Public Class MainCR
         End Try
     End Sub
 
+    ''' <summary>
+    ''' F12, the back office: after the password level check (2, the register's own slot for it)
+    ''' ZMain opens; a saved Touch table there (PassBackFromOffice = 1) reloads the touch buttons.
+    ''' </summary>
     Private Sub ToolStripLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripLabel1.Click
+        If pwtest(2, 0) = 1 Then TextBox1.Focus() : Exit Sub
+        PassBackFromOffice = 0
+        Try
+            ZMain.ShowDialog()
+        Catch ex As ObjectDisposedException
+            ' Under Mono an office that closes itself in Load (agreement refused) ends ShowDialog so.
+        End Try
+        ZMain.Dispose()
+        If PassBackFromOffice = 1 Then
+            PassBackFromOffice = 0
+            AddButtons()
+        End If
         TextBox1.Focus()
     End Sub
 

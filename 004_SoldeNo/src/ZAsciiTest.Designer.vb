@@ -28,6 +28,9 @@ Partial Class ZAsciiTest
         Me.ListBox1 = New System.Windows.Forms.ListBox
         Me.Button1 = New System.Windows.Forms.Button
         Me.Button2 = New System.Windows.Forms.Button
+        Me.Button3 = New System.Windows.Forms.Button
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.TextBox2 = New System.Windows.Forms.TextBox
         Me.SuspendLayout()
         '
         'Label1
@@ -36,23 +39,48 @@ Partial Class ZAsciiTest
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(356, 30)
         Me.Label1.TabIndex = 0
-        Me.Label1.Text = "Type or scan here; each character is shown with its ASCII code:"
+        Me.Label1.Text = "ASCII (comma separated) file to test, one record a line:"
         '
         'TextBox1
         '
         Me.TextBox1.Location = New System.Drawing.Point(12, 45)
         Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(356, 20)
+        Me.TextBox1.Size = New System.Drawing.Size(276, 20)
         Me.TextBox1.TabIndex = 1
         Me.TextBox1.Text = ""
+        '
+        'Button3
+        '
+        Me.Button3.Location = New System.Drawing.Point(293, 43)
+        Me.Button3.Name = "Button3"
+        Me.Button3.Size = New System.Drawing.Size(75, 23)
+        Me.Button3.TabIndex = 5
+        Me.Button3.Text = "Browse"
+        Me.Button3.UseVisualStyleBackColor = True
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(12, 78)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(120, 20)
+        Me.Label2.TabIndex = 6
+        Me.Label2.Text = "Fields per record:"
+        '
+        'TextBox2
+        '
+        Me.TextBox2.Location = New System.Drawing.Point(135, 75)
+        Me.TextBox2.Name = "TextBox2"
+        Me.TextBox2.Size = New System.Drawing.Size(50, 20)
+        Me.TextBox2.TabIndex = 7
+        Me.TextBox2.Text = "11"
         '
         'ListBox1
         '
         Me.ListBox1.IntegralHeight = False
         Me.ListBox1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ListBox1.Location = New System.Drawing.Point(12, 75)
+        Me.ListBox1.Location = New System.Drawing.Point(12, 105)
         Me.ListBox1.Name = "ListBox1"
-        Me.ListBox1.Size = New System.Drawing.Size(356, 200)
+        Me.ListBox1.Size = New System.Drawing.Size(356, 170)
         Me.ListBox1.TabIndex = 2
         '
         'Button1
@@ -61,7 +89,7 @@ Partial Class ZAsciiTest
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(110, 33)
         Me.Button1.TabIndex = 3
-        Me.Button1.Text = "Clear"
+        Me.Button1.Text = "Test"
         Me.Button1.UseVisualStyleBackColor = True
         '
         'Button2
@@ -81,6 +109,9 @@ Partial Class ZAsciiTest
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Button2
         Me.ClientSize = New System.Drawing.Size(380, 330)
+        Me.Controls.Add(Me.TextBox2)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.ListBox1)
@@ -103,4 +134,7 @@ Partial Class ZAsciiTest
     Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
 End Class

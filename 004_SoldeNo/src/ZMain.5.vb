@@ -222,7 +222,7 @@ Partial Public Class ZMain
                         ' Names are rewritten in place, cut to 20 characters, defaulted and
                         ' prefixed, so the array must be reloaded before the next report; both
                         ' menu handlers call GetDeptNames2 first.
-                        If clssDeptName(clsTmpI).Length > 20 Then
+                        If Len(clssDeptName(clsTmpI)) > 20 Then
                             clssDeptName(clsTmpI) = Strings.Left(clssDeptName(clsTmpI), 20)
                         End If
                         If Trim(clssDeptName(clsTmpI)) = "" Then
@@ -293,7 +293,7 @@ Partial Public Class ZMain
                     If clsTmpI = 0 Then
                         temp0 = "Unspecified Dept " & clsTmpI.ToString
                     Else
-                        If clssDeptName(clsTmpI).Length > 20 Then
+                        If Len(clssDeptName(clsTmpI)) > 20 Then
                             clssDeptName(clsTmpI) = Strings.Left(clssDeptName(clsTmpI), 20)
                         End If
                         If Trim(clssDeptName(clsTmpI)) = "" Then

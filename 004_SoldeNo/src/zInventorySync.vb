@@ -376,12 +376,12 @@ NextRecord:
         PassBackFromFormInteger = 1
         Exit Sub
 
-' Error 62 means a read went past the end of the one-line temp file.
+' Error 62 means a read went past the end of the one-line temp file (Mono's run-time raises it as 5).
 PROC_ERR1:
         If ErrFlag Then
             Resume PROC_ERR
         End If
-        If Err.Number = 62 Then
+        If Err.Number = 62 Or Err.Number = 5 Then
             FileClose(TempFileNumX)
             ' After the For loop finishes, iX is 3, so a 62 on the probe read means exactly two
             ' fields and the test moves to the next record; a 62 while iX is 1 or 2 means a field

@@ -73,7 +73,7 @@ Partial Class zLookupDBCreate
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(423, 41)
         Me.Label3.TabIndex = 27
-        Me.Label3.Text = "Please Wait!  Creating 'remote.db3' Database for Android Device"
+        Me.Label3.Text = "Please Wait!  Creating 'lookup.db3' Database for Android Device"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.TopCenter
         Me.Label3.Visible = False
         '

@@ -10,7 +10,7 @@ Public Class zLookupDBCreate
 
         Dim pubConnectionInvSortedInventory, pubConnectionInv As String
         ' busy_timeout makes SQLite wait up to 1000 ms on a locked file before it raises an error.
-        pubConnectionInvSortedInventory = pubConnectionWithFolder + pubTrainMode + "inventory.db3;busy_timeout=1000"
+        pubConnectionInvSortedInventory = pubConnectionWithFolder + pubTrainMode + "Inventory.db3;busy_timeout=1000"
 
         '----query data from inventory database---
         Dim pubSelectQuery As String = "SELECT count(*) FROM Products WHERE TypeCode < 2"

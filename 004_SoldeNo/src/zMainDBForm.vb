@@ -482,7 +482,7 @@ Public Class zMainDBForm
         Dim colName As String
         Try
             Dim vColIndex As Integer = dgv.SelectedCells(0).ColumnIndex
-            colName = dgv.Columns(dgv(vColIndex, 1).ColumnIndex).Name
+            colName = dgv.Columns(vColIndex).Name
             Dim total As Decimal = Convert.ToDecimal(ds.Tables(0).Compute("Sum(" & colName & ")", ""))
             ' For example, 1234567.5 shows as 1,234,567.50.
             MessageBox.Show(Format(total, "###,###,##0.00"), _
@@ -513,7 +513,8 @@ Public Class zMainDBForm
 
         For Each row In dgv.SelectedRows
 
-            dgv.Rows.Remove(row)
+            ' Deleted through its DataRowView: Mono's Rows.Remove leaves a data-bound row in place.
+            CType(row.DataBoundItem, DataRowView).Delete()
 
         Next
 

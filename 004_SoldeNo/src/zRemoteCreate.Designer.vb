@@ -25,6 +25,7 @@ Partial Class zRemoteCreate
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(zRemoteCreate))
         Me.Label1 = New System.Windows.Forms.Label
         Me.Button2 = New System.Windows.Forms.Button
+        Me.Button1 = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'Label1
@@ -35,6 +36,15 @@ Partial Class zRemoteCreate
         Me.Label1.Size = New System.Drawing.Size(356, 60)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = ""
+        '
+        'Button1
+        '
+        Me.Button1.Location = New System.Drawing.Point(12, 85)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(110, 33)
+        Me.Button1.TabIndex = 2
+        Me.Button1.Text = "Create DB"
+        Me.Button1.UseVisualStyleBackColor = True
         '
         'Button2
         '
@@ -53,6 +63,7 @@ Partial Class zRemoteCreate
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Button2
         Me.ClientSize = New System.Drawing.Size(380, 130)
+        Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Label1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -69,4 +80,5 @@ Partial Class zRemoteCreate
     End Sub
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
 End Class
