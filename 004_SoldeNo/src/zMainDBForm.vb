@@ -1000,9 +1000,10 @@ Public Class zMainDBForm
 
         Try
             ' Moving the current cell away from row 0 and back forces the grid to end the edit on
-            ' the top row.
+            ' the top row. The last row with data is taken: under Mono, leaving the new-row line
+            ' adds two empty rows to the table.
             If dgv.CurrentCell.RowIndex = 0 And dgv.Rows.Count > 1 Then
-                dgv.CurrentCell = dgv.Rows(dgv.Rows.Count - 1).Cells(0)
+                dgv.CurrentCell = dgv.Rows(dgv.Rows.Count - If(dgv.AllowUserToAddRows, 2, 1)).Cells(0)
                 Application.DoEvents()
                 dgv.CurrentCell = dgv.Rows(0).Cells(0)
             End If

@@ -472,6 +472,37 @@ Public Class BackOfficeTests
         End Using
         Assert.Single(Printed(marker, since))
     End Sub
+    <Fact>
+    Public Sub EveryTableTheOfficeOffersOpensAndASavedTouchTableReloadsTheButtons()
+        Dim store = NewOffice()
+        Dim office As New ZMain
+        Dim titles As New List(Of String)
+        Try
+            For Each item In {office.ProductsTableToolStripMenuItem, office.CustomersToolStripMenuItem, office.ToolStripMenuItem17, office.ToolStripMenuItem5,
+                              office.TransactionLogToolStripMenuItem, office.ProductHistoryToolStripMenuItem, office.SalesTotalsToolStripMenuItem, office.TaxExemptToolStripMenuItem,
+                              office.CardSalesLogToolStripMenuItem, office.PaidOutToolStripMenuItem, office.DepartmentNamesToolStripMenuItem}
+                Using boxes As New ModalAnswers(WhenUp(Sub(f) f.Close()))
+                    item.PerformClick()
+                    titles.AddRange(boxes.Texts)
+                End Using
+            Next
+            Using boxes As New ModalAnswers(WhenUp(Sub(f)
+                                                       Dim grid = DirectCast(f, zMainDBForm)
+                                                       grid.dgv.CurrentCell = grid.dgv.Rows(0).Cells("Text")
+                                                       grid.dgv.CurrentCell.Value = "Pears"
+                                                       grid.SaveToolStripButton.PerformClick()
+                                                       f.Close()
+                                                   End Sub))
+                office.TouchClickToolStripMenuItem.PerformClick()
+                Assert.Equal({"Touch Database Table", "Database Table Saved"}, boxes.Texts)
+            End Using
+        Finally
+            office.Dispose()
+        End Try
+        Assert.Equal({"Products", "Customers", "CustomerAccounts", "Employee", "TransactionLog", "ProductHistory", "SalesTotals", "TaxExempt", "CardInfo", "PaidOut"}.Select(Function(t) t & " Database Table").Concat({"Department Names"}), titles)
+        Assert.Equal("Pears", Sql(store & "Touch.db3", "SELECT Text FROM Touch WHERE Key = 1"))
+        Assert.Equal(1, PassBackFromOffice)
+    End Sub
 End Class
 
 ''' <summary>A fresh store for the back office: data, TempData and TrnsFiles as the build makes them.</summary>
