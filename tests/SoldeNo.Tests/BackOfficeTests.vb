@@ -7,13 +7,13 @@ Public Class BackOfficeTests
     <Fact>
     Public Sub F12OpensTheOfficeOnlyOnceTheAgreementIsAcceptedAndReloadsTouchButtons()
         Dim store = NewOffice()
-        sys(78) = 0
+        sys(78) = 0 : wpwptend(0) = ""
         Dim main As New MainCR
         Dim f12 = Sub() GetType(MainCR).GetMethod("TextBox1_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {main.TextBox1, New KeyEventArgs(Keys.F12)})
         Dim office = WhenUp(Sub(f)
                                 Sql(store & "Touch.db3", "UPDATE Touch SET Text = 'Apples' WHERE Key = 1")
                                 PassBackFromOffice = 1
-                                f.Close()
+                                DirectCast(f, ZMain).ToolStripButton8.PerformClick()          ' exit to the register
                             End Sub)
         Try
             Using boxes As New ModalAnswers(office, CType(Sub(f) DirectCast(f, Agree).Button2.PerformClick(), Action(Of Form)))
@@ -24,6 +24,7 @@ Public Class BackOfficeTests
                 f12()
             End Using
             Assert.Equal(1L, Sql(store & "RPOS.db3", "SELECT ByteVar FROM Variables WHERE Vsys = 78"))
+            Assert.Equal("CASH", wpwptend(0))                                                        ' leaving names blank tenders
             Assert.Equal("Apples", DirectCast(GetType(MainCR).GetField("btnText", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(main), String())(0))
         Finally
             main.Dispose()
