@@ -483,7 +483,7 @@ Public Class zMainDBForm
         Dim colName As String
         Try
             Dim vColIndex As Integer = dgv.SelectedCells(0).ColumnIndex
-            colName = dgv.Columns(dgv(vColIndex, 1).ColumnIndex).Name
+            colName = dgv.Columns(vColIndex).Name
             Dim total As Decimal = Convert.ToDecimal(ds.Tables(0).Compute("Sum(" & colName & ")", ""))
             ' For example, 1234567.5 shows as 1,234,567.50.
             MessageBox.Show(Format(total, "###,###,##0.00"), _
@@ -514,7 +514,8 @@ Public Class zMainDBForm
 
         For Each row In dgv.SelectedRows
 
-            dgv.Rows.Remove(row)
+            ' Deleted through its DataRowView: Mono's Rows.Remove leaves a data-bound row in place.
+            CType(row.DataBoundItem, DataRowView).Delete()
 
         Next
 
@@ -1000,9 +1001,10 @@ Public Class zMainDBForm
 
         Try
             ' Moving the current cell away from row 0 and back forces the grid to end the edit on
-            ' the top row.
+            ' the top row. The last row with data is taken: under Mono, leaving the new-row line
+            ' adds two empty rows to the table.
             If dgv.CurrentCell.RowIndex = 0 And dgv.Rows.Count > 1 Then
-                dgv.CurrentCell = dgv.Rows(dgv.Rows.Count - 1).Cells(0)
+                dgv.CurrentCell = dgv.Rows(dgv.Rows.Count - If(dgv.AllowUserToAddRows, 2, 1)).Cells(0)
                 Application.DoEvents()
                 dgv.CurrentCell = dgv.Rows(0).Cells(0)
             End If
