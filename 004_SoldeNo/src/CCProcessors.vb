@@ -10,7 +10,7 @@ Public Class CCProcessors
             MessageBox.Show("Connection Unavailable.")
             Exit Sub
         End If
-        Process.Start("www.signatureprocessing.com/api-assure.html")
+        OpenSite("www.signatureprocessing.com/api-assure.html")
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
@@ -18,7 +18,19 @@ Public Class CCProcessors
             MessageBox.Show("Connection Unavailable.")
             Exit Sub
         End If
-        Process.Start("www.openedgepayments.com/examplepartner")
+        OpenSite("www.openedgepayments.com/examplepartner")
+    End Sub
+
+    ''' <summary>
+    ''' Opens a processor's web page. Where no browser can open it, its absence is reported the
+    ''' same way as a missing connection.
+    ''' </summary>
+    Private Sub OpenSite(ByVal url As String)
+        Try
+            Process.Start(url)
+        Catch ex As Exception
+            MessageBox.Show("Connection Unavailable.")
+        End Try
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -75,7 +87,7 @@ Public Class CCProcessors
             MessageBox.Show("Connection Unavailable.")
             Exit Sub
         End If
-        Process.Start("www.vendor-site.example/merchantwarehouse.htm")
+        OpenSite("www.vendor-site.example/merchantwarehouse.htm")
     End Sub
 
 

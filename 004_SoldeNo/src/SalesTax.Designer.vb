@@ -40,6 +40,18 @@ Partial Class SalesTax
         Me.CheckBox3 = New System.Windows.Forms.CheckBox
         Me.Button1 = New System.Windows.Forms.Button
         Me.Button2 = New System.Windows.Forms.Button
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.ComboBox1 = New System.Windows.Forms.ComboBox
+        Me.ComboBox2 = New System.Windows.Forms.ComboBox
+        Me.ComboBox3 = New System.Windows.Forms.ComboBox
+        Me.TextBox7 = New System.Windows.Forms.TextBox
+        Me.TextBox8 = New System.Windows.Forms.TextBox
+        Me.TextBox9 = New System.Windows.Forms.TextBox
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.ComboBox4 = New System.Windows.Forms.ComboBox
+        Me.ComboBox5 = New System.Windows.Forms.ComboBox
         Me.SuspendLayout()
         '
         'Label1
@@ -187,13 +199,114 @@ Partial Class SalesTax
         Me.Button2.Text = "      Cancel"
         Me.Button2.UseVisualStyleBackColor = True
         '
+        'Label7
+        '
+        Me.Label7.Location = New System.Drawing.Point(415, 10)
+        Me.Label7.Size = New System.Drawing.Size(110, 20)
+        Me.Label7.Text = "Rounding"
+        Me.Label7.Name = "Label7"
+        '
+        'Label8
+        '
+        Me.Label8.Location = New System.Drawing.Point(535, 10)
+        Me.Label8.Size = New System.Drawing.Size(70, 20)
+        Me.Label8.Text = "Minimum"
+        Me.Label8.Name = "Label8"
+        '
+        'Label9
+        '
+        Me.Label9.Location = New System.Drawing.Point(615, 10)
+        Me.Label9.Size = New System.Drawing.Size(140, 20)
+        Me.Label9.Text = "Taxed On"
+        Me.Label9.Name = "Label9"
+        '
+        'ComboBox1
+        '
+        Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox1.Location = New System.Drawing.Point(415, 32)
+        Me.ComboBox1.Size = New System.Drawing.Size(110, 20)
+        Me.ComboBox1.TabIndex = 20
+        Me.ComboBox1.Name = "ComboBox1"
+        '
+        'ComboBox2
+        '
+        Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox2.Location = New System.Drawing.Point(415, 62)
+        Me.ComboBox2.Size = New System.Drawing.Size(110, 20)
+        Me.ComboBox2.TabIndex = 21
+        Me.ComboBox2.Name = "ComboBox2"
+        '
+        'ComboBox3
+        '
+        Me.ComboBox3.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox3.Location = New System.Drawing.Point(415, 92)
+        Me.ComboBox3.Size = New System.Drawing.Size(110, 20)
+        Me.ComboBox3.TabIndex = 22
+        Me.ComboBox3.Name = "ComboBox3"
+        '
+        'TextBox7
+        '
+        Me.TextBox7.Location = New System.Drawing.Point(535, 32)
+        Me.TextBox7.Size = New System.Drawing.Size(70, 20)
+        Me.TextBox7.TabIndex = 23
+        Me.TextBox7.Name = "TextBox7"
+        '
+        'TextBox8
+        '
+        Me.TextBox8.Location = New System.Drawing.Point(535, 62)
+        Me.TextBox8.Size = New System.Drawing.Size(70, 20)
+        Me.TextBox8.TabIndex = 24
+        Me.TextBox8.Name = "TextBox8"
+        '
+        'TextBox9
+        '
+        Me.TextBox9.Location = New System.Drawing.Point(535, 92)
+        Me.TextBox9.Size = New System.Drawing.Size(70, 20)
+        Me.TextBox9.TabIndex = 25
+        Me.TextBox9.Name = "TextBox9"
+        '
+        'Label10
+        '
+        Me.Label10.Location = New System.Drawing.Point(615, 35)
+        Me.Label10.Size = New System.Drawing.Size(140, 20)
+        Me.Label10.Text = "The Sale"
+        Me.Label10.Name = "Label10"
+        '
+        'ComboBox4
+        '
+        Me.ComboBox4.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox4.Location = New System.Drawing.Point(615, 62)
+        Me.ComboBox4.Size = New System.Drawing.Size(140, 20)
+        Me.ComboBox4.TabIndex = 26
+        Me.ComboBox4.Name = "ComboBox4"
+        '
+        'ComboBox5
+        '
+        Me.ComboBox5.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox5.Location = New System.Drawing.Point(615, 92)
+        Me.ComboBox5.Size = New System.Drawing.Size(140, 20)
+        Me.ComboBox5.TabIndex = 27
+        Me.ComboBox5.Name = "ComboBox5"
+        '
         'SalesTax
         '
         Me.AcceptButton = Me.Button1
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Button2
-        Me.ClientSize = New System.Drawing.Size(470, 210)
+        Me.ClientSize = New System.Drawing.Size(770, 210)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.ComboBox1)
+        Me.Controls.Add(Me.ComboBox2)
+        Me.Controls.Add(Me.ComboBox3)
+        Me.Controls.Add(Me.TextBox7)
+        Me.Controls.Add(Me.TextBox8)
+        Me.Controls.Add(Me.TextBox9)
+        Me.Controls.Add(Me.Label10)
+        Me.Controls.Add(Me.ComboBox4)
+        Me.Controls.Add(Me.ComboBox5)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.CheckBox3)
@@ -240,4 +353,16 @@ Partial Class SalesTax
     Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
+    Friend WithEvents TextBox7 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox8 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox9 As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox4 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox5 As System.Windows.Forms.ComboBox
 End Class

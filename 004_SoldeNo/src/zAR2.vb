@@ -539,7 +539,6 @@ Public Class zAR2
             PageNo = 0
 
         End If
-        g.Dispose()
 
     End Sub
 
@@ -623,7 +622,6 @@ Public Class zAR2
             PageNo = 0
 
         End If
-        g.Dispose()
 
     End Sub
 
@@ -679,6 +677,8 @@ Public Class zAR2
 
     Private Sub PrintReport()
         Try
+            ' Mono's preview leaves its preview controller on the document, so printing resets it.
+            prnDocument.PrintController = New Printing.StandardPrintController()
             prnDocument.Print()
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
@@ -787,6 +787,12 @@ Public Class zAR2
     End Sub
 
     Private Sub prnDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        ' Mono prints text in points but lines in 1/100 inch, on one Graphics for all pages: set
+        ' points scaled by 0.72 so both land where Windows puts them (the text prints 0.72 the size).
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not prnDocument.PrintController.IsPreview Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
+        End If
 
         leftMargin = e.MarginBounds.Left
         rightMargin = e.MarginBounds.Right

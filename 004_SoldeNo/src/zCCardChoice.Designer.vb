@@ -39,6 +39,7 @@ Partial Class zCCardChoice
         Me.TextBox4 = New System.Windows.Forms.TextBox
         Me.Button1 = New System.Windows.Forms.Button
         Me.Button2 = New System.Windows.Forms.Button
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView
         Me.SuspendLayout()
         '
         'Label1
@@ -180,13 +181,25 @@ Partial Class zCCardChoice
         Me.Button2.Text = "      Cancel"
         Me.Button2.UseVisualStyleBackColor = True
         '
+        'DataGridView1
+        '
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.AllowUserToDeleteRows = False
+        Me.DataGridView1.RowHeadersVisible = False
+        Me.DataGridView1.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        Me.DataGridView1.Location = New System.Drawing.Point(395, 10)
+        Me.DataGridView1.Size = New System.Drawing.Size(420, 303)
+        Me.DataGridView1.TabIndex = 20
+        Me.DataGridView1.Name = "DataGridView1"
+        '
         'zCCardChoice
         '
         Me.AcceptButton = Me.Button1
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Button2
-        Me.ClientSize = New System.Drawing.Size(400, 330)
+        Me.ClientSize = New System.Drawing.Size(830, 330)
+        Me.Controls.Add(Me.DataGridView1)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.TextBox4)
@@ -231,4 +244,5 @@ Partial Class zCCardChoice
     Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
 End Class

@@ -40,6 +40,9 @@ Partial Class zEmail
         Me.TextBox6 = New System.Windows.Forms.TextBox
         Me.Button1 = New System.Windows.Forms.Button
         Me.Button2 = New System.Windows.Forms.Button
+        Me.CheckBox2 = New System.Windows.Forms.CheckBox
+        Me.TextBox7 = New System.Windows.Forms.TextBox
+        Me.CheckBox3 = New System.Windows.Forms.CheckBox
         Me.SuspendLayout()
         '
         'Label1
@@ -168,7 +171,7 @@ Partial Class zEmail
         '
         Me.Button1.Image = My.Resources.Resources.KEYENTERblue
         Me.Button1.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button1.Location = New System.Drawing.Point(12, 275)
+        Me.Button1.Location = New System.Drawing.Point(12, 330)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(110, 33)
         Me.Button1.TabIndex = 15
@@ -179,12 +182,35 @@ Partial Class zEmail
         '
         Me.Button2.Image = My.Resources.Resources.KEYESCblue
         Me.Button2.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button2.Location = New System.Drawing.Point(142, 275)
+        Me.Button2.Location = New System.Drawing.Point(142, 330)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(110, 33)
         Me.Button2.TabIndex = 16
         Me.Button2.Text = "      Cancel"
         Me.Button2.UseVisualStyleBackColor = True
+        '
+        'CheckBox2
+        '
+        Me.CheckBox2.Location = New System.Drawing.Point(135, 245)
+        Me.CheckBox2.Size = New System.Drawing.Size(270, 20)
+        Me.CheckBox2.TabIndex = 20
+        Me.CheckBox2.Text = "Own message with the receipt:"
+        Me.CheckBox2.Name = "CheckBox2"
+        '
+        'TextBox7
+        '
+        Me.TextBox7.Location = New System.Drawing.Point(135, 268)
+        Me.TextBox7.Size = New System.Drawing.Size(270, 20)
+        Me.TextBox7.TabIndex = 21
+        Me.TextBox7.Name = "TextBox7"
+        '
+        'CheckBox3
+        '
+        Me.CheckBox3.Location = New System.Drawing.Point(135, 296)
+        Me.CheckBox3.Size = New System.Drawing.Size(270, 20)
+        Me.CheckBox3.TabIndex = 22
+        Me.CheckBox3.Text = "No message when there is no connection"
+        Me.CheckBox3.Name = "CheckBox3"
         '
         'zEmail
         '
@@ -192,7 +218,10 @@ Partial Class zEmail
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Button2
-        Me.ClientSize = New System.Drawing.Size(420, 330)
+        Me.ClientSize = New System.Drawing.Size(420, 385)
+        Me.Controls.Add(Me.CheckBox2)
+        Me.Controls.Add(Me.TextBox7)
+        Me.Controls.Add(Me.CheckBox3)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.TextBox6)
@@ -239,4 +268,7 @@ Partial Class zEmail
     Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox7 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox
 End Class

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' E-mail settings: server, port and SSL (sys(39)), authentication (sys(34)), user, password,
-''' sender, report address and subject.
+''' sender, report address and subject, the own receipt message (sys(35) on) and no offline
+''' message (sys(36)).
 ''' </summary>
 Public Class zEmail
 
@@ -14,6 +15,9 @@ Public Class zEmail
         TextBox4.Text = pubFromEmailAddress
         TextBox5.Text = pubToEmailAddress
         TextBox6.Text = pubEmailSubject
+        CheckBox2.Checked = (sys(35) = 1)
+        TextBox7.Text = pubMessageOut
+        CheckBox3.Checked = (sys(36) <> 0)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -25,6 +29,9 @@ Public Class zEmail
         pubFromEmailAddress = Trim(TextBox4.Text)
         pubToEmailAddress = Trim(TextBox5.Text)
         pubEmailSubject = TextBox6.Text
+        sys(35) = CByte(IIf(CheckBox2.Checked, 1, 0))
+        pubMessageOut = TextBox7.Text
+        sys(36) = CByte(IIf(CheckBox3.Checked, 1, 0))
         PutCRVariables(2)
         PutCRVariables(0)
         Me.Close()

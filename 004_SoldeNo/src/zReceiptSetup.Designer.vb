@@ -32,6 +32,10 @@ Partial Class zReceiptSetup
         Me.TextBox6 = New System.Windows.Forms.TextBox
         Me.Button1 = New System.Windows.Forms.Button
         Me.Button2 = New System.Windows.Forms.Button
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.DataGridView1 = New System.Windows.Forms.DataGridView
+        Me.CheckBox1 = New System.Windows.Forms.CheckBox
+        Me.DataGridView2 = New System.Windows.Forms.DataGridView
         Me.SuspendLayout()
         '
         'Label1
@@ -94,7 +98,7 @@ Partial Class zReceiptSetup
         '
         Me.Button1.Image = My.Resources.Resources.KEYENTERblue
         Me.Button1.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button1.Location = New System.Drawing.Point(12, 205)
+        Me.Button1.Location = New System.Drawing.Point(12, 380)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(110, 33)
         Me.Button1.TabIndex = 7
@@ -105,12 +109,49 @@ Partial Class zReceiptSetup
         '
         Me.Button2.Image = My.Resources.Resources.KEYESCblue
         Me.Button2.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button2.Location = New System.Drawing.Point(142, 205)
+        Me.Button2.Location = New System.Drawing.Point(142, 380)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(110, 33)
         Me.Button2.TabIndex = 8
         Me.Button2.Text = "      Cancel"
         Me.Button2.UseVisualStyleBackColor = True
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(420, 10)
+        Me.Label2.Size = New System.Drawing.Size(420, 20)
+        Me.Label2.Text = "Receipt printing options (values 0 - 255):"
+        Me.Label2.Name = "Label2"
+        '
+        'DataGridView1
+        '
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.AllowUserToDeleteRows = False
+        Me.DataGridView1.RowHeadersVisible = False
+        Me.DataGridView1.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        Me.DataGridView1.Location = New System.Drawing.Point(420, 35)
+        Me.DataGridView1.Size = New System.Drawing.Size(420, 330)
+        Me.DataGridView1.TabIndex = 9
+        Me.DataGridView1.Name = "DataGridView1"
+        '
+        'CheckBox1
+        '
+        Me.CheckBox1.Location = New System.Drawing.Point(12, 185)
+        Me.CheckBox1.Size = New System.Drawing.Size(396, 20)
+        Me.CheckBox1.TabIndex = 7
+        Me.CheckBox1.Text = "Use own receipt words (below)"
+        Me.CheckBox1.Name = "CheckBox1"
+        '
+        'DataGridView2
+        '
+        Me.DataGridView2.AllowUserToAddRows = False
+        Me.DataGridView2.AllowUserToDeleteRows = False
+        Me.DataGridView2.RowHeadersVisible = False
+        Me.DataGridView2.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        Me.DataGridView2.Location = New System.Drawing.Point(12, 210)
+        Me.DataGridView2.Size = New System.Drawing.Size(396, 155)
+        Me.DataGridView2.TabIndex = 8
+        Me.DataGridView2.Name = "DataGridView2"
         '
         'zReceiptSetup
         '
@@ -118,7 +159,11 @@ Partial Class zReceiptSetup
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Button2
-        Me.ClientSize = New System.Drawing.Size(420, 260)
+        Me.ClientSize = New System.Drawing.Size(852, 430)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.DataGridView1)
+        Me.Controls.Add(Me.CheckBox1)
+        Me.Controls.Add(Me.DataGridView2)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.TextBox6)
@@ -149,4 +194,8 @@ Partial Class zReceiptSetup
     Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents DataGridView2 As System.Windows.Forms.DataGridView
 End Class

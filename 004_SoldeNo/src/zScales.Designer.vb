@@ -29,6 +29,8 @@ Partial Class zScales
         Me.Label2 = New System.Windows.Forms.Label
         Me.Button1 = New System.Windows.Forms.Button
         Me.Button2 = New System.Windows.Forms.Button
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.NumericUpDown1 = New System.Windows.Forms.NumericUpDown
         Me.SuspendLayout()
         '
         'CheckBox1
@@ -68,7 +70,7 @@ Partial Class zScales
         '
         Me.Button1.Image = My.Resources.Resources.KEYENTERblue
         Me.Button1.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button1.Location = New System.Drawing.Point(20, 120)
+        Me.Button1.Location = New System.Drawing.Point(20, 145)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(110, 33)
         Me.Button1.TabIndex = 4
@@ -79,12 +81,27 @@ Partial Class zScales
         '
         Me.Button2.Image = My.Resources.Resources.KEYESCblue
         Me.Button2.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button2.Location = New System.Drawing.Point(150, 120)
+        Me.Button2.Location = New System.Drawing.Point(150, 145)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(110, 33)
         Me.Button2.TabIndex = 5
         Me.Button2.Text = "      Cancel"
         Me.Button2.UseVisualStyleBackColor = True
+        '
+        'Label3
+        '
+        Me.Label3.Location = New System.Drawing.Point(20, 108)
+        Me.Label3.Size = New System.Drawing.Size(220, 20)
+        Me.Label3.Text = "Wait for the weight (tenths of a second):"
+        Me.Label3.Name = "Label3"
+        '
+        'NumericUpDown1
+        '
+        Me.NumericUpDown1.Location = New System.Drawing.Point(245, 105)
+        Me.NumericUpDown1.Maximum = New Decimal(New Integer() {255, 0, 0, 0})
+        Me.NumericUpDown1.Size = New System.Drawing.Size(60, 20)
+        Me.NumericUpDown1.TabIndex = 5
+        Me.NumericUpDown1.Name = "NumericUpDown1"
         '
         'zScales
         '
@@ -92,7 +109,9 @@ Partial Class zScales
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Button2
-        Me.ClientSize = New System.Drawing.Size(340, 170)
+        Me.ClientSize = New System.Drawing.Size(340, 200)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.NumericUpDown1)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Label2)
@@ -117,4 +136,6 @@ Partial Class zScales
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown1 As System.Windows.Forms.NumericUpDown
 End Class

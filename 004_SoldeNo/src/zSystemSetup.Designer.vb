@@ -34,9 +34,9 @@ Partial Class zSystemSetup
         '
         Me.Label1.Location = New System.Drawing.Point(12, 10)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(336, 20)
+        Me.Label1.Size = New System.Drawing.Size(560, 20)
         Me.Label1.TabIndex = 0
-        Me.Label1.Text = "System settings (0 - 255):"
+        Me.Label1.Text = "System options (values 0 - 255):"
         '
         'DataGridView1
         '
@@ -46,7 +46,7 @@ Partial Class zSystemSetup
         Me.DataGridView1.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.DataGridView1.Location = New System.Drawing.Point(12, 35)
         Me.DataGridView1.Name = "DataGridView1"
-        Me.DataGridView1.Size = New System.Drawing.Size(336, 360)
+        Me.DataGridView1.Size = New System.Drawing.Size(560, 360)
         Me.DataGridView1.TabIndex = 1
         '
         'Button1
@@ -76,7 +76,7 @@ Partial Class zSystemSetup
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Button2
-        Me.ClientSize = New System.Drawing.Size(360, 460)
+        Me.ClientSize = New System.Drawing.Size(584, 460)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.DataGridView1)

@@ -26,6 +26,8 @@ Public Class LookUp
         ' In product modes TextBox5 is bound to ProductCode. Below mode 4 it holds the "Last,
         ' First" text built on selection change.
         pubPassLookups = Trim(TextBox5.Text)
+        ' A customer account lookup (95) hands back the customer code, not the name.
+        If clssLookingAtCustAcct = 1 Then pubPassLookups = Trim(TextBox1.Text)
         Me.Close()
     End Sub
 
@@ -79,6 +81,7 @@ Public Class LookUp
         DBConn = pubConnection & pubTrainMode & "Inventory.db3"   'database connection for SQL stuff
 
         DBQuery = "SELECT ProductCode,DescriptionOne,SKU,DepartmentNumber,InventoryQuantity From Products WHERE "
+        If Looking < 4 Then DBQuery = "SELECT CustomerCode,LastName,FirstName,Company From Customers WHERE "
 
         If Looking = 1 Then
             DBQuery = DBQuery & "CustomerCode LIKE @Criteria ORDER BY CustomerCode"
