@@ -28,6 +28,8 @@ Partial Class zSystemSetup
         Me.Button1 = New System.Windows.Forms.Button
         Me.Button2 = New System.Windows.Forms.Button
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.TextBox1 = New System.Windows.Forms.TextBox
         Me.SuspendLayout()
         '
         'Label1
@@ -53,7 +55,7 @@ Partial Class zSystemSetup
         '
         Me.Button1.Image = My.Resources.Resources.KEYENTERblue
         Me.Button1.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button1.Location = New System.Drawing.Point(12, 410)
+        Me.Button1.Location = New System.Drawing.Point(12, 440)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(110, 33)
         Me.Button1.TabIndex = 2
@@ -64,19 +66,35 @@ Partial Class zSystemSetup
         '
         Me.Button2.Image = My.Resources.Resources.KEYESCblue
         Me.Button2.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button2.Location = New System.Drawing.Point(142, 410)
+        Me.Button2.Location = New System.Drawing.Point(142, 440)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(110, 33)
         Me.Button2.TabIndex = 3
         Me.Button2.Text = "      Cancel"
         Me.Button2.UseVisualStyleBackColor = True
         '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(12, 405)
+        Me.Label2.Size = New System.Drawing.Size(160, 20)
+        Me.Label2.Text = "Second backup folder (106):"
+        Me.Label2.Name = "Label2"
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New System.Drawing.Point(175, 402)
+        Me.TextBox1.Size = New System.Drawing.Size(397, 20)
+        Me.TextBox1.TabIndex = 4
+        Me.TextBox1.Name = "TextBox1"
+        '
         'zSystemSetup
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Button2
-        Me.ClientSize = New System.Drawing.Size(584, 460)
+        Me.ClientSize = New System.Drawing.Size(584, 490)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.TextBox1)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.DataGridView1)
@@ -98,4 +116,6 @@ Partial Class zSystemSetup
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
 End Class

@@ -1,16 +1,16 @@
 ''' <summary>
 ''' Edits the system options, the sys() settings the register reads that no other setup form
-''' edits, and saves them through PutCRVariables(2).
+''' edits, and the second backup folder, and saves them through PutCRVariables(2) and (0).
 ''' </summary>
 Public Class zSystemSetup
 
     ''' <summary>"number|what it does", in the order shown.</summary>
     Private ReadOnly Options() As String = {
         "2|1 = the same item scanned again adds to its line's quantity",
-        "3|1 = hide the subtotal line on the register screen",
+        "3|1 = show the item count on the register screen",
         "5|1 = leave the currency sign off the totals",
-        "6|1 = quantity-break prices also take the transaction discount",
-        "7|1 = promotional prices also take the transaction discount",
+        "6|Quantity-break prices: 0 take the transaction discount, 1 only kept under it",
+        "7|Promotional prices: 0 take the transaction discount, 1 only kept under it",
         "8|0 = special prices take the transaction discount",
         "9|1 = a preset bill button finishes the sale at once",
         "11|Quantity decimals shown: 0 to 3",
@@ -25,6 +25,7 @@ Public Class zSystemSetup
         "27|1 = tender 11 is not used",
         "28|1 = tender 12 is not used",
         "29|1 = ask before the register closes",
+        "32|1 = no second-monitor screen",
         "30|Log-off countdown after a sale (ticks, 0 = none)",
         "54|1 = sales do not change stock on hand",
         "80|1 = a second store can be run",
@@ -33,7 +34,7 @@ Public Class zSystemSetup
         "85|2 = prices include tax",
         "86|1 = with prices including tax, no tax lines on the receipt",
         "87|1 = customer totals include tax",
-        "88|1 = the cashier's payment total includes tax",
+        "88|1 = cashier sales include tax",
         "89|1 = warn when an item's stock is zero or less",
         "90|0 = grid exports include the column headings",
         "91|Product history: 0 all sales, 1 none, 2 only unidentified customers",
@@ -43,15 +44,19 @@ Public Class zSystemSetup
         "131|1 = F12 finishes the sale (Enter only beeps)",
         "136|Report viewer: 0 regitpad, 1 Notepad, 2 associated program, 3 WordPad",
         "138|1 = codes not found are looked up by SKU",
-        "140|3 = money has three decimals"}
+        "140|3 = money has three decimals",
+        "150|1 = second backups named by day of month (else day of year)"}
 
     Private Sub zSystemSetup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ShowSettings(DataGridView1, Options)
+        TextBox1.Text = pubBackup2
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If Not SaveSettings(DataGridView1) Then Exit Sub
+        pubBackup2 = Trim(TextBox1.Text)
         PutCRVariables(2)
+        PutCRVariables(0)
         Me.Close()
     End Sub
 

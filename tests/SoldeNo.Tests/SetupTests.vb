@@ -270,18 +270,23 @@ Public Class SetupTests
                                                               f.btnClose.PerformClick()
                                                           End Sub)
         Dim choose As Action(Of Form) = DriveLater(Of zAR3)(Sub(f)
+                                                               f.btnLoad.PerformClick()    ' running account
                                                                f.Button1.PerformClick()    ' consolidated
                                                                f.btnFind.PerformClick()    ' detailed
                                                                f.btnExit.PerformClick()
                                                            End Sub)
         Dim since = Date.UtcNow
-        Using boxes As New ModalAnswers(headings, choose, statement, statement)
+        Dim running As Action(Of Form) = Drive(Of zAR)(Sub(f)
+                                                           due.Add(f.Label1.Text)
+                                                           f.Button1.PerformClick()
+                                                       End Sub)
+        Using boxes As New ModalAnswers(headings, choose, running, statement, statement)
             Menu(Function(z) z.DefaultStatementHeadingsToolStripMenuItem)
             pubStatementDefaults(0) = ""
             GetAllAlphaVariables(0)
             Menu(Function(z) z.Accounts2ToolStripMenuItem)
         End Using
-        Assert.Equal({"34.50", "34.50"}, due)
+        Assert.Equal({"34.50", "34.50", "34.50"}, due)
         Dim pages = Printed(marker, since, 2)
         Assert.Equal(2, pages.Count)
         For Each page In pages
@@ -290,5 +295,122 @@ Public Class SetupTests
             Assert.Contains("34.50", page)
         Next
         Assert.Contains(pages, Function(p) p.Contains("60.00") AndAlso p.Contains("25.50"))
+    End Sub
+
+    <Fact>
+    Public Sub SystemOptionsSavedChangeTheRegistersFormats()
+        NewStore()
+        Using boxes As New ModalAnswers(Drive(Of zSystemSetup)(Sub(f)
+                                                                   SetRow(f.DataGridView1, 140, "300")   ' out of range: refused
+                                                                   f.Button1.PerformClick()
+                                                                   Assert.True(f.Visible)
+                                                                   SetRow(f.DataGridView1, 140, "3")
+                                                                   SetRow(f.DataGridView1, 11, "2")
+                                                                   f.TextBox1.Text = "/backup2/"
+                                                                   f.Button1.PerformClick()
+                                                               End Sub))
+            Menu(Function(z) z.SystemSetupToolStripMenuItem)
+        End Using
+        sys(140) = 0 : sys(11) = 0
+        Try
+            GetAllSYSVariables(0)
+            Assert.Equal(3, pubdecimals)
+            Assert.Equal("########0.000", pubDollarSign)
+            Assert.Equal("####0.00#", qFormat)
+            pubBackup2 = ""
+            GetAllAlphaVariables(0)
+            Assert.Equal("/backup2/", pubBackup2)
+        Finally
+            pubBackup2 = ""
+            sys(140) = 0 : sys(11) = 0 : pubdecimals = 2 : pubDollarSign = "########0.00" : qFormat = "########0.###"
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReceiptSetupKeepsHeadingsAndOwnWordsAndStockWordsComeBack()
+        NewStore()
+        ReceiptWords()
+        Dim own As Action(Of Form) = Drive(Of zReceiptSetup)(Sub(f)
+                                                                 f.TextBox1.Text = "Corner Store"
+                                                                 f.CheckBox1.Checked = True
+                                                                 f.DataGridView2.Rows(3).Cells(0).Value = "TOTAL DUE"
+                                                                 SetRow(f.DataGridView1, 105, "4")
+                                                                 f.Button1.PerformClick()
+                                                             End Sub)
+        Dim stock As Action(Of Form) = Drive(Of zReceiptSetup)(Sub(f)
+                                                                   f.CheckBox1.Checked = False
+                                                                   f.Button1.PerformClick()
+                                                               End Sub)
+        Dim words As New List(Of String)
+        Using boxes As New ModalAnswers(own, stock)
+            Menu(Function(z) z.ReceiptSToolStripMenuItem)
+            wpinvoice(0) = "" : pubRcptWords(3) = "" : sys(111) = 0 : sys(105) = 0
+            GetAllSYSVariables(0) : GetAllAlphaVariables(0) : ReceiptWords()
+            words.Add(pubRcptWords(3))
+            Menu(Function(z) z.ReceiptSToolStripMenuItem)
+            words.Add(pubRcptWords(3))
+        End Using
+        Assert.Equal({"TOTAL DUE", "Total"}, words)
+        Assert.Equal("Corner Store", wpinvoice(0))
+        Assert.Equal(4, sys(105))
+        sys(105) = 0 : sys(111) = 0
+    End Sub
+
+    <Fact>
+    Public Sub SecondMonitorOwnWordsAreWhatTheMonitorShows()
+        NewStore()
+        Using boxes As New ModalAnswers(DriveLater(Of zMultiMonitor)(Sub(f)
+                                                                         f.RadioButton12.Checked = True
+                                                                         f.TextBox19.Text = "Pay:"
+                                                                         f.Button1.PerformClick()
+                                                                     End Sub))
+            Menu(Function(z) z.ToolStripMenuItem20)
+        End Using
+        sys(33) = 0 : pubMonitorWords(5) = ""
+        Try
+            GetAllSYSVariables(0)
+            MultMonitorWords()
+            Assert.Equal("Pay:", pubMonitorWords(5))
+        Finally
+            sys(33) = 0
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DeviceAndMailSetupsKeepWhatTheRegisterReads()
+        NewStore()
+        Using boxes As New ModalAnswers(Drive(Of zPoleDisplay)(Sub(f)
+                                                                   f.CheckBox1.Checked = True : f.ComboBox1.SelectedIndex = 2
+                                                                   f.Button1.PerformClick()
+                                                               End Sub),
+                                        Drive(Of zScales)(Sub(f)
+                                                              f.CheckBox1.Checked = True : f.ComboBox1.SelectedIndex = 1 : f.NumericUpDown1.Value = 5
+                                                              f.Button1.PerformClick()
+                                                          End Sub),
+                                        Drive(Of zRandomWeight)(Sub(f)
+                                                                    f.RadioButton3.Checked = True
+                                                                    f.Button1.PerformClick()
+                                                                End Sub),
+                                        Drive(Of zEmail)(Sub(f)
+                                                             f.ComboBox1.SelectedIndex = 6 : f.TextBox1.Text = "127.0.0.1"
+                                                             f.CheckBox2.Checked = True : f.TextBox7.Text = "Thanks for shopping"
+                                                             f.Button1.PerformClick()
+                                                         End Sub))
+            Menu(Function(z) z.ExternalCustomerDisplayToolStripMenuItem)
+            Menu(Function(z) z.ToolStripMenuItem18)
+            Menu(Function(z) z.ToolStripMenuItem19)
+            Menu(Function(z) z.ToolStripMenuItem21)
+        End Using
+        Dim kept() As Integer = {47, 46, 132, 133, 134, 135, 39, 35}
+        Try
+            For Each n In kept : sys(n) = 0 : Next
+            pubSMTP = "" : pubMessageOut = ""
+            GetAllSYSVariables(0) : GetAllAlphaVariables(3)
+            Assert.Equal(New Byte() {1, 3, 1, 2, 5, 2, 6, 1}, kept.Select(Function(n) sys(n)).ToArray())
+            Assert.Equal("127.0.0.1", pubSMTP)
+            Assert.Equal("Thanks for shopping", pubMessageOut)
+        Finally
+            For Each n In kept : sys(n) = 0 : Next
+        End Try
     End Sub
 End Class
