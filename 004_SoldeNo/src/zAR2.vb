@@ -92,7 +92,8 @@ Public Class zAR2
 
             For I = 0 To dgv1.RowCount - 1
                 Dim row As DataGridViewRow = dgv1.Rows(I)
-                row.Height = 15
+                ' Under Mono a 15-pixel row hides its text, so there the rows keep their own height.
+                If Type.GetType("Mono.Runtime") Is Nothing Then row.Height = 15
             Next
 
             ' The column indexes here follow the SELECT order of the StatementType 2 query: date,
