@@ -4,7 +4,7 @@ Imports SoldeNo
 Friend Module SetupFixture
 
     ''' <summary>A fresh data folder made the register's current store, with every check allowed.</summary>
-    Public Function NewStore() As String
+    Public Function SetupStore() As String
         POSPath = FreshFolder() & "POSData/"
         pubConnectionWithFolder = "Data Source=" & POSPath
         pubTrainMode = ""
@@ -17,50 +17,50 @@ Friend Module SetupFixture
     End Function
 
     ''' <summary>Clicks a ZMain menu item, as the back office's menu does.</summary>
-    Public Sub Menu(ByVal item As Func(Of ZMain, ToolStripItem))
+    Public Sub OfficeMenu(ByVal item As Func(Of ZMain, ToolStripItem))
         Using office As New ZMain()
             item(office).PerformClick()
         End Using
     End Sub
 
     ''' <summary>An answer that drives the dialog of type T.</summary>
-    Public Function Drive(Of T As Form)(ByVal steps As Action(Of T)) As Action(Of Form)
+    Public Function SetupDrive(Of T As Form)(ByVal steps As Action(Of T)) As Action(Of Form)
         Return Sub(f) steps(DirectCast(f, T))
     End Function
 
     ''' <summary>
-    ''' As Drive, but the steps run after the answer returns, so the dialogs they open are answered in
+    ''' As SetupDrive, but the steps run after the answer returns, so the dialogs they open are answered in
     ''' turn by the same answers.
     ''' </summary>
-    Public Function DriveLater(Of T As Form)(ByVal steps As Action(Of T)) As Action(Of Form)
+    Public Function SetupDriveLater(Of T As Form)(ByVal steps As Action(Of T)) As Action(Of Form)
         Return Sub(f) f.BeginInvoke(New MethodInvoker(Sub() steps(DirectCast(f, T))))
     End Function
 
     ''' <summary>Sets the value column of the settings grid row numbered n.</summary>
-    Public Sub SetRow(ByVal grid As DataGridView, ByVal n As Integer, ByVal value As String)
+    Public Sub SetSettingRow(ByVal grid As DataGridView, ByVal n As Integer, ByVal value As String)
         For Each row As DataGridViewRow In grid.Rows
             If CInt(row.Cells(0).Value) = n Then row.Cells(2).Value = value
         Next
     End Sub
 
-    Public Sub AddCustomer(ByVal code As String, ByVal lastName As String)
+    Public Sub AddARCustomer(ByVal code As String, ByVal lastName As String)
         Sql(POSPath & "Inventory.db3", "INSERT INTO Customers (CustomerCode, LastName, FirstName, Company) VALUES (@p0, @p1, 'Ann', '')", code, lastName)
     End Sub
 
-    Public Sub AddAccountRow(ByVal code As String, ByVal theDate As String, ByVal charge As Decimal, ByVal payment As Decimal)
+    Public Sub AddARRow(ByVal code As String, ByVal theDate As String, ByVal charge As Decimal, ByVal payment As Decimal)
         Sql(POSPath & "Inventory.db3", "INSERT INTO CustomerAccounts (CustomerCode, TransactionNumber, TransactionDate, Reference, Quantity, ItemCharge, ItemPayment, Charge, Payment, AccountCode) " &
             "VALUES (@p0, 0, @p1, 'Seed', 0, @p2, @p3, @p2, @p3, @p4)", code, theDate, charge, payment, If(charge > 0, 4, 3))
     End Sub
 
     ''' <summary>The balance column of the maintenance or balances grid for one customer code.</summary>
-    Public Function GridBalance(ByVal grid As DataGridView, ByVal code As String) As Object
+    Public Function ARGridBalance(ByVal grid As DataGridView, ByVal code As String) As Object
         For Each row As DataGridViewRow In grid.Rows
             If CStr(row.Cells(0).Value) = code Then Return CDec(row.Cells(3).Value)
         Next
         Return Nothing
     End Function
 
-    Public Sub SelectCode(ByVal grid As DataGridView, ByVal code As String)
+    Public Sub SelectARCode(ByVal grid As DataGridView, ByVal code As String)
         For Each row As DataGridViewRow In grid.Rows
             If CStr(row.Cells(0).Value) = code Then grid.CurrentCell = row.Cells(0)
         Next
@@ -72,8 +72,8 @@ Public Class SetupTests
 
     <Fact>
     Public Sub SalesTaxRateSavedInSetupTaxesTheSale()
-        NewStore()
-        Using boxes As New ModalAnswers(Drive(Of SalesTax)(Sub(f)
+        SetupStore()
+        Using boxes As New ModalAnswers(SetupDrive(Of SalesTax)(Sub(f)
                                                               f.TextBox4.Text = "abc"          ' not a rate: refused, form stays
                                                               f.Button1.PerformClick()
                                                               Assert.True(f.Visible)
@@ -82,7 +82,7 @@ Public Class SetupTests
                                                               f.TextBox7.Text = "1.00"        ' no tax on 1.00 or less
                                                               f.Button1.PerformClick()
                                                           End Sub))
-            Menu(Function(z) z.SalesTaxSetupToolStripMenuItem)
+            OfficeMenu(Function(z) z.SalesTaxSetupToolStripMenuItem)
         End Using
         pubTax1Rate = 0 : pubMinimumTax1 = 0
         GetAllSYSVariables(0)
@@ -97,7 +97,7 @@ Public Class SetupTests
 
             ' While a sale is open the setup is refused and nothing opens.
             Using boxes As New ModalAnswers()
-                Menu(Function(z) z.SalesTaxSetupToolStripMenuItem)
+                OfficeMenu(Function(z) z.SalesTaxSetupToolStripMenuItem)
                 Assert.Single(boxes.Texts)
                 Assert.Contains("Transaction", boxes.Texts(0))
             End Using
@@ -108,20 +108,20 @@ Public Class SetupTests
 
     <Fact>
     Public Sub PasswordLevelsSavedMakePwtestRefuse()
-        NewStore()
-        Using boxes As New ModalAnswers(Drive(Of zPassWordLevels)(Sub(f)
-                                                                      SetRow(f.DataGridView1, 36, "300")   ' out of range: refused
+        SetupStore()
+        Using boxes As New ModalAnswers(SetupDrive(Of zPassWordLevels)(Sub(f)
+                                                                      SetSettingRow(f.DataGridView1, 36, "300")   ' out of range: refused
                                                                       f.Button1.PerformClick()
                                                                       Assert.True(f.Visible)
-                                                                      SetRow(f.DataGridView1, 36, "5")
+                                                                      SetSettingRow(f.DataGridView1, 36, "5")
                                                                       f.Button1.PerformClick()
                                                                   End Sub),
-                                        Drive(Of zPassWordLevelsOffice)(Sub(f)
-                                                                            SetRow(f.DataGridView1, 83, "4")
+                                        SetupDrive(Of zPassWordLevelsOffice)(Sub(f)
+                                                                            SetSettingRow(f.DataGridView1, 83, "4")
                                                                             f.Button1.PerformClick()
                                                                         End Sub))
-            Menu(Function(z) z.CashRegisterPasswordsToolStripMenuItem)
-            Menu(Function(z) z.OfficePasswordsToolStripMenuItem)
+            OfficeMenu(Function(z) z.CashRegisterPasswordsToolStripMenuItem)
+            OfficeMenu(Function(z) z.OfficePasswordsToolStripMenuItem)
         End Using
         Array.Clear(pubPassLevels, 0, pubPassLevels.Length)
         GetAllSYSVariables(1)
@@ -129,7 +129,7 @@ Public Class SetupTests
         Try
             Assert.Equal(1, pwtest(36, 1))
             Using boxes As New ModalAnswers()
-                Menu(Function(z) z.SalesTaxSetupToolStripMenuItem)      ' refused: only the denial shows
+                OfficeMenu(Function(z) z.SalesTaxSetupToolStripMenuItem)      ' refused: only the denial shows
                 Assert.Single(boxes.Texts)
                 Assert.Contains("Password Level", boxes.Texts(0))
             End Using
@@ -143,24 +143,24 @@ Public Class SetupTests
 
     <Fact>
     Public Sub CardProcessorChosenInSetupPicksTheTenderPath()
-        NewStore()
-        Dim choose As Func(Of Integer, Action(Of Form)) = Function(i) Drive(Of zCCardChoice)(Sub(f)
-                                                                                                 SetRow(f.DataGridView1, 57, "x")   ' not a number: refused
+        SetupStore()
+        Dim choose As Func(Of Integer, Action(Of Form)) = Function(i) SetupDrive(Of zCCardChoice)(Sub(f)
+                                                                                                 SetSettingRow(f.DataGridView1, 57, "x")   ' not a number: refused
                                                                                                  f.Button1.PerformClick()
                                                                                                  Assert.True(f.Visible)
-                                                                                                 SetRow(f.DataGridView1, 57, "2")
+                                                                                                 SetSettingRow(f.DataGridView1, 57, "2")
                                                                                                  f.Controls.OfType(Of RadioButton)().First(Function(r) r.Name = "RadioButton" & (i + 1)).Checked = True
                                                                                                  f.TextBox2.Text = "SITE7"
                                                                                                  f.Button1.PerformClick()
                                                                                              End Sub)
         Dim tender As New List(Of String)
-        Dim look As Action(Of Form) = Drive(Of TenderScrn)(Sub(f)
+        Dim look As Action(Of Form) = SetupDrive(Of TenderScrn)(Sub(f)
                                                                tender.Add(f.lbltend4.Text)
                                                                f.Close()
                                                            End Sub)
         Try
             Using boxes As New ModalAnswers(choose(4), look)
-                Menu(Function(z) z.ChargeCardSetupToolStripMenuItem)
+                OfficeMenu(Function(z) z.ChargeCardSetupToolStripMenuItem)
                 sys(16) = 0 : sys(57) = 0 : pubMWSiteID = ""
                 GetAllSYSVariables(0)
                 GetAllAlphaVariables(3)                         ' as the tender reads them
@@ -170,7 +170,7 @@ Public Class SetupTests
                 SoldeNo.My.MyProject.Forms.TenderScrn.Dispose()
             End Using
             Using boxes As New ModalAnswers(choose(0), look)
-                Menu(Function(z) z.ChargeCardSetupToolStripMenuItem)
+                OfficeMenu(Function(z) z.ChargeCardSetupToolStripMenuItem)
                 GetAllSYSVariables(0)
                 SoldeNo.My.MyProject.Forms.TenderScrn.ShowDialog()
                 SoldeNo.My.MyProject.Forms.TenderScrn.Dispose()
@@ -183,41 +183,41 @@ Public Class SetupTests
 
     <Fact>
     Public Sub ManualChargesAndPaymentsMakeTheBalanceAndANewAccountOpensAtZero()
-        NewStore()
-        AddCustomer("C1", "Baker") : AddCustomer("C3", "Cole")
-        AddAccountRow("C1", "2020-01-05", 40D, 0D)
-        Dim amount As Func(Of String, Action(Of Form)) = Function(a) Drive(Of zARInputCharge)(Sub(f)
+        SetupStore()
+        AddARCustomer("C1", "Baker") : AddARCustomer("C3", "Cole")
+        AddARRow("C1", "2020-01-05", 40D, 0D)
+        Dim amount As Func(Of String, Action(Of Form)) = Function(a) SetupDrive(Of zARInputCharge)(Sub(f)
                                                                                                   f.TextBox2.Text = "0"      ' no amount: beeps, stays
                                                                                                   f.Button1.PerformClick()
                                                                                                   Assert.True(f.Visible)
                                                                                                   f.TextBox2.Text = a
                                                                                                   f.Button1.PerformClick()
                                                                                               End Sub)
-        Dim customer As Action(Of Form) = Drive(Of TPast)(Sub(f)
+        Dim customer As Action(Of Form) = SetupDrive(Of TPast)(Sub(f)
                                                               f.TextBox1.Text = "C3"
                                                               f.Button1.PerformClick()
                                                           End Sub)
-        Dim pick As Action(Of Form) = Drive(Of LookUp)(Sub(f) f.Button1.PerformClick())
+        Dim pick As Action(Of Form) = SetupDrive(Of LookUp)(Sub(f) f.Button1.PerformClick())
         Dim seen As New List(Of Object)
-        Dim maintain As Action(Of Form) = DriveLater(Of zARMaintenance)(Sub(f)
-                                                                            SelectCode(f.dgv1, "C1")
+        Dim maintain As Action(Of Form) = SetupDriveLater(Of zARMaintenance)(Sub(f)
+                                                                            SelectARCode(f.dgv1, "C1")
                                                                             f.Button5.PerformClick()    ' charge
-                                                                            SelectCode(f.dgv1, "C1")
+                                                                            SelectARCode(f.dgv1, "C1")
                                                                             f.Button6.PerformClick()    ' payment
-                                                                            seen.Add(GridBalance(f.dgv1, "C1"))
+                                                                            seen.Add(ARGridBalance(f.dgv1, "C1"))
                                                                             f.Button7.PerformClick()    ' new account
-                                                                            seen.Add(GridBalance(f.dgv1, "C3"))
+                                                                            seen.Add(ARGridBalance(f.dgv1, "C3"))
                                                                             f.Button4.PerformClick()
                                                                         End Sub)
         Dim balances As New List(Of Object)
-        Dim look As Action(Of Form) = Drive(Of zAR)(Sub(f)
-                                                        balances.Add(GridBalance(f.dgv1, "C1"))
-                                                        balances.Add(GridBalance(f.dgv1, "C3"))
+        Dim look As Action(Of Form) = SetupDrive(Of zAR)(Sub(f)
+                                                        balances.Add(ARGridBalance(f.dgv1, "C1"))
+                                                        balances.Add(ARGridBalance(f.dgv1, "C3"))
                                                         f.Button1.PerformClick()
                                                     End Sub)
         Using boxes As New ModalAnswers(maintain, amount("5"), amount("30"), customer, pick, look)
-            Menu(Function(z) z.AccountMaintenanceToolStripMenuItem)
-            Menu(Function(z) z.AccountsToolStripMenuItem1)
+            OfficeMenu(Function(z) z.AccountMaintenanceToolStripMenuItem)
+            OfficeMenu(Function(z) z.AccountsToolStripMenuItem1)
         End Using
         Assert.Equal(New Object() {15D, 0D}, seen.ToArray())
         Assert.Equal(New Object() {15D, 0D}, balances.ToArray())
@@ -226,22 +226,22 @@ Public Class SetupTests
 
     <Fact>
     Public Sub BalanceForwardKeepsTheBalanceAndZeroBalanceDeleteLeavesTheOthers()
-        Dim store = NewStore()
-        AddCustomer("C1", "Baker") : AddCustomer("C2", "Cole") : AddCustomer("C4", "Dunn")
-        AddAccountRow("C1", "2020-01-05", 100D, 0D) : AddAccountRow("C1", "2020-02-05", 0D, 30D) : AddAccountRow("C1", "2099-01-05", 5D, 0D)
-        AddAccountRow("C2", "2020-01-05", 10D, 0D) : AddAccountRow("C2", "2020-03-05", 0D, 10D)
-        AddAccountRow("C4", "2020-01-05", 7D, 0D)
-        Dim maintain As Action(Of Form) = DriveLater(Of zARMaintenance)(Sub(f)
-                                                                            SelectCode(f.dgv1, "C1")
+        Dim store = SetupStore()
+        AddARCustomer("C1", "Baker") : AddARCustomer("C2", "Cole") : AddARCustomer("C4", "Dunn")
+        AddARRow("C1", "2020-01-05", 100D, 0D) : AddARRow("C1", "2020-02-05", 0D, 30D) : AddARRow("C1", "2099-01-05", 5D, 0D)
+        AddARRow("C2", "2020-01-05", 10D, 0D) : AddARRow("C2", "2020-03-05", 0D, 10D)
+        AddARRow("C4", "2020-01-05", 7D, 0D)
+        Dim maintain As Action(Of Form) = SetupDriveLater(Of zARMaintenance)(Sub(f)
+                                                                            SelectARCode(f.dgv1, "C1")
                                                                             f.Button3.PerformClick()    ' balance forward, a date not yyyy-mm-dd
                                                                             f.Button3.PerformClick()    ' balance forward to 2020-12-31
                                                                             f.Button2.PerformClick()    ' delete all zero balances
-                                                                            SelectCode(f.dgv1, "C4")
+                                                                            SelectARCode(f.dgv1, "C4")
                                                                             f.Button1.PerformClick()    ' delete C4: has a balance, answered No
                                                                             f.Button4.PerformClick()
                                                                         End Sub)
         Using boxes As New ModalAnswers(maintain, "2020/12/31", DialogResult.OK, "2020-12-31", DialogResult.OK, DialogResult.OK, DialogResult.Yes, DialogResult.No)
-            Menu(Function(z) z.AccountMaintenanceToolStripMenuItem)
+            OfficeMenu(Function(z) z.AccountMaintenanceToolStripMenuItem)
             Assert.Contains("yyyy-mm-dd", boxes.Texts(2))
             Assert.Contains("Amount Brought Forward:  70.00", boxes.Texts(5))
         End Using
@@ -255,36 +255,36 @@ Public Class SetupTests
 
     <Fact>
     Public Sub StatementsPrintTheHeadingsTheLinesAndTheAmountDue()
-        NewStore()
+        SetupStore()
         Dim marker = "Stmt" & Guid.NewGuid().ToString("N").Substring(0, 8)
-        AddCustomer("C1", marker)
-        AddAccountRow("C1", "2020-01-05", 60D, 0D) : AddAccountRow("C1", "2020-02-05", 0D, 25.5D)
-        Dim headings As Action(Of Form) = Drive(Of zARStateDefault)(Sub(f)
+        AddARCustomer("C1", marker)
+        AddARRow("C1", "2020-01-05", 60D, 0D) : AddARRow("C1", "2020-02-05", 0D, 25.5D)
+        Dim headings As Action(Of Form) = SetupDrive(Of zARStateDefault)(Sub(f)
                                                                         f.TextBox1.Text = "Corner Store " & marker
                                                                         f.Button1.PerformClick()
                                                                     End Sub)
         Dim due As New List(Of String)
-        Dim statement As Action(Of Form) = Drive(Of zAR2)(Sub(f)
+        Dim statement As Action(Of Form) = SetupDrive(Of zAR2)(Sub(f)
                                                               due.Add(f.lblInvoiceTotal.Text)
                                                               f.btnPrint.PerformClick()
                                                               f.btnClose.PerformClick()
                                                           End Sub)
-        Dim choose As Action(Of Form) = DriveLater(Of zAR3)(Sub(f)
+        Dim choose As Action(Of Form) = SetupDriveLater(Of zAR3)(Sub(f)
                                                                f.btnLoad.PerformClick()    ' running account
                                                                f.Button1.PerformClick()    ' consolidated
                                                                f.btnFind.PerformClick()    ' detailed
                                                                f.btnExit.PerformClick()
                                                            End Sub)
         Dim since = Date.UtcNow
-        Dim running As Action(Of Form) = Drive(Of zAR)(Sub(f)
+        Dim running As Action(Of Form) = SetupDrive(Of zAR)(Sub(f)
                                                            due.Add(f.Label1.Text)
                                                            f.Button1.PerformClick()
                                                        End Sub)
         Using boxes As New ModalAnswers(headings, choose, running, statement, statement)
-            Menu(Function(z) z.DefaultStatementHeadingsToolStripMenuItem)
+            OfficeMenu(Function(z) z.DefaultStatementHeadingsToolStripMenuItem)
             pubStatementDefaults(0) = ""
             GetAllAlphaVariables(0)
-            Menu(Function(z) z.Accounts2ToolStripMenuItem)
+            OfficeMenu(Function(z) z.Accounts2ToolStripMenuItem)
         End Using
         Assert.Equal({"34.50", "34.50", "34.50"}, due)
         Dim pages = Printed(marker, since, 2)
@@ -299,17 +299,17 @@ Public Class SetupTests
 
     <Fact>
     Public Sub SystemOptionsSavedChangeTheRegistersFormats()
-        NewStore()
-        Using boxes As New ModalAnswers(Drive(Of zSystemSetup)(Sub(f)
-                                                                   SetRow(f.DataGridView1, 140, "300")   ' out of range: refused
+        SetupStore()
+        Using boxes As New ModalAnswers(SetupDrive(Of zSystemSetup)(Sub(f)
+                                                                   SetSettingRow(f.DataGridView1, 140, "300")   ' out of range: refused
                                                                    f.Button1.PerformClick()
                                                                    Assert.True(f.Visible)
-                                                                   SetRow(f.DataGridView1, 140, "3")
-                                                                   SetRow(f.DataGridView1, 11, "2")
+                                                                   SetSettingRow(f.DataGridView1, 140, "3")
+                                                                   SetSettingRow(f.DataGridView1, 11, "2")
                                                                    f.TextBox1.Text = "/backup2/"
                                                                    f.Button1.PerformClick()
                                                                End Sub))
-            Menu(Function(z) z.SystemSetupToolStripMenuItem)
+            OfficeMenu(Function(z) z.SystemSetupToolStripMenuItem)
         End Using
         sys(140) = 0 : sys(11) = 0
         Try
@@ -328,26 +328,26 @@ Public Class SetupTests
 
     <Fact>
     Public Sub ReceiptSetupKeepsHeadingsAndOwnWordsAndStockWordsComeBack()
-        NewStore()
+        SetupStore()
         ReceiptWords()
-        Dim own As Action(Of Form) = Drive(Of zReceiptSetup)(Sub(f)
+        Dim own As Action(Of Form) = SetupDrive(Of zReceiptSetup)(Sub(f)
                                                                  f.TextBox1.Text = "Corner Store"
                                                                  f.CheckBox1.Checked = True
                                                                  f.DataGridView2.Rows(3).Cells(0).Value = "TOTAL DUE"
-                                                                 SetRow(f.DataGridView1, 105, "4")
+                                                                 SetSettingRow(f.DataGridView1, 105, "4")
                                                                  f.Button1.PerformClick()
                                                              End Sub)
-        Dim stock As Action(Of Form) = Drive(Of zReceiptSetup)(Sub(f)
+        Dim stock As Action(Of Form) = SetupDrive(Of zReceiptSetup)(Sub(f)
                                                                    f.CheckBox1.Checked = False
                                                                    f.Button1.PerformClick()
                                                                End Sub)
         Dim words As New List(Of String)
         Using boxes As New ModalAnswers(own, stock)
-            Menu(Function(z) z.ReceiptSToolStripMenuItem)
+            OfficeMenu(Function(z) z.ReceiptSToolStripMenuItem)
             wpinvoice(0) = "" : pubRcptWords(3) = "" : sys(111) = 0 : sys(105) = 0
             GetAllSYSVariables(0) : GetAllAlphaVariables(0) : ReceiptWords()
             words.Add(pubRcptWords(3))
-            Menu(Function(z) z.ReceiptSToolStripMenuItem)
+            OfficeMenu(Function(z) z.ReceiptSToolStripMenuItem)
             words.Add(pubRcptWords(3))
         End Using
         Assert.Equal({"TOTAL DUE", "Total"}, words)
@@ -358,13 +358,13 @@ Public Class SetupTests
 
     <Fact>
     Public Sub SecondMonitorOwnWordsAreWhatTheMonitorShows()
-        NewStore()
-        Using boxes As New ModalAnswers(DriveLater(Of zMultiMonitor)(Sub(f)
+        SetupStore()
+        Using boxes As New ModalAnswers(SetupDriveLater(Of zMultiMonitor)(Sub(f)
                                                                          f.RadioButton12.Checked = True
                                                                          f.TextBox19.Text = "Pay:"
                                                                          f.Button1.PerformClick()
                                                                      End Sub))
-            Menu(Function(z) z.ToolStripMenuItem20)
+            OfficeMenu(Function(z) z.ToolStripMenuItem20)
         End Using
         sys(33) = 0 : pubMonitorWords(5) = ""
         Try
@@ -378,28 +378,28 @@ Public Class SetupTests
 
     <Fact>
     Public Sub DeviceAndMailSetupsKeepWhatTheRegisterReads()
-        NewStore()
-        Using boxes As New ModalAnswers(Drive(Of zPoleDisplay)(Sub(f)
+        SetupStore()
+        Using boxes As New ModalAnswers(SetupDrive(Of zPoleDisplay)(Sub(f)
                                                                    f.CheckBox1.Checked = True : f.ComboBox1.SelectedIndex = 2
                                                                    f.Button1.PerformClick()
                                                                End Sub),
-                                        Drive(Of zScales)(Sub(f)
+                                        SetupDrive(Of zScales)(Sub(f)
                                                               f.CheckBox1.Checked = True : f.ComboBox1.SelectedIndex = 1 : f.NumericUpDown1.Value = 5
                                                               f.Button1.PerformClick()
                                                           End Sub),
-                                        Drive(Of zRandomWeight)(Sub(f)
+                                        SetupDrive(Of zRandomWeight)(Sub(f)
                                                                     f.RadioButton3.Checked = True
                                                                     f.Button1.PerformClick()
                                                                 End Sub),
-                                        Drive(Of zEmail)(Sub(f)
+                                        SetupDrive(Of zEmail)(Sub(f)
                                                              f.ComboBox1.SelectedIndex = 6 : f.TextBox1.Text = "127.0.0.1"
                                                              f.CheckBox2.Checked = True : f.TextBox7.Text = "Thanks for shopping"
                                                              f.Button1.PerformClick()
                                                          End Sub))
-            Menu(Function(z) z.ExternalCustomerDisplayToolStripMenuItem)
-            Menu(Function(z) z.ToolStripMenuItem18)
-            Menu(Function(z) z.ToolStripMenuItem19)
-            Menu(Function(z) z.ToolStripMenuItem21)
+            OfficeMenu(Function(z) z.ExternalCustomerDisplayToolStripMenuItem)
+            OfficeMenu(Function(z) z.ToolStripMenuItem18)
+            OfficeMenu(Function(z) z.ToolStripMenuItem19)
+            OfficeMenu(Function(z) z.ToolStripMenuItem21)
         End Using
         Dim kept() As Integer = {47, 46, 132, 133, 134, 135, 39, 35}
         Try
