@@ -92,7 +92,8 @@ Public Class zAR2
 
             For I = 0 To dgv1.RowCount - 1
                 Dim row As DataGridViewRow = dgv1.Rows(I)
-                row.Height = 15
+                ' Under Mono a 15-pixel row hides its text, so there the rows keep their own height.
+                If Type.GetType("Mono.Runtime") Is Nothing Then row.Height = 15
             Next
 
             ' The column indexes here follow the SELECT order of the StatementType 2 query: date,
@@ -539,7 +540,6 @@ Public Class zAR2
             PageNo = 0
 
         End If
-        g.Dispose()
 
     End Sub
 
@@ -623,7 +623,6 @@ Public Class zAR2
             PageNo = 0
 
         End If
-        g.Dispose()
 
     End Sub
 
@@ -679,6 +678,8 @@ Public Class zAR2
 
     Private Sub PrintReport()
         Try
+            ' Mono's preview leaves its preview controller on the document, so printing resets it.
+            prnDocument.PrintController = New Printing.StandardPrintController()
             prnDocument.Print()
         Catch ex As Exception
             MessageBox.Show(ex.ToString)
@@ -787,6 +788,12 @@ Public Class zAR2
     End Sub
 
     Private Sub prnDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        ' Mono prints text in points but lines in 1/100 inch, on one Graphics for all pages: set
+        ' points scaled by 0.72 so both land where Windows puts them (the text prints 0.72 the size).
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not prnDocument.PrintController.IsPreview Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
+        End If
 
         leftMargin = e.MarginBounds.Left
         rightMargin = e.MarginBounds.Right
