@@ -148,6 +148,8 @@ Module ModuleEmail
 
         If whichtype = 0 Then
             myText = GetReceipt()
+            ' The receipt's own line count: File40 ends each line with a carriage return.
+            PassBackFromFormInteger = Split(myText, vbCr).Length
         ElseIf whichtype = 1 Then
             myText = PassBackFromFormString
         End If
@@ -176,7 +178,10 @@ Module ModuleEmail
             ' drawn.
             g.FillRectangle(BrushB, 0, 0, widthbm, BMheight)
             g.DrawString(myText, f, BrushA, p)
-            bm.Save(LocalPath & "\TempData\rcpt" & pubRandomstr & ".jpg", Imaging.ImageFormat.Jpeg)
+            ' Saved through a managed stream, which maps the backslash path as the attachment's does.
+            Using jpg As New IO.FileStream(LocalPath & "\TempData\rcpt" & pubRandomstr & ".jpg", IO.FileMode.Create)
+                bm.Save(jpg, Imaging.ImageFormat.Jpeg)
+            End Using
             f.Dispose()
             BrushA.Dispose()
             BrushB.Dispose()
