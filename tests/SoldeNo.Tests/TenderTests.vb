@@ -130,11 +130,12 @@ Public Class TenderTests
     End Sub
 
     <Fact>
-    Public Sub BalanceIntoARowMakesASplitTenderRecordedPerRow()
+    Public Sub TheBalanceKeyedIntoAnotherRowMakesASplitTenderRecordedPerRow()
         Using boxes As New ModalAnswers(), sale As New TenderFixture(12.5D)
             sale.Type(0, "5")
-            sale.Handler("txttend_GotFocus", sale.Screen.txttend3)
-            sale.Screen.ToolStripButton2.PerformClick()
+            For Each key In {Keys.V, Keys.F2}                          ' V moves to the Visa row, F2 puts the balance there
+                GetType(TenderScrn).GetMethod("TenderScrn_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(sale.Screen, {sale.Screen, New KeyEventArgs(key)})
+            Next
             Assert.Equal(7.5D, wptend(3))
             Assert.Equal("Due:  0.00", sale.Screen.Label11.Text)
             sale.Screen.Button1.PerformClick()
@@ -295,6 +296,27 @@ Public Class TenderTests
             Assert.Equal("MW7", refund("strOriginalReferenceID"))
             Assert.Equal("12.50", refund("strOverrideAmount"))
             Assert.Equal("APPROVED", sale.Db("History.db3", "SELECT CardData_2 FROM CardInfo WHERE CardData_1 = 'RETURN/CREDIT'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ACapturedSignatureFileShowsItsSlipAndPrintsIt()
+        Using boxes As New ModalAnswers(), sale As New TenderFixture(1D)
+            Dim picture As New MemoryStream()
+            Using signature As New Drawing.Bitmap(40, 12)
+                signature.Save(picture, Drawing.Imaging.ImageFormat.Bmp)
+            End Using
+            Dim slip = Text.Encoding.ASCII.GetBytes("Card Issuer: VISA " & sale.Marker & vbCrLf)
+            Directory.CreateDirectory(sale.Store & "Sigfiles")
+            File.WriteAllBytes(sale.Store & "Sigfiles/T7.001", picture.ToArray().Concat(slip).Concat(BitConverter.GetBytes(CInt(picture.Length))).ToArray())
+            Using files As New SigFiles()
+                files.Show()
+                files.File1.SelectedIndex = 0
+                Assert.Equal("Card Issuer: VISA " & sale.Marker & vbCrLf, files.TextBox1.Text)
+                Assert.Equal(40, files.Picture1.Image.Width)
+                files.Button1.PerformClick()
+            End Using
+            Assert.Contains("BUYER AGREES TO PAY TOTAL AMOUNT ABOVE", Printed(sale.Marker, sale.Since).Single())
         End Using
     End Sub
 
