@@ -110,7 +110,7 @@ Public Class TenderTests
     End Sub
 
     <Fact>
-    Public Sub ExactCheckAndPresetBillsCompleteTheSaleWhenSys9IsOn()
+    Public Sub ExactCheckCompletesTheSaleWithSys9AndAPresetBillOrExactCashFillsTheCashRow()
         Using boxes As New ModalAnswers(), sale As New TenderFixture(12.5D, Sub(s) sys(9) = 1)
             sale.Screen.ToolStripButtonF4.PerformClick()
             Assert.True(sale.Recorded)
@@ -273,7 +273,7 @@ Public Class TenderTests
     Public Sub MerchantWareVoidsOnCancelAndRefundsAReturnThroughItsSoapService()
         Using boxes As New ModalAnswers(), sale As New TenderFixture(12.5D, Sub(s) sys(16) = 2)
             pubHoldRefNums(3) = "MW1" : pubHoldRefPosition(3) = 3      ' as an approved hosted-page sale leaves them
-            sale.Screen.Button2.PerformClick()
+            sale.Screen.ExitToolStripMenuItem.PerformClick()
             Assert.StartsWith("Charge Card was NOT Voided", boxes.Texts.Last())
         End Using
         Using boxes As New ModalAnswers(), sale As New TenderFixture(12.5D, Sub(s) sys(16) = 2)
@@ -342,6 +342,10 @@ Public Class TenderTests
             sale.Screen.ToolStripButtonF3.PerformClick()
             sale.Screen.Button1.PerformClick()
             Assert.True(sale.Recorded)
+            If Not IsConnectionAvailable() Then                        ' the register's own check of the network
+                Assert.Equal("Internet Connection is Not available.  Click OK to continue.", boxes.Texts.First())
+                Exit Sub
+            End If
             Dim mail = SmtpServer.SmtpStandIn.Mails.Skip(before).Single()
             Assert.Equal("<ann@example.test>", mail(1))
             Assert.Contains(sale.Marker, mail(2))
