@@ -1,7 +1,9 @@
 Imports System.IO
+Imports System.Data.SQLite
 
 ''' <summary>
-''' Close register: shows this computer's drawer totals (the daily sales report, DMSR) and
+''' Close register: shows this computer's drawer totals and the day's sales (the daily sales
+''' report, DMSR), keeps it as a closing report in POSPath dmsr.txt, clears the day (Z) and
 ''' prints it on the default printer. CurrentDMSR writes the report to POSPath eDMSR.txt.
 ''' </summary>
 Public Class CloseReg
@@ -28,13 +30,41 @@ Public Class CloseReg
             w.WriteLine()
             w.WriteLine(Microsoft.VisualBasic.Left("TOTAL" & Space(20), 20) & Format(total, pubDollarSign).PadLeft(14))
             w.WriteLine(Microsoft.VisualBasic.Left("Cash Paid Out" & Space(20), 20) & Format(pubDayMonthYearPOut(0), pubDollarSign).PadLeft(14))
+            w.WriteLine()
+            w.WriteLine(Microsoft.VisualBasic.Left("Sales" & Space(20), 20) & Format(DayTotal("300, 301"), pubDollarSign).PadLeft(14))
+            w.WriteLine(Microsoft.VisualBasic.Left("Tax" & Space(20), 20) & Format(DayTotal("310, 311, 312"), pubDollarSign).PadLeft(14))
         End Using
     End Sub
 
+    ''' <summary>The day's SalesTotals of the records listed (300 goods, 301 other sales, 310-312 taxes).</summary>
+    Private Shared Function DayTotal(ByVal records As String) As Decimal
+        Using con As New SQLiteConnection(pubConnectionWithFolder & pubTrainMode & "Inventory.db3;busy_timeout=1000")
+            con.Open()
+            Using cmd As New SQLiteCommand("SELECT TOTAL(CurrentTotals) FROM SalesTotals WHERE Record IN (" & records & ")", con)
+                Return CDec(cmd.ExecuteScalar())
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' The closing (Z): the report is added to the past closing reports, then this drawer and the
+    ''' day's sales totals (records 0-99 and 300-320) start again from zero under the next sequence.
+    ''' </summary>
     Private Sub CloseReg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             CurrentDMSR()
             TextBox1.Text = File.ReadAllText(POSPath & "eDMSR.txt")
+            File.AppendAllText(POSPath & "dmsr.txt", "Closing #" & pubDMSRsequence & vbCrLf & TextBox1.Text & vbCrLf)
+            Array.Clear(wptend, 0, 13)
+            PutDrawersNet(1)
+            Using con As New SQLiteConnection(pubConnectionWithFolder & pubTrainMode & "Inventory.db3;busy_timeout=1000")
+                con.Open()
+                Using cmd As New SQLiteCommand("UPDATE SalesTotals SET CurrentTotals = 0 WHERE Record BETWEEN 0 AND 99 OR Record BETWEEN 300 AND 320", con)
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Using
+            pubDMSRsequence += 1
+            PutCRVariables(0)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "BriraRo Error Message")
         End Try

@@ -204,7 +204,7 @@ Partial Public Class MainCR
     End Sub
 
     Public Sub SwapDBs(ByVal TypeSwap As Byte) 'Gets data from revere databases here and puts it in current databases. 
-        'TypeSwap = 0 if leaving training mode and returning to store #1.   = 1 if swapping to store 1 from store2.  = 2 if swapping from Store1 to Store #2.
+        'TypeSwap = 0 if leaving training mode and returning to store #1.   = 1 if swapping to store 1 from store2.  = 2 if swapping from Store1 to Store #2.  = 3 if going into training mode.
 
         PutStandby(0)
 
@@ -267,13 +267,41 @@ Partial Public Class MainCR
                 StartUp()
                 MessageBox.Show("Store #2 (Secondary Store) Now Active.", "Swapping Stores", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
+            Case 3 'Going into training mode: the first time, the training databases start as copies of the store's.
+                Directory.CreateDirectory(LocalPath & "\TrainMode")
+                For Each BaseName As String In {"RPOS.db3", "Receipts.db3", "History.db3", "Inventory.db3", "Touch.db3"}
+                    If File.Exists(LocalPath & "\TrainMode\T" & BaseName) = False Then File.Copy(POSPath & pubTrainMode & BaseName, LocalPath & "\TrainMode\T" & BaseName)
+                Next
+                POSPath = LocalPath & "\TrainMode\"
+                pubTrainMode = "T"
+                pubConnectionWithFolder = pubConnectionUpToRE & POSPath
+
+                StartUp()
+                MessageBox.Show("TRAINING MODE = ON", "Training Mode On", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+
         End Select
 
         ' For a TypeSwap other than 0, 1 or 2, the connection is rebuilt from the unchanged
         ' POSPath.
         pubConnectionWithFolder = pubConnectionUpToRE & POSPath
+        CloseTenderScrn() 'a tender screen kept from a void holds the connection to the databases left
         ' The cashier logs in again after StartUp has loaded the new store's settings.
         LogIn()
+
+    End Sub
+
+    Private Sub TrainingModeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrainingModeToolStripMenuItem.Click
+
+        If LinesInTrans > 0 Then
+            If MessageBox.Show("The transaction in progress will be lost." & "  Do you still want to switch to or from training mode?", "BriraRo Plus", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+        End If
+
+        TrainingModeToolStripMenuItem.Checked = pubTrainMode <> "T"
+        If pubTrainMode = "T" Then
+            SwapDBs(0)
+        Else
+            SwapDBs(3)
+        End If
 
     End Sub
 

@@ -125,7 +125,7 @@ Partial Public Class TenderScrn
                 clssSQL = "UPDATE SalesTotals SET CurrentTotals = CurrentTotals + @CurrentTotals WHERE Record = @Record"
                 Try
                     clssCmd = New SQLiteCommand(clssSQL, clssconn)
-                    clssCmd.Parameters.AddWithValue("@currentTotals", wpSalesTotals(b))
+                    clssCmd.Parameters.AddWithValue("@CurrentTotals", wpSalesTotals(b))
                     ' The record key is the slot index as text, so SalesTotals needs a row for
                     ' every index used. An UPDATE that matches no row raises no error and the
                     ' amount is lost.

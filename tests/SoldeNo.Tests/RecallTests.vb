@@ -1,0 +1,278 @@
+Imports System.IO
+Imports System.Reflection
+Imports SoldeNo
+
+Public Class RecallTests
+
+    <Fact>
+    Public Sub HeldSaleComesBackLineForLine()
+        Dim form = NewRegister()
+        Try
+            Sale(form, "A1", "=3", "B2")
+            Using boxes As New ModalAnswers("SHELF-7")
+                form.ToolStripMenuItem21.PerformClick()
+            End Using
+            Assert.Equal(0, LinesInTrans)
+            Assert.Equal("SHELF-7", Sql(Store & "Receipts.db3", "SELECT CustomerCode FROM SavedTransInfo WHERE TransNumber < 0"))
+            Using boxes As New ModalAnswers(Click("Button1"), Click("Button1"))
+                form.ToolStripButton5.PerformClick()
+            End Using
+            Assert.Equal(2, LinesInTrans)
+            Assert.Equal({"A1", "3", "B2", "1"}, {wpProductNum(1), Format(wpQuantity(1), "0"), wpProductNum(2), Format(wpQuantity(2), "0")})
+            Assert.Equal("B2", form.DataGridView1.Rows(1).Cells(1).Value)
+            Assert.Equal(0L, Sql(Store & "Receipts.db3", "SELECT COUNT(*) FROM SavedTransInfo"))
+        Finally
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub VoidingTheLastSaleNegatesItsTotalsOnce()
+        Dim form = NewRegister()
+        Try
+            Sale(form, "A1", "B2")
+            Record(form, 6.5D)
+            Using boxes As New ModalAnswers(Click("Button6"), DialogResult.Yes)
+                form.ToolStripButton5.PerformClick()
+                Assert.Contains("Transaction #" & pubTNumInteger & " Voided.", boxes.Texts)
+            End Using
+            Assert.Equal(0D, Sql(Store & "Inventory.db3", "SELECT SUM(ABS(CurrentTotals)) FROM SalesTotals WHERE Record IN (1, 2, 300)"))
+            Assert.Equal(0D, Sql(Store & "RPOS.db3", "SELECT Tender0 FROM DrawersNet"))
+            Assert.Equal(0, LinesInTrans)
+            Using boxes As New ModalAnswers(Click("Button6"), DialogResult.Yes)
+                form.ToolStripButton5.PerformClick()
+                Assert.Contains("Transaction has been previously voided.", boxes.Texts)
+            End Using
+        Finally
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub VoidThenRestorePutsTheLinesBack()
+        Dim form = NewRegister()
+        Try
+            Sale(form, "A1", "B2")
+            Record(form, 6.5D)
+            Using boxes As New ModalAnswers(Click("Button5"), DialogResult.Yes)
+                form.ToolStripButton5.PerformClick()
+            End Using
+            Assert.Equal(2, form.DataGridView1.Rows.Count)
+            Assert.Equal(-2L, Sql(Store & "Receipts.db3", "SELECT PastTransLocation FROM SavedTransInfo WHERE TransNumber = 1"))
+        Finally
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub APastSaleIsVoidedOrReturnedByItsNumber()
+        Dim form = NewRegister()
+        Try
+            Sale(form, "B2")
+            Record(form, 4D)
+            Using boxes As New ModalAnswers(Click("Button7"), Typed("99"))
+                form.ToolStripButton5.PerformClick()
+                Assert.Contains("Past transaction information is not available. Reverse the sale by entering the items into a Sales Return Transaction.", boxes.Texts)
+            End Using
+            Using boxes As New ModalAnswers(Click("Button8"), Typed("1"))
+                form.ToolStripButton5.PerformClick()
+            End Using
+            Assert.Equal(1, pubReturnFlag)
+            Assert.Equal("B2", form.DataGridView1.Rows(0).Cells(1).Value)
+            Using boxes As New ModalAnswers(Click("Button7"), DialogResult.Yes, Typed("1"))
+                form.ToolStripButton5.PerformClick()
+            End Using
+            Assert.Equal(0D, Sql(Store & "Inventory.db3", "SELECT CurrentTotals FROM SalesTotals WHERE Record = 2"))
+        Finally
+            pubReturnFlag = 0
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PaidOutLowersTheDrawerAndIsLogged()
+        Dim form = NewRegister()
+        Try
+            Sale(form, "B2")
+            Record(form, 4D)
+            Using boxes As New ModalAnswers(New Action(Of Form)(Sub(f)
+                                                                    Dim p = DirectCast(f, PaidOut)
+                                                                    p.TextBox1.Text = "1.25"
+                                                                    Handler(p, "TextBox1_LostFocus", EventArgs.Empty)
+                                                                    p.TextBox2.Text = "Window cleaner"
+                                                                    Handler(p, "TextBox2_LostFocus", EventArgs.Empty)
+                                                                    p.BeginInvoke(New Action(AddressOf p.Button1.PerformClick))
+                                                                End Sub))
+                form.ToolStripMenuItem19.PerformClick()
+            End Using
+            Assert.Equal(2.75D, Sql(Store & "RPOS.db3", "SELECT Tender0 FROM DrawersNet"))
+            Assert.Equal(1.25D, Sql(Store & "Inventory.db3", "SELECT CurrentTotals FROM SalesTotals WHERE Record = 320"))
+            Assert.Equal("Window cleaner", Sql(Store & "History.db3", "SELECT Explanation FROM PaidOut"))
+        Finally
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheRegisterReportsTheDayAndClearsIt()
+        Dim form = NewRegister()
+        Dim since = Date.UtcNow
+        Try
+            wpwptend(0) = "CASH-Z" & Guid.NewGuid().ToString("N").Substring(0, 6)
+            Sale(form, "A1", "B2")
+            Record(form, 6.5D)
+            Using boxes As New ModalAnswers(Click("Button1", "Button2"))
+                form.CloseRegisterToolStripMenuItem.PerformClick()
+            End Using
+            Dim report = File.ReadAllText(Store & "dmsr.txt")
+            Assert.Contains(wpwptend(0), report)
+            Assert.Contains("6.50", report)
+            Assert.Equal(0D, Sql(Store & "RPOS.db3", "SELECT Tender0 FROM DrawersNet"))
+            Assert.Equal(0D, Sql(Store & "Inventory.db3", "SELECT SUM(ABS(CurrentTotals)) FROM SalesTotals WHERE Record < 100 OR Record BETWEEN 300 AND 320"))
+            Assert.Equal(6.5D, Sql(Store & "Inventory.db3", "SELECT CurrentTotals FROM SalesTotals WHERE Record = 341"))
+            Assert.Contains("6.50", Printed(wpwptend(0), since).Single())
+        Finally
+            wpwptend(0) = ""
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TrainingModeWritesOnlyToTheTrainingDatabases()
+        Dim form = NewRegister()
+        Try
+            Using boxes As New ModalAnswers()
+                form.TrainingModeToolStripMenuItem.PerformClick()
+            End Using
+            Assert.Equal("T", pubTrainMode)
+            Sale(form, "B2")
+            Record(form, 4D)
+            Assert.Equal(4D, Sql(LocalPath & "/TrainMode/TInventory.db3", "SELECT CurrentTotals FROM SalesTotals WHERE Record = 2"))
+            Assert.Equal(0D, Sql(Store & "Inventory.db3", "SELECT CurrentTotals FROM SalesTotals WHERE Record = 2"))
+            Using boxes As New ModalAnswers()
+                form.TrainingModeToolStripMenuItem.PerformClick()
+                Assert.Contains("TRAINING MODE = OFF", boxes.Texts)
+            End Using
+            Assert.Equal("", pubTrainMode)
+        Finally
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StoreTwoWritesOnlyToItsOwnDatabases()
+        Dim form = NewRegister()
+        Try
+            MakeStore("Store2", "B")
+            Sql(Store & "RPOS.db3", "UPDATE Variables SET ByteVar = 1 WHERE Vsys = 80")
+            Using boxes As New ModalAnswers()
+                form.StartUp()
+                form.AlternateCompanyToolStripMenuItem.PerformClick()
+                Assert.Contains("Store #2 (Secondary Store) Now Active.", boxes.Texts)
+            End Using
+            Assert.Equal("B", pubTrainMode)
+            Sql(LocalPath & "/Store2/BInventory.db3", "INSERT INTO Products (ProductCode, DescriptionOne, StandardPrice, StandardSalesQty, DepartmentNumber) VALUES ('B2', 'Bread', 4, 1, 2)")
+            Sale(form, "B2")
+            Record(form, 4D)
+            Assert.Equal(4D, Sql(LocalPath & "/Store2/BInventory.db3", "SELECT CurrentTotals FROM SalesTotals WHERE Record = 2"))
+            Assert.Equal(0D, Sql(Store & "Inventory.db3", "SELECT CurrentTotals FROM SalesTotals WHERE Record = 2"))
+            Using boxes As New ModalAnswers()
+                form.AlternateCompanyToolStripMenuItem.PerformClick()
+            End Using
+            Assert.Equal("", pubTrainMode)
+        Finally
+            sys(80) = 0
+            Close(form)
+        End Try
+    End Sub
+End Class
+
+''' <summary>A register on a fresh store, with a product A1 (2.50) and the data the start-up reads.</summary>
+Friend Module RecallFixture
+    Public Store As String
+
+    Public Function NewRegister() As MainCR
+        Dim folder = FreshFolder()
+        Store = folder & "POSData/"
+        LocalPath = folder.TrimEnd("/"c)
+        POSPath = LocalPath & "\POSData\"
+        pubConnectionUpToRE = "Data Source="
+        pubConnectionWithFolder = pubConnectionUpToRE & POSPath
+        pubTrainMode = ""
+        Environment.SetEnvironmentVariable("COMPUTERNAME", "RECALLPC")
+        Sql(Store & "Inventory.db3", "INSERT INTO Products (ProductCode, DescriptionOne, StandardPrice, StandardSalesQty, TypeCode, TaxCode, DepartmentNumber) VALUES ('A1', 'Apple', 2.5, 1, 0, 0, 1), ('B2', 'Bread', 4, 1, 0, 0, 2)")
+        Sql(Store & "Touch.db3", "CREATE TABLE IF NOT EXISTS Touch (Key INTEGER PRIMARY KEY, Level TEXT, ProductCode TEXT, Text TEXT, Image TEXT)")
+        If CLng(Sql(Store & "Touch.db3", "SELECT COUNT(*) FROM Touch")) = 0 Then
+            Sql(Store & "Touch.db3", "INSERT INTO Touch (Level, Text) WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i + 1 FROM n WHERE i < 26) SELECT 'A', '' FROM n")
+        End If
+        Global.SoldeNo.My.MyProject.Forms.TenderScrn.Dispose()
+        Dim form As New MainCR
+        Using boxes As New ModalAnswers()
+            form.StartUp()
+        End Using
+        Return form
+    End Function
+
+    ''' <summary>Types each code into TextBox1 and presses Enter.</summary>
+    Public Sub Sale(form As MainCR, ParamArray codes() As String)
+        For Each code In codes
+            form.TextBox1.Text = code
+            Handler(form, "MainCR_KeyPress", New KeyPressEventArgs(ChrW(13)))
+        Next
+    End Sub
+
+    ''' <summary>Records the sale on screen as the tender screen does, paid in cash, and clears it as F8 does after.</summary>
+    Public Sub Record(form As MainCR, cash As Decimal)
+        PubHoldLastTNumber = GetNextTransNumberNet(0)
+        Array.Clear(wptend, 0, 13)
+        wptend(0) = cash : pubHoldDate = Today : pubHoldTime = Now
+        Using boxes As New ModalAnswers()
+            Invoke(Global.SoldeNo.My.MyProject.Forms.TenderScrn, "ControlRecording")
+        End Using
+        Global.SoldeNo.My.MyProject.Forms.TenderScrn.Dispose()
+        Invoke(form, "DeleteTrans")
+        Invoke(form, "ClearTransActionInfo", CByte(1))
+    End Sub
+
+    ''' <summary>An answer for ModalAnswers that clicks the dialog's named button (posted, so boxes it opens are answered in turn).</summary>
+    Public Function Click(ParamArray buttons() As String) As Action(Of Form)
+        Return Sub(f)
+                   For Each name In buttons
+                       Dim b = ModalAnswers.AllControls(f).First(Function(c) c.Name = name)
+                       If Not b.Enabled Then f.DialogResult = DialogResult.Abort : Exit Sub
+                       f.BeginInvoke(New Action(AddressOf DirectCast(b, Button).PerformClick))
+                   Next
+               End Sub
+    End Function
+
+    ''' <summary>An answer that types text into the dialog's first text box and clicks its OK button.</summary>
+    Public Function Typed(text As String, Optional button As String = "Button1") As Action(Of Form)
+        Return Sub(f)
+                   ModalAnswers.AllControls(f).OfType(Of TextBox)().First().Text = text
+                   Click(button)(f)
+               End Sub
+    End Function
+
+    ''' <summary>Databases made from the suite's schema in a folder of LocalPath, with a file-name prefix (store 2: "Store2", "B").</summary>
+    Public Sub MakeStore(folder As String, prefix As String)
+        Directory.CreateDirectory(Path.Combine(LocalPath, folder))
+        For Each schema In Directory.GetFiles(Path.Combine(SuiteRoot(), "POSData"), "*.sql")
+            Sql(Path.Combine(LocalPath, folder, prefix & Path.GetFileNameWithoutExtension(schema) & ".db3"), File.ReadAllText(schema))
+        Next
+        File.Copy(Store & "Touch.db3", Path.Combine(LocalPath, folder, prefix & "Touch.db3"))
+    End Sub
+
+    Public Sub Handler(target As Object, name As String, e As EventArgs)
+        Invoke(target, name, target, e)
+    End Sub
+
+    Public Sub Invoke(target As Object, name As String, ParamArray args() As Object)
+        target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Public).Invoke(target, args)
+    End Sub
+
+    Public Sub Close(form As MainCR)
+        form.Dispose()
+        pubTrainMode = ""
+        LinesInTrans = 0
+    End Sub
+End Module
