@@ -492,8 +492,8 @@ Partial Public Class MainCR
         Logon.Dispose()
 
         ' Logon replaces the employee fields. Only the level is kept here; the cashier's own
-        ' values are restored at the end.
-        pubManagerOverRide = EmployeeLevel
+        ' values are restored at the end. A cancelled or failed log-on gives no override.
+        If PassBackFromFormByte = 0 Then pubManagerOverRide = EmployeeLevel
         If pubManagerOverRide < PrevOverEmpLvl Then
             MessageBox.Show("Manager Level was less than logged on Employee.", "BriraRo Plus", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else

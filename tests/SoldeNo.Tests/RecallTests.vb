@@ -185,6 +185,203 @@ Public Class RecallTests
             Close(form)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub PastReceiptsArePagedPrintedAndAMissingOneIsSaid()
+        Dim form = NewRegister()
+        Dim marker = "RCPT" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim since = Date.UtcNow
+        Dim seen As New List(Of String)
+        Try
+            Sql(Store & "Receipts.db3", "INSERT INTO ReceiptCopys (TransNumber, ReceiptInfo, Sequence) VALUES (1, 'first ' || @p0, 1), (2, 'second ' || @p0, 1)", marker)
+            Dim viewer As Action(Of Form) = Sub(f As Form)
+                             Dim r = DirectCast(f, Receipt)
+                             seen.Add(r.TextBox1.Text)
+                             r.buttonNext.PerformClick()
+                             seen.Add(r.TextBox1.Text)
+                             r.Button1.PerformClick()
+                             r.buttonNext.PerformClick()
+                             seen.Add(r.TextBox1.Text)
+                             r.Close()
+                         End Sub
+            Using boxes As New ModalAnswers(Click("Button4"), Typed("1"), viewer)
+                form.ToolStripButton5.PerformClick()
+            End Using
+            Assert.Equal("first " & marker, seen(0))
+            Assert.Equal("second " & marker, seen(1))
+            Assert.Contains("No Receipt for Transaction #3", seen(2))
+            Assert.Contains("second " & marker, Printed("second " & marker, since).Single())
+        Finally
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheLastReceiptIsShownAndReprintedAsStored()
+        Dim form = NewRegister()
+        Dim marker = "LAST" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim since = Date.UtcNow
+        Try
+            Sql(Store & "Receipts.db3", "INSERT INTO ReceiptCopys (TransNumber, ReceiptInfo, Sequence) VALUES (5, @p0, 1)", marker)
+            pubTNumInteger = 5
+            Dim shown As String = ""
+            Using boxes As New ModalAnswers(New Action(Of Form)(Sub(f)
+                                                                    shown = DirectCast(f, Receipt).TextBox1.Text
+                                                                    f.Close()
+                                                                End Sub))
+                form.PrintLastReceiptToolStripMenuItem.PerformClick()
+            End Using
+            Assert.Equal(marker, shown)
+            form.ToolStripMenuItem27.PerformClick()
+            Assert.Single(Printed(marker, since))
+        Finally
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AGiftReceiptNamesThePurchaseAndAnUnknownNumberIsRefused()
+        Dim form = NewRegister()
+        Dim since = Date.UtcNow
+        Try
+            wpinvoice(0) = "GIFTSHOP" & Guid.NewGuid().ToString("N").Substring(0, 6)
+            Sale(form, "B2")
+            Record(form, 4D)
+            Using boxes As New ModalAnswers(Typed("1"))
+                form.ToolStripMenuItem2.PerformClick()
+            End Using
+            Dim gift = Printed(wpinvoice(0), since).Single()
+            Assert.Contains("GIFT RECEIPT", gift)
+            Assert.Contains("Purchase ID: 1", gift)
+            Using boxes As New ModalAnswers(Typed("42"))
+                form.ToolStripMenuItem2.PerformClick()
+                Assert.Equal("Cannot find that transaction number.", boxes.Texts.Last())
+            End Using
+        Finally
+            wpinvoice(0) = ""
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AQuoteAndAPickListArePrintedFromTheSaleOnScreen()
+        Dim form = NewRegister()
+        Dim marker = "PICK" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim since = Date.UtcNow
+        Try
+            Sql(Store & "Inventory.db3", "INSERT INTO Products (ProductCode, DescriptionOne, StandardPrice, StandardSalesQty, DepartmentNumber) VALUES ('Q9', @p0, 3, 1, 3)", marker)
+            sys(127) = 1
+            Sale(form, "Q9")
+            Using boxes As New ModalAnswers(DialogResult.No)
+                form.ToolStripMenuItem32.PerformClick()
+            End Using
+            form.ToolStripMenuItem33.PerformClick()
+            Dim prints = Printed(marker, since, 2)
+            Assert.Contains(prints, Function(t) t.Contains("QUOTE / ESTIMATE"))
+            Assert.Contains(prints, Function(t) t.Contains("PICK LIST") And t.Contains("Q9"))
+            Assert.Equal(1, LinesInTrans)
+        Finally
+            sys(127) = 0
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DrawerTotalsAreEditedClearedAndTheSlipPrinted()
+        Dim form = NewRegister()
+        Dim since = Date.UtcNow
+        Try
+            wpwptend(1) = "CHK" & Guid.NewGuid().ToString("N").Substring(0, 6)
+            Sale(form, "B2")
+            Record(form, 4D)
+            Using boxes As New ModalAnswers(New Action(Of Form)(Sub(f)
+                                                                    Dim d = DirectCast(f, Drawers)
+                                                                    Assert.Equal(Format(4D, pubDollarSign), d.TextBox1.Text)
+                                                                    d.TextBox2.Text = "7.25"
+                                                                    Handler(d, "TextBox2_LostFocus", EventArgs.Empty)
+                                                                    d.Button1.PerformClick()
+                                                                End Sub))
+                form.DrawerTotalsToolStripMenuItem.PerformClick()
+            End Using
+            Assert.Equal(7.25D, Sql(Store & "RPOS.db3", "SELECT Tender1 FROM DrawersNet"))
+            Using boxes As New ModalAnswers(Click("Button4", "Button3"))
+                form.DrawerTotalsToolStripMenuItem.PerformClick()
+            End Using
+            Assert.Equal(0D, Sql(Store & "RPOS.db3", "SELECT Tender0 + Tender1 FROM DrawersNet"))
+            Assert.Single(Printed(wpwptend(1), since))
+        Finally
+            wpwptend(1) = ""
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CashiersAreIdentifiedSwitchedAndOverriddenForAWhile()
+        Dim form = NewRegister()
+        Try
+            Sql(Store & "Inventory.db3", "INSERT INTO Employee (CashierID, LastName, FirstName, ReceiptName, Password, PasswordLevel) VALUES ('C1', 'Clerk', 'Carl', 'Carl', 'pc', 1), ('M1', 'Boss', 'Mary', 'Mary', 'pm', 9)")
+            Using boxes As New ModalAnswers(LogOn("C1", "pc"))
+                form.IdentifyCashierToolStripMenuItem.PerformClick()
+            End Using
+            Assert.Equal({"C1", "1"}, {EmployID, CStr(EmployeeLevel)})
+            Using boxes As New ModalAnswers(LogOn("M1", "wrong"), DialogResult.OK, DialogResult.OK)
+                form.SwitchCashiersToolStripMenuItem.PerformClick()
+                Assert.Contains("Cashier was NOT Switched.", boxes.Texts)
+            End Using
+            Assert.Equal("C1", EmployID)
+            sys(30) = 2
+            Using boxes As New ModalAnswers(LogOn("M1", "pm"))
+                form.ManagerOverRideToolStripMenuItem.PerformClick()
+            End Using
+            Assert.Equal(9, pubManagerOverRide)
+            Assert.Equal("C1", EmployID)
+            Handler(form, "Timer2_Tick", EventArgs.Empty)
+            Assert.Equal("Manager O/R: 1", form.Button5.Text)
+            Handler(form, "Timer2_Tick", EventArgs.Empty)
+            Assert.Equal(0, pubManagerOverRide)
+            Assert.False(form.Timer2.Enabled)
+            Using boxes As New ModalAnswers(DialogResult.Cancel)
+                form.ManagerOverRideToolStripMenuItem.PerformClick()
+            End Using
+            Assert.Equal(0, pubManagerOverRide)
+            Using boxes As New ModalAnswers()
+                form.ShowCurrentCashierToolStripMenuItem.PerformClick()
+                Assert.Contains("Cashier's ID:  C1", boxes.Texts.Single())
+            End Using
+        Finally
+            EmployID = "" : EmployeeLevel = 0 : EmployeeName = "" : pubManagerOverRide = 0 : sys(30) = 0
+            form.Timer2.Stop()
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LockAndStandbyHandTheNetworkFlagOverUntilTheCashierComesBack()
+        Dim form = NewRegister()
+        Dim flag = Function() Sql(Store & "RPOS.db3", "SELECT ByteVar FROM Variables WHERE Vsys = 97")
+        Dim during As New List(Of Object)
+        Try
+            Sql(Store & "Inventory.db3", "INSERT INTO Employee (CashierID, Password, PasswordLevel) VALUES ('C1', 'pc', 1)")
+            Using boxes As New ModalAnswers(New Action(Of Form)(Sub(f)
+                                                                    during.Add(flag())
+                                                                    LogOn("C1", "pc")(f)
+                                                                End Sub))
+                form.LockRegisterToolStripMenuItem.PerformClick()
+            End Using
+            Assert.Equal("C1", EmployID)
+            Using boxes As New ModalAnswers(New Action(Of Form)(Sub(f)
+                                                                    during.Add(flag())
+                                                                    Click("Button1")(f)
+                                                                End Sub))
+                form.ToolStripMenuItem22.PerformClick()
+            End Using
+            Assert.Equal(New Object() {0L, 0L}, during.ToArray())
+            Assert.Equal(1L, flag())
+        Finally
+            EmployID = "" : EmployeeLevel = 0 : EmployeeName = ""
+            Close(form)
+        End Try
+    End Sub
 End Class
 
 ''' <summary>A register on a fresh store, with a product A1 (2.50) and the data the start-up reads.</summary>
@@ -250,6 +447,16 @@ Friend Module RecallFixture
         Return Sub(f)
                    ModalAnswers.AllControls(f).OfType(Of TextBox)().First().Text = text
                    Click(button)(f)
+               End Sub
+    End Function
+
+    ''' <summary>An answer for the Logon dialog: cashier ID and password, then OK.</summary>
+    Public Function LogOn(id As String, password As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim boxes = ModalAnswers.AllControls(f).OfType(Of TextBox)().OrderBy(Function(b) b.Name).ToList()
+                   boxes(0).Text = id
+                   boxes(1).Text = password
+                   Click("Button1")(f)
                End Sub
     End Function
 
