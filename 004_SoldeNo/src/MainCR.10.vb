@@ -223,7 +223,7 @@ Partial Public Class MainCR
 010:        Do Until 1 = 0
                 If totNotDis = 0 Then
                     clssLetCarryAlongThru = 0
-                ElseIf totNotDis = 1 Then
+                ElseIf totNotDis = 1 And clssCarryAlong <> "" Then
                     totNotDis = 10
                     TextBox1.Text = clssCarryAlong
                     clssCarryAlong = ""

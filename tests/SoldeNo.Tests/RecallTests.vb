@@ -382,6 +382,51 @@ Public Class RecallTests
             Close(form)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ACommonTransactionIsSavedToAFileAndOpenedAgain()
+        Dim form = NewRegister()
+        Try
+            Directory.CreateDirectory(LocalPath & "/TrnsFiles")
+            Dim file = LocalPath & "/TrnsFiles/weekly.trn"
+            Sale(form, "B2", "=2", "A1")
+            Using boxes As New ModalAnswers(FileChosen(file))
+                form.ToolStripMenuItem28.PerformClick()
+            End Using
+            Assert.Equal(0, LinesInTrans)
+            Using boxes As New ModalAnswers(FileChosen(file))
+                form.ToolStripMenuItem29.PerformClick()
+            End Using
+            Assert.Equal({"B2", "2", "A1"}, {wpProductNum(1), Format(wpQuantity(1), "0"), wpProductNum(2)})
+            Assert.Equal(2, form.DataGridView1.Rows.Count)
+        Finally
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RemoteScansAreImportedFromTheScannerFolderWithOrWithoutTheirPrices()
+        Dim form = NewRegister()
+        Dim folder = Environment.CurrentDirectory
+        Try
+            Environment.CurrentDirectory = LocalPath
+            Directory.CreateDirectory("c:/BriraRoV4/TrnsFiles")
+            File.WriteAllText("c:/BriraRoV4/TrnsFiles/aisle.rmt", "A1" & vbCrLf & "=4" & vbCrLf & "B2" & vbCrLf)
+            Using boxes As New ModalAnswers(FileChosen(LocalPath & "/c:/BriraRoV4/TrnsFiles/aisle.rmt"))
+                form.ToolStripMenuItem30.PerformClick()
+            End Using
+            Assert.Equal({"A1", "4", "B2"}, {wpProductNum(1), Format(wpQuantity(1), "0"), wpProductNum(2)})
+            File.WriteAllText("c:/BriraRoV4/TrnsFiles/van.rpr", "B2,3,1.75" & vbCrLf)
+            Using boxes As New ModalAnswers(Click("Button1"), DialogResult.Yes, FileChosen(LocalPath & "/c:/BriraRoV4/TrnsFiles/van.rpr"))
+                form.ToolStripMenuItem35.PerformClick()
+            End Using
+            Assert.Equal(1, LinesInTrans)
+            Assert.Equal({"B2", "3", "1.75"}, {wpProductNum(1), Format(wpQuantity(1), "0"), Format(wpPrice(1), "0.00")})
+        Finally
+            Environment.CurrentDirectory = folder
+            Close(form)
+        End Try
+    End Sub
 End Class
 
 ''' <summary>A register on a fresh store, with a product A1 (2.50) and the data the start-up reads.</summary>
@@ -457,6 +502,16 @@ Friend Module RecallFixture
                    boxes(0).Text = id
                    boxes(1).Text = password
                    Click("Button1")(f)
+               End Sub
+    End Function
+
+    ''' <summary>An answer for a file dialog: the file's full name, then Open or Save.</summary>
+    Public Function FileChosen(file As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim all = ModalAnswers.AllControls(f).ToList()
+                   all.Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = file
+                   Dim ok = DirectCast(all.First(Function(c) TypeOf c Is Button AndAlso (c.Text = "Open" Or c.Text = "Save")), Button)
+                   f.BeginInvoke(New Action(AddressOf ok.PerformClick))
                End Sub
     End Function
 
