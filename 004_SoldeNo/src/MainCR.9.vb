@@ -685,6 +685,12 @@ Partial Public Class MainCR
         PassBackFromFormInteger = 1
         Registration.ShowDialog()
         Registration.Dispose()
+        ' Extending needs a Registration Code, which the refusal names: it is entered next (mode 0).
+        If CheckRegNumber(pubRegistrationNo) = 0 Then
+            PassBackFromFormInteger = 0
+            Registration.ShowDialog()
+            Registration.Dispose()
+        End If
     End Sub
 
     Private Sub ToolStripMenuItem26_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem26.Click

@@ -427,6 +427,106 @@ Public Class RecallTests
             Close(form)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub TheBluetoothHelperIsOutsideAndItsAbsenceIsSaid()
+        Dim form = NewRegister()
+        Try
+            Using boxes As New ModalAnswers()
+                form.ToolStripMenuItem31.PerformClick()
+                form.ToolStripMenuItem36.PerformClick()
+                Assert.Equal(2, boxes.Texts.Count)
+            End Using
+            Assert.True(form.ToolStripMenuItem36.Checked)
+            Assert.False(form.Timer3.Enabled)
+        Finally
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheReceiptAndReportPrintersAreChosenFromTheInstalledOnes()
+        Dim form = NewRegister()
+        Dim choose As Action(Of Form) = Sub(f)
+                                            Dim list = ModalAnswers.AllControls(f).OfType(Of ListBox)().Single()
+                                            list.SelectedItem = "PDF"
+                                            Click("Button1")(f)
+                                        End Sub
+        Try
+            pubReceiptPrinter = "" : pubReportPrinter = ""
+            Using boxes As New ModalAnswers(choose)
+                form.SelectPrinterToolStripMenuItem.PerformClick()
+            End Using
+            Using boxes As New ModalAnswers(choose)
+                form.ToolStripMenuItem26.PerformClick()
+            End Using
+            Assert.Equal({"PDF", "PDF"}, {pubReceiptPrinter, pubReportPrinter})
+        Finally
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BackupCopiesTheDataButNotInTrainingMode()
+        Dim form = NewRegister()
+        Try
+            Directory.CreateDirectory(Store & "Backup")
+            File.WriteAllText(Store & "dmsr.txt", "closing")
+            Using boxes As New ModalAnswers()
+                form.BackupToolStripMenuItem.PerformClick()
+            End Using
+            Dim day = Today.Day.ToString
+            For Each name In {"Inventory", "History", "Receipts", "Rpos", "dmsr"}
+                Assert.True(File.Exists(Store & "Backup/" & name & "." & day), name)
+            Next
+            pubTrainMode = "T"
+            Using boxes As New ModalAnswers()
+                form.BackupToolStripMenuItem.PerformClick()
+                Assert.Equal({"There is no Backup in Training Mode."}, boxes.Texts)
+            End Using
+        Finally
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExitSavesTheSettingsAndLeavesTheRegisterOnStandby()
+        Dim form = NewRegister()
+        Try
+            form.Show()
+            pubReceiptPrinter = "EXIT-PRN"
+            Using boxes As New ModalAnswers()
+                form.ExitToolStripMenuItem1.PerformClick()
+            End Using
+            Assert.True(form.IsDisposed)
+            Assert.Equal("EXIT-PRN", Sql(Store & "RPOS.db3", "SELECT StringVar FROM Variables WHERE Vsys = 10097"))
+            Assert.Equal(0L, Sql(Store & "RPOS.db3", "SELECT ByteVar FROM Variables WHERE Vsys = 97"))
+        Finally
+            pubReceiptPrinter = ""
+            Close(form)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheLicenceScreensShowTheTrialEndAndRefuseEveryCode()
+        Dim form = NewRegister()
+        Try
+            Dim ends = getExpirationDate(0)
+            Using boxes As New ModalAnswers()
+                form.ToolStripMenuItem25.PerformClick()
+                Assert.Contains(Today.AddDays(30).ToString("dd\-MMM\-yyyy"), boxes.Texts.Single())
+            End Using
+            Using boxes As New ModalAnswers(DialogResult.OK, DialogResult.OK, Typed("A1B2C3D4E5F"), DialogResult.OK)
+                form.ToolStripMenuItem24.PerformClick()
+                Assert.Equal({"You must have a Registration Code to use BriraRo Plus.  Go to www.vendor.example for free Registration Code.", "Registration", "Invalid Registration Code"}, boxes.Texts.Skip(1))
+            End Using
+            Assert.Equal("Not Registered", pubRegistrationNo)
+            Assert.Equal(ends, getExpirationDate(0))
+        Finally
+            pubRegistrationNo = ""
+            Close(form)
+        End Try
+    End Sub
 End Class
 
 ''' <summary>A register on a fresh store, with a product A1 (2.50) and the data the start-up reads.</summary>
@@ -533,6 +633,7 @@ Friend Module RecallFixture
     End Sub
 
     Public Sub Close(form As MainCR)
+        Global.SoldeNo.My.MyProject.Forms.TenderScrn.Dispose()
         form.Dispose()
         pubTrainMode = ""
         LinesInTrans = 0
