@@ -47,8 +47,9 @@ Public Class CloseReg
     End Function
 
     ''' <summary>
-    ''' The closing (Z): the report is added to the past closing reports, then this drawer and the
-    ''' day's sales totals (records 0-99 and 300-320) start again from zero under the next sequence.
+    ''' The closing (Z): the report is added to the past closing reports, then this drawer, the
+    ''' day's sales totals (records 0-99 and 300-320) and the products' and cashiers' day sales
+    ''' start again from zero under the next sequence.
     ''' </summary>
     Private Sub CloseReg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -59,9 +60,11 @@ Public Class CloseReg
             PutDrawersNet(1)
             Using con As New SQLiteConnection(pubConnectionWithFolder & pubTrainMode & "Inventory.db3;busy_timeout=1000")
                 con.Open()
-                Using cmd As New SQLiteCommand("UPDATE SalesTotals SET CurrentTotals = 0 WHERE Record BETWEEN 0 AND 99 OR Record BETWEEN 300 AND 320", con)
-                    cmd.ExecuteNonQuery()
-                End Using
+                For Each clear As String In {"UPDATE SalesTotals SET CurrentTotals = 0 WHERE Record BETWEEN 0 AND 99 OR Record BETWEEN 300 AND 320", "UPDATE Products SET DayQty = 0, DaySales = 0", "UPDATE Employee SET DaySales = 0"}
+                    Using cmd As New SQLiteCommand(clear, con)
+                        cmd.ExecuteNonQuery()
+                    End Using
+                Next
             End Using
             pubDMSRsequence += 1
             PutCRVariables(0)

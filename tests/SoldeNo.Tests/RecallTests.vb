@@ -121,6 +121,7 @@ Public Class RecallTests
             wpwptend(0) = "CASH-Z" & Guid.NewGuid().ToString("N").Substring(0, 6)
             Sale(form, "A1", "B2")
             Record(form, 6.5D)
+            Assert.Equal(6.5D, CDec(Sql(Store & "Inventory.db3", "SELECT SUM(DaySales) FROM Products")))
             Using boxes As New ModalAnswers(Click("Button1", "Button2"))
                 form.CloseRegisterToolStripMenuItem.PerformClick()
             End Using
@@ -130,6 +131,7 @@ Public Class RecallTests
             Assert.Equal(0D, Sql(Store & "RPOS.db3", "SELECT Tender0 FROM DrawersNet"))
             Assert.Equal(0D, Sql(Store & "Inventory.db3", "SELECT SUM(ABS(CurrentTotals)) FROM SalesTotals WHERE Record < 100 OR Record BETWEEN 300 AND 320"))
             Assert.Equal(6.5D, Sql(Store & "Inventory.db3", "SELECT CurrentTotals FROM SalesTotals WHERE Record = 341"))
+            Assert.Equal(0D, CDec(Sql(Store & "Inventory.db3", "SELECT SUM(DaySales) FROM Products")))
             Assert.Contains("6.50", Printed(wpwptend(0), since).Single())
         Finally
             wpwptend(0) = ""
@@ -542,7 +544,7 @@ Friend Module RecallFixture
         pubConnectionWithFolder = pubConnectionUpToRE & POSPath
         pubTrainMode = ""
         Environment.SetEnvironmentVariable("COMPUTERNAME", "RECALLPC")
-        Sql(Store & "Inventory.db3", "INSERT INTO Products (ProductCode, DescriptionOne, StandardPrice, StandardSalesQty, TypeCode, TaxCode, DepartmentNumber) VALUES ('A1', 'Apple', 2.5, 1, 0, 0, 1), ('B2', 'Bread', 4, 1, 0, 0, 2)")
+        Sql(Store & "Inventory.db3", "INSERT INTO Products (ProductCode, DescriptionOne, StandardPrice, StandardSalesQty, TypeCode, TaxCode, DepartmentNumber, DayQty, DaySales) VALUES ('A1', 'Apple', 2.5, 1, 0, 0, 1, 0, 0), ('B2', 'Bread', 4, 1, 0, 0, 2, 0, 0)")
         Sql(Store & "Touch.db3", "CREATE TABLE IF NOT EXISTS Touch (Key INTEGER PRIMARY KEY, Level TEXT, ProductCode TEXT, Text TEXT, Image TEXT)")
         If CLng(Sql(Store & "Touch.db3", "SELECT COUNT(*) FROM Touch")) = 0 Then
             Sql(Store & "Touch.db3", "INSERT INTO Touch (Level, Text) WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i + 1 FROM n WHERE i < 26) SELECT 'A', '' FROM n")
