@@ -510,7 +510,7 @@ Public Class RecallTests
     End Sub
 
     <Fact>
-    Public Sub TheLicenceScreensShowTheTrialEndAndRefuseEveryCode()
+    Public Sub TheLicenceScreensShowTheTrialEndAndRefuseEveryCodeAndHelpNamesTheManual()
         Dim form = NewRegister()
         Try
             Dim ends = getExpirationDate(0)
@@ -523,6 +523,10 @@ Public Class RecallTests
                 Assert.Equal({"You must have a Registration Code to use BriraRo Plus.  Go to www.vendor.example for free Registration Code.", "Registration", "Invalid Registration Code"}, boxes.Texts.Skip(1))
             End Using
             Assert.Equal("Not Registered", pubRegistrationNo)
+            Using boxes As New ModalAnswers()
+                form.UpdatevarsToolStripMenuItem.PerformClick()
+                Assert.Contains("BriraRoPlus.pdf", boxes.Texts.Single())
+            End Using
             Assert.Equal(ends, getExpirationDate(0))
         Finally
             pubRegistrationNo = ""
@@ -623,7 +627,7 @@ Friend Module RecallFixture
         For Each schema In Directory.GetFiles(Path.Combine(SuiteRoot(), "POSData"), "*.sql")
             Sql(Path.Combine(LocalPath, folder, prefix & Path.GetFileNameWithoutExtension(schema) & ".db3"), File.ReadAllText(schema))
         Next
-        File.Copy(Store & "Touch.db3", Path.Combine(LocalPath, folder, prefix & "Touch.db3"))
+        File.Copy(Store & "Touch.db3", Path.Combine(LocalPath, folder, prefix & "Touch.db3"), True)
     End Sub
 
     Public Sub Handler(target As Object, name As String, e As EventArgs)
