@@ -19,7 +19,6 @@ Friend Module CustomerFixture
         Sql(Store & "Inventory.db3", "INSERT INTO Products (ProductCode, DescriptionOne, StandardPrice, TaxCode, TypeCode, StandardSalesQty, CustomerBPrice, InventoryQuantity) VALUES ('P1', 'Widget', 10, 1, 0, 1, 8, 50)")
         Sql(Store & "Inventory.db3", "INSERT INTO Customers (CustomerCode, LastName, FirstName, PriceCode, TaxXID, TaxCode, AutoTaxCode) VALUES ('C1', 'Smith', 'Ann', 'B', 'EX-77', 1, 0), ('C2', 'Jones', 'Bo', '', 'EX-88', 1, 1)")
         Sql(Store & "Inventory.db3", "UPDATE Customers SET MonthToDateSales = 0, YearToDateSales = 0, LifeSales = 0, YearReturns = 0, LifeReturns = 0, AppreciationVisits = 0, AppreciationSales = 0")
-        Environment.SetEnvironmentVariable("COMPUTERNAME", "TESTPC")
         Dim form = SoldeNo.My.MyProject.Forms.MainCR
         Using boxes As New ModalAnswers()         ' whatever the start asks (the trial) is answered OK
             form.Show()

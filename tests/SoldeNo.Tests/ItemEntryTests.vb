@@ -17,7 +17,6 @@ Friend Module ItemEntryFixture
         pubConnectionWithFolder = "Data Source=" & POSPath
         pubTrainMode = ""
         pubmyScreens = Screen.AllScreens
-        Environment.SetEnvironmentVariable("COMPUTERNAME", "TESTPC")
         Environment.CurrentDirectory = LocalPath
         If prepare IsNot Nothing Then prepare()
         PassBackFromFormByte = 0

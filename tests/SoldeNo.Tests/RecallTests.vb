@@ -546,7 +546,6 @@ Friend Module RecallFixture
         pubConnectionUpToRE = "Data Source="
         pubConnectionWithFolder = pubConnectionUpToRE & POSPath
         pubTrainMode = ""
-        Environment.SetEnvironmentVariable("COMPUTERNAME", "RECALLPC")
         Sql(Store & "Inventory.db3", "INSERT INTO Products (ProductCode, DescriptionOne, StandardPrice, StandardSalesQty, TypeCode, TaxCode, DepartmentNumber, DayQty, DaySales) VALUES ('A1', 'Apple', 2.5, 1, 0, 0, 1, 0, 0), ('B2', 'Bread', 4, 1, 0, 0, 2, 0, 0)")
         Sql(Store & "Touch.db3", "CREATE TABLE IF NOT EXISTS Touch (Key INTEGER PRIMARY KEY, Level TEXT, ProductCode TEXT, Text TEXT, Image TEXT)")
         If CLng(Sql(Store & "Touch.db3", "SELECT COUNT(*) FROM Touch")) = 0 Then
