@@ -99,7 +99,8 @@ Public Module Suite
             For Each pdf In If(Directory.Exists(folder), Directory.GetFiles(folder, "*.pdf"), {})
                 If File.GetLastWriteTimeUtc(pdf) < since Then Continue For
                 Dim reader = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                Dim text = reader.StandardOutput.ReadToEnd()
+                ' pdftotext gives a ligature as one character; Mono's FormKC leaves it, so each is spelled out.
+                Dim text = reader.StandardOutput.ReadToEnd().Replace(ChrW(&HFB00), "ff").Replace(ChrW(&HFB01), "fi").Replace(ChrW(&HFB02), "fl").Replace(ChrW(&HFB03), "ffi").Replace(ChrW(&HFB04), "ffl")
                 reader.WaitForExit()
                 If text.Contains(marker) Then found.Add(text)
             Next
