@@ -280,7 +280,50 @@ Partial Public Class TenderScrn
     End Function
 
     Sub PayGuard(ByVal TransType As Integer)
-
+        ' TransType 0 is a sale of pubPassAmounttoCC; 1 (debit) and 2 (credit) reverse the charge
+        ' pubholdLastRefNum on a purchase, or return pubPassAmounttoCC on a return. clsspassback
+        ' gets 2 (approved), 4 (partly approved) or 0 (not processed), and the slip's fields are
+        ' set from PayGuardian's answer.
+        Dim PGTrans As Object
+        Dim PGAnswer As Object
+        Dim TransName As String = "SALE"
+        Dim RefID As String = ""
+        clsspassback = 0
+        DollarsApproved = 0
+        If TransType <> 0 And pubReturnFlag = 0 Then
+            TransName = "REVERSAL"
+            RefID = pubholdLastRefNum
+        ElseIf TransType <> 0 Then
+            TransName = "RETURN"
+            If DebitTrans = 1 Then RefID = pubHoldRefNums(2)
+        End If
+        Try
+            PGTrans = CreateObject("PayGuardian.Transaction")
+            PGAnswer = PGTrans.ProcessTransaction(TransName, If(DebitTrans = 1, "DEBIT", "CREDIT"), CDec(pubPassAmounttoCC), RefID, TNumString)
+        Catch ex As Exception
+            MessageBox.Show("PayGuardian cannot be started: " & ex.Message, "BriraRo Plus", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
+        If UCase(PGAnswer.ResultCode) <> "APPROVED" Then
+            MessageBox.Show("Processing Failed:  " & PGAnswer.Message, "Returning to Tender Window", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+        DollarsApproved = PGAnswer.ApprovedAmount
+        pubholdLastRefNum = PGAnswer.RefID
+        pubStrRefID = PGAnswer.RefID
+        pubStrAuthCode = PGAnswer.AuthCode
+        pubStrCardNumber = PGAnswer.CardNumber
+        pubStrCardType = PGAnswer.CardType
+        pubPinVerified = PGAnswer.PinVerified
+        pubEntryMethod = PGAnswer.EntryMethod
+        pubChipCardAID = PGAnswer.ChipCardAID
+        clssCardType = GetCardType(pubStrCardType)
+        If TransName = "SALE" And DollarsApproved < CDec(pubPassAmounttoCC) Then
+            clsspassback = 4
+        Else
+            clsspassback = 2
+        End If
+        If TransName <> "REVERSAL" Then PrintPayGuardSlip(CByte(TransType))
     End Sub
 
 

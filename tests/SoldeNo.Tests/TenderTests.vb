@@ -24,6 +24,7 @@ Friend NotInheritable Class TenderFixture
             servers = True
         End If
         XCeXpressLink.ApproveUpTo = 0 : XCeXpressLink.Charges.Clear() : XCeXpressLink.Calls.Clear()
+        PayGuardian.Transaction.ApproveUpTo = 0 : PayGuardian.Transaction.Charges.Clear()
         MerchantWARE.TXRetail31.Approve = False
         Dim folder = FreshFolder()
         Directory.CreateDirectory(folder & "TempData")
@@ -270,6 +271,35 @@ Public Class TenderTests
     End Sub
 
     <Fact>
+    Public Sub PayGuardianDeclinesUnlessApprovedAndAPartialApprovalAsksForASplitTender()
+        Using boxes As New ModalAnswers(), sale As New TenderFixture(12.5D, Sub(s) sys(16) = 4)
+            sale.Type(4, "12.50")
+            sale.Screen.Button1.PerformClick()
+            Assert.Equal("Processing Failed:  DECLINED", boxes.Texts.Last())
+            Assert.False(sale.Screen.IsDisposed)
+            Assert.Equal(0L, sale.Db("History.db3", "SELECT COUNT(*) FROM TransactionLog"))
+        End Using
+        Using boxes As New ModalAnswers(), sale As New TenderFixture(12.5D, Sub(s) sys(16) = 4)
+            PayGuardian.Transaction.ApproveUpTo = 100D
+            sale.Type(4, "12.50")                                   ' a credit card row; PayGuardian reads a Visa
+            sale.Screen.Button1.PerformClick()
+            Assert.True(sale.Recorded)
+            Assert.True(sale.Screen.txttend4.ReadOnly)
+            Assert.Equal(PayGuardian.Transaction.Charges.Keys.Single(), pubHoldRefNums(4))
+            Assert.Equal(12.5D, sale.Drawer(3))
+            Assert.Equal("VISA", sale.Db("History.db3", "SELECT TenderType FROM TransactionLog"))
+        End Using
+        Using boxes As New ModalAnswers(DialogResult.Cancel), sale As New TenderFixture(12.5D, Sub(s) sys(16) = 4)
+            PayGuardian.Transaction.ApproveUpTo = 5D
+            sale.Type(4, "12.50")
+            sale.Screen.Button1.PerformClick()
+            Assert.Contains("PARTIAL APPROVAL", boxes.Texts.Last())
+            Assert.Empty(PayGuardian.Transaction.Charges)
+            Assert.False(sale.Screen.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MerchantWareVoidsOnCancelAndRefundsAReturnThroughItsSoapService()
         Using boxes As New ModalAnswers(), sale As New TenderFixture(12.5D, Sub(s) sys(16) = 2)
             pubHoldRefNums(3) = "MW1" : pubHoldRefPosition(3) = 3      ' as an approved hosted-page sale leaves them
@@ -321,16 +351,14 @@ Public Class TenderTests
     End Sub
 
     <Fact>
-    Public Sub PaylinkAndPayGuardianCardsAreNotApprovedSoTheSaleWaits()
-        For Each processor As Byte In {3, 4}
-            Using boxes As New ModalAnswers(), sale As New TenderFixture(12.5D, Sub(s) sys(16) = processor)
-                sale.Type(3, "12.50")
-                sale.Screen.Button1.PerformClick()
-                Assert.False(sale.Screen.IsDisposed)
-                Assert.Equal("", pubHoldRefNums(3))
-                Assert.Equal(0L, sale.Db("History.db3", "SELECT COUNT(*) FROM TransactionLog"))
-            End Using
-        Next
+    Public Sub PaylinkCardsAreNotApprovedSoTheSaleWaits()
+        Using boxes As New ModalAnswers(), sale As New TenderFixture(12.5D, Sub(s) sys(16) = 3)
+            sale.Type(3, "12.50")
+            sale.Screen.Button1.PerformClick()
+            Assert.False(sale.Screen.IsDisposed)
+            Assert.Equal("", pubHoldRefNums(3))
+            Assert.Equal(0L, sale.Db("History.db3", "SELECT COUNT(*) FROM TransactionLog"))
+        End Using
     End Sub
 
     <Fact>
