@@ -1002,17 +1002,17 @@ bumpout:
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
         ' Acts on the text box that has focus.
-        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut() 'cut contents of contol
+        If TypeOf ActiveControl Is TextBoxBase AndAlso CType(ActiveControl, TextBoxBase).SelectionLength > 0 Then CType(ActiveControl, TextBoxBase).Cut() 'cut contents of contol
 
     End Sub
 
     Private Sub CutToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripButton.Click
-        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut() 'cut contents of contol
+        If TypeOf ActiveControl Is TextBoxBase AndAlso CType(ActiveControl, TextBoxBase).SelectionLength > 0 Then CType(ActiveControl, TextBoxBase).Cut() 'cut contents of contol
 
     End Sub
 
     Private Sub CopyToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripButton.Click
-        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy() 'copy contents of control
+        If TypeOf ActiveControl Is TextBoxBase AndAlso CType(ActiveControl, TextBoxBase).SelectionLength > 0 Then CType(ActiveControl, TextBoxBase).Copy() 'copy contents of control
 
     End Sub
 
@@ -1021,7 +1021,7 @@ bumpout:
 
     End Sub
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
-        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy() 'copy contents of control
+        If TypeOf ActiveControl Is TextBoxBase AndAlso CType(ActiveControl, TextBoxBase).SelectionLength > 0 Then CType(ActiveControl, TextBoxBase).Copy() 'copy contents of control
 
     End Sub
 

@@ -160,6 +160,7 @@ Public Class zMainDBForm
 
         dgv.Font = New System.Drawing.Font("Arial", pubGridFont, FontStyle.Regular)
         dgv.DefaultCellStyle.Font = dgv.Font
+        dgv.RowTemplate.Height = dgv.Font.Height + 9 : For Each row As DataGridViewRow In dgv.Rows : row.Height = dgv.RowTemplate.Height : Next ' Mono sizes rows short of the font and then draws no text
 
         clssChangeWasMade = 0
     End Sub
@@ -712,7 +713,7 @@ Public Class zMainDBForm
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
         ' The grid's ClipboardCopyMode is Disable outside export, so these items copy only while a
         ' cell is being edited.
-        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy()
+        If TypeOf ActiveControl Is TextBoxBase AndAlso CType(ActiveControl, TextBoxBase).SelectionLength > 0 Then CType(ActiveControl, TextBoxBase).Copy()
 
     End Sub
 
@@ -728,20 +729,20 @@ Public Class zMainDBForm
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
 
-        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut()
+        If TypeOf ActiveControl Is TextBoxBase AndAlso CType(ActiveControl, TextBoxBase).SelectionLength > 0 Then CType(ActiveControl, TextBoxBase).Cut()
 
     End Sub
 
     Private Sub CopyToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem1.Click
 
-        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy()
+        If TypeOf ActiveControl Is TextBoxBase AndAlso CType(ActiveControl, TextBoxBase).SelectionLength > 0 Then CType(ActiveControl, TextBoxBase).Copy()
 
 
     End Sub
 
     Private Sub CutToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem1.Click
 
-        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut()
+        If TypeOf ActiveControl Is TextBoxBase AndAlso CType(ActiveControl, TextBoxBase).SelectionLength > 0 Then CType(ActiveControl, TextBoxBase).Cut()
 
     End Sub
 
@@ -788,13 +789,13 @@ Public Class zMainDBForm
 
     Private Sub CutToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripButton.Click
 
-        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut()
+        If TypeOf ActiveControl Is TextBoxBase AndAlso CType(ActiveControl, TextBoxBase).SelectionLength > 0 Then CType(ActiveControl, TextBoxBase).Cut()
 
     End Sub
 
     Private Sub CopyToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripButton.Click
 
-        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy()
+        If TypeOf ActiveControl Is TextBoxBase AndAlso CType(ActiveControl, TextBoxBase).SelectionLength > 0 Then CType(ActiveControl, TextBoxBase).Copy()
 
     End Sub
 
@@ -1460,6 +1461,7 @@ Public Class zMainDBForm
 
             dgv.Font = New System.Drawing.Font("Arial", pubGridFont, FontStyle.Regular)
             dgv.DefaultCellStyle.Font = dgv.Font
+            dgv.RowTemplate.Height = dgv.Font.Height + 9 : For Each row As DataGridViewRow In dgv.Rows : row.Height = dgv.RowTemplate.Height : Next ' Mono sizes rows short of the font and then draws no text
             dgv.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
             Cursor.Current = Cursors.Default
         End If
@@ -1473,6 +1475,7 @@ Public Class zMainDBForm
             pubGridFont = pubGridFont - 2
             dgv.Font = New System.Drawing.Font("Arial", pubGridFont, FontStyle.Regular)
             dgv.DefaultCellStyle.Font = dgv.Font
+            dgv.RowTemplate.Height = dgv.Font.Height + 9 : For Each row As DataGridViewRow In dgv.Rows : row.Height = dgv.RowTemplate.Height : Next ' Mono sizes rows short of the font and then draws no text
 
             dgv.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
             Cursor.Current = Cursors.Default

@@ -111,6 +111,7 @@ Public Class DBMain
 
         dgv.Font = New System.Drawing.Font("Arial", pubGridFont, System.Drawing.FontStyle.Regular)
         dgv.DefaultCellStyle.Font = dgv.Font
+        dgv.RowTemplate.Height = dgv.Font.Height + 9 : For Each row As DataGridViewRow In dgv.Rows : row.Height = dgv.RowTemplate.Height : Next ' Mono sizes rows short of the font and then draws no text
 
         GetUpdate3(0, "")
 
@@ -526,11 +527,11 @@ Public Class DBMain
     End Sub
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
-        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut()
+        If TypeOf ActiveControl Is TextBoxBase AndAlso CType(ActiveControl, TextBoxBase).SelectionLength > 0 Then CType(ActiveControl, TextBoxBase).Cut()
     End Sub
 
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
-        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy()
+        If TypeOf ActiveControl Is TextBoxBase AndAlso CType(ActiveControl, TextBoxBase).SelectionLength > 0 Then CType(ActiveControl, TextBoxBase).Copy()
     End Sub
 
     Private Sub PasteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem.Click
@@ -598,11 +599,11 @@ Public Class DBMain
     End Sub
 
     Private Sub CutToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripButton.Click
-        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Cut()
+        If TypeOf ActiveControl Is TextBoxBase AndAlso CType(ActiveControl, TextBoxBase).SelectionLength > 0 Then CType(ActiveControl, TextBoxBase).Cut()
     End Sub
 
     Private Sub CopyToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripButton.Click
-        If TypeOf ActiveControl Is TextBoxBase Then CType(ActiveControl, TextBoxBase).Copy()
+        If TypeOf ActiveControl Is TextBoxBase AndAlso CType(ActiveControl, TextBoxBase).SelectionLength > 0 Then CType(ActiveControl, TextBoxBase).Copy()
     End Sub
 
     Private Sub PasteToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripButton.Click
@@ -1086,8 +1087,9 @@ Public Class DBMain
 
     Private Sub DataGridView1_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles dgv.DataError
         ' Mono parses the edited text before CellValidating runs, so a non-number typed in a numeric
-        ' column comes here instead: it gets CellValidating's numeric check.
+        ' column comes here instead: it gets CellValidating's numeric check (an emptied cell becomes 0 silently).
         If ColumnDataType(e.ColumnIndex) <> 0 AndAlso Not IsNumeric(dgv(e.ColumnIndex, e.RowIndex).EditedFormattedValue) Then
+            If CStr(dgv(e.ColumnIndex, e.RowIndex).EditedFormattedValue) = "" Then dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "0" : dgv.CancelEdit() : Exit Sub
             dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "0"
             dgv.Rows(e.RowIndex).ErrorText = "Must be a numeric data type."
             MessageBox.Show("Please Enter a numeric value.", "Not a Number", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1160,6 +1162,7 @@ Public Class DBMain
         pubGridFont = pubGridFont + 2
         dgv.Font = New System.Drawing.Font("Arial", pubGridFont, System.Drawing.FontStyle.Regular)
         dgv.DefaultCellStyle.Font = dgv.Font
+        dgv.RowTemplate.Height = dgv.Font.Height + 9 : For Each row As DataGridViewRow In dgv.Rows : row.Height = dgv.RowTemplate.Height : Next ' Mono sizes rows short of the font and then draws no text
         dgv.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
         Cursor.Current = Cursors.Default
 
@@ -1174,6 +1177,7 @@ Public Class DBMain
         pubGridFont = pubGridFont - 2
         dgv.Font = New System.Drawing.Font("Arial", pubGridFont, System.Drawing.FontStyle.Regular)
         dgv.DefaultCellStyle.Font = dgv.Font
+        dgv.RowTemplate.Height = dgv.Font.Height + 9 : For Each row As DataGridViewRow In dgv.Rows : row.Height = dgv.RowTemplate.Height : Next ' Mono sizes rows short of the font and then draws no text
         dgv.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
         Cursor.Current = Cursors.Default
     End Sub

@@ -348,6 +348,7 @@ OpenFastError:
         pubGridFont = pubGridFont + 2
         dgv.Font = New Font("Arial", pubGridFont, System.Drawing.FontStyle.Regular)
         dgv.DefaultCellStyle.Font = dgv.Font
+        dgv.RowTemplate.Height = dgv.Font.Height + 9 : For Each row As DataGridViewRow In dgv.Rows : row.Height = dgv.RowTemplate.Height : Next ' Mono sizes rows short of the font and then draws no text
         dgv.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub
@@ -362,6 +363,7 @@ OpenFastError:
         pubGridFont = pubGridFont - 2
         dgv.Font = New Font("Arial", pubGridFont, System.Drawing.FontStyle.Regular)
         dgv.DefaultCellStyle.Font = dgv.Font
+        dgv.RowTemplate.Height = dgv.Font.Height + 9 : For Each row As DataGridViewRow In dgv.Rows : row.Height = dgv.RowTemplate.Height : Next ' Mono sizes rows short of the font and then draws no text
         dgv.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.DisplayedCells)
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
     End Sub
@@ -381,8 +383,9 @@ OpenFastError:
     ''' </summary>
     Private Sub dgv_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs) Handles dgv.DataError
         ' Mono parses the edited text before CellValidating runs, so a non-number typed in a numeric
-        ' column comes here instead: it gets CellValidating's numeric check.
+        ' column comes here instead: it gets CellValidating's numeric check (an emptied cell becomes 0 silently).
         If ColumnDataType(e.ColumnIndex) <> 0 AndAlso Not IsNumeric(dgv(e.ColumnIndex, e.RowIndex).EditedFormattedValue) Then
+            If CStr(dgv(e.ColumnIndex, e.RowIndex).EditedFormattedValue) = "" Then dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "0" : dgv.CancelEdit() : Exit Sub
             dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "0"
             dgv.Rows(e.RowIndex).ErrorText = "Must be a numeric data type."
             MessageBox.Show("Please Enter a numeric value.", "Not a Number", MessageBoxButtons.OK, MessageBoxIcon.Error)

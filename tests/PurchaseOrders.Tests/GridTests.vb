@@ -39,6 +39,14 @@ Public Class GridTests
         Fresh()
         Line("P1", "A", 10) : Line("P1", "B", 2)
         Dim grid = PO.Grid("P1")
+        grid.dgv.CurrentCell = grid.dgv.Rows(1).Cells(5)
+        grid.dgv.BeginEdit(True)
+        grid.dgv.EditingControl.Text = ""
+        Using boxes As New ModalAnswers()
+            grid.dgv.EndEdit()
+            Assert.Empty(boxes.Texts)
+        End Using
+        Assert.Equal({"0", ""}, {grid.dgv.Rows(1).Cells(5).FormattedValue, grid.dgv.Rows(1).ErrorText})
         grid.dgv.CurrentCell = grid.dgv.Rows(0).Cells(5)
         grid.dgv.BeginEdit(True)
         grid.dgv.EditingControl.Text = "x"
@@ -139,8 +147,10 @@ Public Class GridTests
         Assert.Equal(6D, grid.dgv.Rows(0).Cells("CurrentInv").Value)
         Press(grid.ToolStripButton1)
         Assert.Equal(10.0!, grid.dgv.Rows(0).Cells(0).InheritedStyle.Font.Size)
+        Press(grid.ToolStripButton1)
+        Assert.True(grid.dgv.Rows(0).Height >= grid.dgv.Font.Height + 2) ' Mono draws no text taller than the row inside its border
         Press(grid.ToolStripButton8)
-        Assert.Equal(8.0!, grid.dgv.Rows(0).Cells(0).InheritedStyle.Font.Size)
+        Assert.Equal(10.0!, grid.dgv.Rows(0).Cells(0).InheritedStyle.Font.Size)
     End Sub
 
     <Fact>

@@ -136,6 +136,14 @@ Public Class StockTests
     <Fact>
     Public Sub SaveWritesTheEditedCountAndSaveAndExitCloses()
         Dim form = Grid()
+        form.dgv.CurrentCell = form.dgv(3, 0)
+        form.dgv.BeginEdit(True)
+        form.dgv.EditingControl.Text = ""
+        Using boxes As New ModalAnswers()
+            form.dgv.EndEdit()
+            Assert.Empty(boxes.Texts)
+        End Using
+        Assert.Equal({0D, ""}, {form.dgv(3, 0).Value, form.dgv.Rows(0).ErrorText})
         form.dgv.CurrentCell = form.dgv(3, 1)
         form.dgv.BeginEdit(True)
         form.dgv.EditingControl.Text = "x"
@@ -346,8 +354,10 @@ Public Class StockTests
         Fire(form, "ToolStripButton7_Click")
         Fire(form, "ToolStripButton8_Click")
         Assert.Equal(10.0F, form.dgv.Rows(0).Cells(0).InheritedStyle.Font.Size)
+        Fire(form, "ToolStripButton7_Click")
+        Assert.True(form.dgv.Rows(0).Height >= form.dgv.Font.Height + 2) ' Mono draws no text taller than the row inside its border
         Fire(form, "ToolStripButton1_Click")
-        Assert.Equal(8, pubGridFont)
+        Assert.Equal(10, pubGridFont)
         form.Close()
     End Sub
 
