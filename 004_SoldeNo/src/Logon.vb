@@ -7,6 +7,7 @@ Imports System.Data.SQLite
 ''' other way out leaves it 1.
 ''' </summary>
 Public Class Logon
+    Dim failures As Integer
 
     Private Sub Logon_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         PassBackFromFormByte = 1
@@ -31,6 +32,9 @@ Public Class Logon
         End Try
         If dt.Rows.Count = 0 OrElse NulltoEmpty(dt.Rows(0)("Password")) <> Trim(TextBox2.Text) Then
             MessageBox.Show("Cashier ID or Password is not correct.", "BriraRo Plus", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ' The cashier may try again; the third wrong try closes the form with 1.
+            failures += 1
+            If failures < 3 Then TextBox2.SelectAll() : TextBox2.Focus() : Exit Sub
         Else
             Dim row As DataRow = dt.Rows(0)
             EmployID = NulltoEmpty(row("CashierID"))

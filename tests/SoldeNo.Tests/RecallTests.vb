@@ -326,7 +326,16 @@ Public Class RecallTests
                 form.IdentifyCashierToolStripMenuItem.PerformClick()
             End Using
             Assert.Equal({"C1", "1"}, {EmployID, CStr(EmployeeLevel)})
-            Using boxes As New ModalAnswers(LogOn("M1", "wrong"), DialogResult.OK, DialogResult.OK)
+            Dim asking As Form = Nothing
+            Dim wrong As New Action(Of Form)(Sub(f)
+                                                 asking = f
+                                                 LogOn("M1", "wrong")(f)
+                                             End Sub)
+            Dim refusedThenCancel As New Action(Of Form)(Sub(f)     ' a wrong password may be tried again
+                                                             f.DialogResult = DialogResult.OK
+                                                             Click("Button2")(asking)
+                                                         End Sub)
+            Using boxes As New ModalAnswers(wrong, refusedThenCancel, DialogResult.OK)
                 form.SwitchCashiersToolStripMenuItem.PerformClick()
                 Assert.Contains("Cashier was NOT Switched.", boxes.Texts)
             End Using

@@ -69,14 +69,21 @@ Friend Module RegisterFixture
         Sql(store & "Inventory.db3", "INSERT INTO Employee (CashierID, ReceiptName, PasswordLevel, Password) VALUES (@p0, @p0, @p1, @p2)", id, level, password)
     End Sub
 
-    ''' <summary>Answers the Logon dialog with a cashier ID and password and presses OK.</summary>
-    Public Function LogOnAs(id As String, password As String) As Action(Of Form)
+    ''' <summary>
+    ''' Answers the Logon dialog with a cashier ID, then tries each password in turn with OK (a refused
+    ''' one's message box takes the next answer; a dialog that has closed takes no more tries).
+    ''' </summary>
+    Public Function LogOnAs(id As String, ParamArray passwords() As String) As Action(Of Form)
         Return Sub(dialog)
                    Dim boxes = ModalAnswers.AllControls(dialog).OfType(Of TextBox)().OrderBy(Function(b) b.TabIndex).ToList()
                    boxes(0).Text = id
-                   boxes(1).Text = password
                    Dim ok = ModalAnswers.AllControls(dialog).OfType(Of Button)().First(Function(b) b.Name = "Button1")
-                   dialog.BeginInvoke(New MethodInvoker(AddressOf ok.PerformClick))   ' after the answering tick, which a box it opens needs
+                   dialog.BeginInvoke(New MethodInvoker(Sub()   ' after the answering tick, which a box it opens needs
+                                                            For Each password In passwords
+                                                                boxes(1).Text = password
+                                                                ok.PerformClick()
+                                                            Next
+                                                        End Sub))
                End Sub
     End Function
 
@@ -203,14 +210,15 @@ Public Class RegisterTests
     End Sub
 
     <Fact>
-    Public Sub LogOnRefusesAWrongPasswordAndClosesTheRegister()
+    Public Sub LogOnRefusesAWrongPasswordAndLetsTheCashierTryAgain()
         Dim register = StartRegister(Sub(store)
                                          SetSys(store, 12, 1)
                                          AddCashier(store, "ANN", "secret", 5)
-                                     End Sub, LogOnAs("ANN", "wrong"), DialogResult.OK)
+                                     End Sub, LogOnAs("ANN", "wrong", "secret"), DialogResult.OK)
         Try
-            Assert.Equal("", EmployID)
-            Assert.True(register.IsDisposed)
+            Assert.Contains("Cashier ID or Password is not correct.", StartTexts)
+            Assert.False(register.IsDisposed)
+            Assert.Equal("ANN", EmployID)
         Finally
             CloseRegister(register)
         End Try
