@@ -11,8 +11,15 @@ Public Class Splashnew
         Me.Label2.Text = My.Application.Info.Copyright
         Me.Label3.Text = String.Format("Version {0}", "4.0.6.1")
 
+        ' The splash shows before StartUp loads the registration code and the trial's end, so it
+        ' reads the stored ones itself (and makes no database that is missing).
+        Dim ends As Date
+        getLocalPath()
+        pubConnectionWithFolder = "Data Source=" & POSPath
+        If IO.File.Exists(POSPath & "RPOS.db3") Then GetAllAlphaVariables(0)
+        If IO.File.Exists(POSPath & "System.db3") Then Date.TryParse(getExpirationDate(0), Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.RoundtripKind, ends)
         Me.Label4.Text = "Registration Code: " & pubRegistrationNo
-        Me.Label6.Text = "Plus Version Good Until:  " & pubExpireDate.ToString("dd\-MMM\-yyyy")
+        Me.Label6.Text = "Plus Version Good Until:  " & If(ends = Nothing, "", ends.ToString("dd\-MMM\-yyyy"))
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
