@@ -293,16 +293,16 @@ Partial Public Class MainCR
                 ' which gives -0.73.
                 If pubTotalTaxable1 < 0 Then
                     RoundUp = -0.99D
-                    SubThis = -0.05D
+                    SubThis = -0.5D
                 Else
                     RoundUp = 0.99D
-                    SubThis = 0.05D
+                    SubThis = 0.5D
                 End If
 
                 ' The rate is a percentage, so taxable * rate is in cents. For 10.37 at 7 that is
                 ' 72.59. Case 1 adds 0.99 and truncates to 73, giving 0.73. Case 2 truncates to
-                ' 72, giving 0.72. Case 0 adds 0.05 first, so only a fraction of .95 or more moves
-                ' up: 72.96 becomes 0.73, but 72.59 stays 0.72.
+                ' 72, giving 0.72. Case 0 adds 0.5 first, so a fraction of .5 or more moves up:
+                ' 72.59 becomes 0.73, but 72.49 stays 0.72.
                 Select Case pubTax1Round
                     Case 1
                         pubTotalTax1 = pubTotalTaxable1 * pubTax1Rate
@@ -333,10 +333,10 @@ Partial Public Class MainCR
                 End If
                 If pubTotalTaxable2 < 0 Then
                     RoundUp = -0.99D
-                    SubThis = -0.05D
+                    SubThis = -0.5D
                 Else
                     RoundUp = 0.99D
-                    SubThis = 0.05D
+                    SubThis = 0.5D
                 End If
                 Select Case pubTax2Round
                     Case 1
@@ -369,12 +369,12 @@ Partial Public Class MainCR
                     If pubManualTax2 <> 0 Then pubTotalTax2 = pubManualTax2
                     pubTotalTaxable3 = pubTotalTaxable3 + pubTotalTax1 + pubTotalTax2
                 End If
-                ' Only RoundUp is set here. Case 0 below uses whatever SubThis the tax1 or tax2
-                ' block left behind.
                 If pubTotalTaxable3 < 0 Then
                     RoundUp = -0.99D
+                    SubThis = -0.5D
                 Else
                     RoundUp = 0.99D
+                    SubThis = 0.5D
                 End If
                 Select Case pubTax3Round
                     Case 1
