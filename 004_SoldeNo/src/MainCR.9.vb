@@ -42,8 +42,6 @@ Partial Public Class MainCR
             If Strings.Right(pubCurrency, 1) = "." Then pubCurrency = Strings.Left(pubCurrency, Len(pubCurrency) - 1)
 
             GetAllSYSVariables(0)
-            ScreenResolution()
-            AdjustToScreenSize()
 
             GetAllAlphaVariables(0)
             ReceiptWords()
@@ -54,6 +52,8 @@ Partial Public Class MainCR
                 TouchColors(1) = "Color [A=255, R=255, G=255, B=255]"
                 sys(142) = 1
             End If
+            ScreenResolution()
+            AdjustToScreenSize()   'after the touch colours, which AddButtons paints with
             CreateARTable("\POSData\", 2) 'make sure all raw data fields are added to "SalesPerProductPerDay" database/table
             CreateARTable("\Store2\B", 2) 'make sure all raw data fields are added to "SalesPerProductPerDay" database/table, STORE 2
             CreateARTable("\TrainMode\T", 2)
