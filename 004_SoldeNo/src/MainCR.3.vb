@@ -376,6 +376,9 @@ Partial Public Class MainCR
 
             AddButtons()
         Else
+            Label9.Visible = False  'the banner goes with its panel
+            Label10.Visible = False
+            Label12.Visible = False
             Panel3.Visible = False
             Panel4.Visible = False
             Panel5.Visible = False
