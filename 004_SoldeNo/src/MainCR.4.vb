@@ -48,7 +48,7 @@ Partial Public Class MainCR
     Private Sub HighlightLine()
         Dim Answer As Integer
 
-        DataGridView1.RowsDefaultCellStyle.SelectionForeColor = SystemColors.HighlightText
+        DataGridView1.RowsDefaultCellStyle.SelectionForeColor = DataGridView1.DefaultCellStyle.ForeColor
         ' RGBAnswer is read right after this call, so keep the call ahead of the FromArgb lines.
         ' FromArgb takes alpha first, so RGBAnswer(0) is alpha.
         Answer = RGBToColor(RalvatraColors(1))
@@ -58,7 +58,7 @@ Partial Public Class MainCR
         DataGridView1.Rows(OnLine - 1).Selected = True
 
         If pubmyScreens.Length > 1 And sys(32) = 0 And pubMMTempOff = 0 Then
-            MM.dgv1.RowsDefaultCellStyle.SelectionForeColor = SystemColors.HighlightText
+            MM.dgv1.RowsDefaultCellStyle.SelectionForeColor = MM.dgv1.DefaultCellStyle.ForeColor
             MM.dgv1.RowsDefaultCellStyle.SelectionBackColor = Color.FromArgb(RGBAnswer(0), RGBAnswer(1), RGBAnswer(2), RGBAnswer(3))
             MM.dgv1.ClearSelection()
             MM.dgv1.Rows(OnLine - 1).Selected = True
@@ -514,7 +514,7 @@ Partial Public Class MainCR
                 End If
                 RGBColorCreated = RGBToColor(RalvatraColors(3))
                 DataGridView1.RowsDefaultCellStyle.SelectionBackColor = Color.FromArgb(RGBAnswer(0), RGBAnswer(1), RGBAnswer(2), RGBAnswer(3))
-                DataGridView1.RowsDefaultCellStyle.SelectionForeColor = SystemColors.HighlightText
+                DataGridView1.RowsDefaultCellStyle.SelectionForeColor = DataGridView1.DefaultCellStyle.ForeColor
                 DataGridView1.ClearSelection()
                 DataGridView1.Rows(OnLine - 1).Selected = True
 
@@ -543,7 +543,7 @@ Partial Public Class MainCR
                     End If
                     RGBColorCreated = RGBToColor(RalvatraColors(3))
                     MM.dgv1.RowsDefaultCellStyle.SelectionBackColor = Color.FromArgb(RGBAnswer(0), RGBAnswer(1), RGBAnswer(2), RGBAnswer(3))
-                    MM.dgv1.RowsDefaultCellStyle.SelectionForeColor = SystemColors.HighlightText
+                    MM.dgv1.RowsDefaultCellStyle.SelectionForeColor = MM.dgv1.DefaultCellStyle.ForeColor
                     MM.dgv1.ClearSelection()
                     MM.dgv1.Rows(OnLine - 1).Selected = True
                     wpProductNum(LinesInTrans + 1) = ""

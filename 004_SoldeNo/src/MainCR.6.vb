@@ -458,6 +458,7 @@ Partial Public Class MainCR
             TextBox1.BackColor = ColorDialog1.Color
             Panel3.BackColor = ColorDialog1.Color
             DataGridView1.RowsDefaultCellStyle.SelectionBackColor = ColorDialog1.Color
+            DataGridView1.Invalidate()
             RalvatraColors(1) = ConvertToRGBString(ColorDialog1.Color.ToString)
             PutCRVariables(0)
         End If

@@ -428,7 +428,9 @@ BypassCheck:
         Label6.ForeColor = ColorDialog1.Color
         Label7.ForeColor = ColorDialog1.Color
         Label8.ForeColor = ColorDialog1.Color
-        DataGridView1.ForeColor = ColorDialog1.Color
+        DataGridView1.DefaultCellStyle.ForeColor = ColorDialog1.Color
+        DataGridView1.RowsDefaultCellStyle.SelectionForeColor = ColorDialog1.Color
+        DataGridView1.Invalidate()
         ' The chosen color is stored as a string and saved by PutCRVariables(0).
         RalvatraColors(2) = ConvertToRGBString(ColorDialog1.Color.ToString)
         Call PutCRVariables(0)
@@ -450,6 +452,7 @@ BypassCheck:
         ColorDialog1.Color = Color.FromArgb(RGBAnswer(0), RGBAnswer(1), RGBAnswer(2), RGBAnswer(3))
         If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         DataGridView1.ColumnHeadersDefaultCellStyle.ForeColor = ColorDialog1.Color
+        DataGridView1.Invalidate()
         RalvatraColors(4) = ConvertToRGBString(ColorDialog1.Color.ToString)
         Call PutCRVariables(0)
     End Sub
@@ -460,6 +463,7 @@ BypassCheck:
         ColorDialog1.Color = Color.FromArgb(RGBAnswer(0), RGBAnswer(1), RGBAnswer(2), RGBAnswer(3))
         If ColorDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         DataGridView1.ColumnHeadersDefaultCellStyle.BackColor = ColorDialog1.Color
+        DataGridView1.Invalidate()
         RalvatraColors(5) = ConvertToRGBString(ColorDialog1.Color.ToString)
         Call PutCRVariables(0)
     End Sub

@@ -296,11 +296,13 @@ Module MainModule
             .Label6.ForeColor = .Label5.ForeColor
             .Label7.ForeColor = .Label5.ForeColor
             .Label8.ForeColor = .Label5.ForeColor
-            .DataGridView1.ForeColor = .Label5.ForeColor
+            .DataGridView1.DefaultCellStyle.ForeColor = .Label5.ForeColor   'Mono's cells take no grid ForeColor
+            .DataGridView1.RowsDefaultCellStyle.SelectionForeColor = .Label5.ForeColor
             RGBToColor(RalvatraColors(4))
             .DataGridView1.ColumnHeadersDefaultCellStyle.ForeColor = Color.FromArgb(RGBAnswer(0), RGBAnswer(1), RGBAnswer(2), RGBAnswer(3))
             RGBToColor(RalvatraColors(5))
             .DataGridView1.ColumnHeadersDefaultCellStyle.BackColor = Color.FromArgb(RGBAnswer(0), RGBAnswer(1), RGBAnswer(2), RGBAnswer(3))
+            .DataGridView1.Invalidate()   'Mono repaints no style change by itself
         End With
     End Sub
 
