@@ -152,6 +152,16 @@ Public Class ItemEntryTests
                 Assert.Single(boxes.Texts)
             End Using
             Assert.Equal(2, LinesInTrans)
+            Dim payCash As Action(Of Form) = Sub(tender)
+                                                 Dim screen = DirectCast(tender, TenderScrn)
+                                                 screen.txttend0.Text = "20"
+                                                 Tendered(screen)
+                                                 screen.BeginInvoke(New MethodInvoker(AddressOf screen.Button1.PerformClick))
+                                             End Sub
+            Using boxes As New ModalAnswers(payCash, DialogResult.OK)
+                PressKey(register, Keys.F8)
+            End Using
+            Assert.Equal(3.1D, Sql(POSPath & "Inventory.db3", "SELECT DaySales FROM Products WHERE ProductCode = 'NEW9'"))
         Finally
             CloseTill()
         End Try
@@ -444,11 +454,14 @@ Public Class ItemEntryTests
                                         Sql(POSPath & "Touch.db3", "UPDATE Touch SET ProductCode = 'A1', Text = 'Apple', Image = 'a1.png' WHERE Key = 2")
                                         Sql(POSPath & "Touch.db3", "UPDATE Touch SET Text = 'Level B' WHERE Key = 27")
                                         Sql(POSPath & "RPOS.db3", "UPDATE Variables SET ByteVar = 2 WHERE Vsys = 40")
+                                        Sql(POSPath & "RPOS.db3", "INSERT OR REPLACE INTO Variables (Identifier, Vsys, StringVar) VALUES (10006, 10006, 'Color [A=255, R=200, G=0, B=0]'), (10007, 10007, 'Color [A=255, R=255, G=255, B=0]')")
                                     End Sub)
         Try
             StockProduct("A1", 0.5D)
             sys(144) = 1
             Dim apple = register.Panel5.Controls(1)
+            Assert.Equal(Color.FromArgb(255, 200, 0, 0).ToArgb(), apple.ForeColor.ToArgb())
+            Assert.Equal(Color.FromArgb(255, 255, 255, 0).ToArgb(), register.Panel5.BackColor.ToArgb())
             Assert.Equal("Apple", apple.Text)
             Assert.NotNull(apple.BackgroundImage)
             ClickOn(apple)
@@ -517,6 +530,16 @@ Public Class ItemEntryTests
     Public Sub ColoursAreChosenSavedAndReset()
         Dim register = OpenTill()
         Try
+            StockProduct("A1", 1D)
+            KeyIn(register, "A1")
+            Assert.Equal(Color.Black.ToArgb(), register.DataGridView1.Rows(0).Cells(2).InheritedStyle.SelectionForeColor.ToArgb())   ' readable on the light yellow bar
+            Using boxes As New ModalAnswers(AsAnswer(Sub(dialog)
+                                                register.ColorDialog1.Color = Color.FromArgb(255, 0, 0, 200)
+                                                dialog.DialogResult = DialogResult.OK
+                                            End Sub))
+                ClickOn(register.TransactionTextColorToolStripMenuItem)
+            End Using
+            Assert.Equal(Color.FromArgb(255, 0, 0, 200).ToArgb(), register.DataGridView1.Rows(0).Cells(2).InheritedStyle.ForeColor.ToArgb())
             Using boxes As New ModalAnswers(AsAnswer(Sub(dialog)
                                                 register.ColorDialog1.Color = Color.FromArgb(255, 10, 20, 30)
                                                 dialog.DialogResult = DialogResult.OK
@@ -551,6 +574,7 @@ Public Class ItemEntryTests
             End Using
             Assert.Equal(1, sys(40))
             Assert.False(register.Timer1.Enabled)
+            Assert.False(register.Label9.Visible)   ' the banner goes with its panel
             Assert.Equal(1L, Sql(POSPath & "RPOS.db3", "SELECT ByteVar FROM Variables WHERE Vsys = 40"))
         Finally
             CloseTill()
@@ -594,6 +618,23 @@ Public Class ItemEntryTests
                 ClickOn(register.SalesReturnTransactionToolStripMenuItem)
                 Assert.Equal({"Last Transaction Number:  1", "Credit Card Processors", "Credit Card Processors", "Transaction Options"}, boxes.Texts)
             End Using
+        Finally
+            CloseTill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NormalTaxRoundsHalfACentUpOnSalesAndReturns()
+        Dim register = OpenTill()
+        Try
+            StockProduct("T8", 14.99D, "TaxCode = 7")
+            StockProduct("R8", -14.99D, "TaxCode = 7")
+            pubTax1Rate = 8D : pubTax2Rate = 8D : pubTax3Rate = 8D
+            KeyIn(register, "T8")
+            Assert.Equal({1.2D, 1.2D, 1.2D}, {pubTotalTax1, pubTotalTax2, pubTotalTax3})
+            ClickOn(register.DeleteAbortCurrentTransactionToolStripMenuItem)
+            KeyIn(register, "R8")
+            Assert.Equal({-1.2D, -1.2D, -1.2D}, {pubTotalTax1, pubTotalTax2, pubTotalTax3})
         Finally
             CloseTill()
         End Try
