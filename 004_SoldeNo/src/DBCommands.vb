@@ -9,7 +9,7 @@ Imports System.Data.SQLite
 ''' sale counter, 231 last transaction number, 232 daily report sequence (IntegerVar);
 ''' 233 alternate receipt font size; 234 clock tick; 300-405 password level of permission 0-105;
 ''' StringVar 10001-10005 colours, 10006-10007 touch colours, 10010-10015 receipt heading,
-''' 10020-10032 tender names, 10050-10053 quote words, 10060-10068 second monitor, 10070-10080
+''' 10020-10032 tender names, 10050-10053 quote words, 10060-10068 second monitor, 10070-10085
 ''' receipt words, 10095 banner (IntegerVar speed), 10097/10098 printers, 10099 registration
 ''' (IntegerVar uses), 10100-10103 MerchantWARE, 10110-10116 e-mail, 10120-10129 statement
 ''' headings, 10130 second backup folder. Drawer totals are RPOS.db3 DrawersNet; the expiry is
@@ -100,7 +100,7 @@ Module DBCommands
         For i As Integer = 0 To 5 : list.Add({10010 + i, wpinvoice, i}) : Next
         For i As Integer = 0 To 12 : list.Add({10020 + i, wpwptend, i}) : Next
         For i As Integer = 0 To 3 : list.Add({10050 + i, pubOrderWords, i}) : Next
-        For i As Integer = 0 To 10 : list.Add({10070 + i, pubRcptWords, i}) : Next
+        For i As Integer = 0 To 15 : list.Add({10070 + i, pubRcptWords, i}) : Next
         For i As Integer = 0 To 9 : list.Add({10120 + i, pubStatementDefaults, i}) : Next
         Return list
     End Function
@@ -259,13 +259,13 @@ Module DBCommands
     ''' Receipt words: the stock words, or with sys(111) = 1 the own words saved by receipt setup.
     ''' </summary>
     Public Sub ReceiptWords()
-        Dim words() As String = {"Date:", "Time:", "SubTotal", "Total", "Refunded", "Tendered", "Change", "Tax Exempt #", "Sales Receipt", "Items", "Copy"}
+        Dim words() As String = {"Date:", "Time:", "SubTotal", "Total", "Refunded", "Tendered", "Change", "Tax Exempt #", "Sales Receipt", "Items", "Copy", "CASH", "CHECK", "OTHER CARD", "ON ACCOUNT", "DEBIT"}
         Dim rows As New Dictionary(Of Integer, Object())
         Try
-            If sys(111) = 1 Then rows = GetVariables(10070, 10080)
+            If sys(111) = 1 Then rows = GetVariables(10070, 10085)
         Catch ex As Exception
         End Try
-        For i As Integer = 0 To 10
+        For i As Integer = 0 To 15
             pubRcptWords(i) = Text(rows, 10070 + i, words(i))
         Next
     End Sub

@@ -82,7 +82,7 @@ Module MainModule
     ''' <summary>Receipt code of pubNoTaxFlag/pubTaxExemptFlag 1-7: all taxes, tax 1, 2, 3, 1+2, 1+3, 2+3.</summary>
     Public wptcode() As String = {"", "A", "1", "2", "3", "12", "13", "23"}
     Public wpinvoice(5) As String
-    Public pubRcptWords(10) As String
+    Public pubRcptWords(15) As String
     Public pubRcptLines(3) As String
     Public pubOrderWords(3) As String
     Public pubDenominations(2) As Decimal

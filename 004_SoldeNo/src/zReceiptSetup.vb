@@ -38,7 +38,7 @@ Public Class zReceiptSetup
         ShowSettings(DataGridView1, Options)
         CheckBox1.Checked = (sys(111) = 1)
         DataGridView2.Columns.Add("Word", "Receipt Word")
-        For i As Integer = 0 To 10
+        For i As Integer = 0 To 15
             DataGridView2.Rows.Add(pubRcptWords(i))
         Next
     End Sub
@@ -50,7 +50,7 @@ Public Class zReceiptSetup
             wpinvoice(i) = Boxes()(i).Text
         Next
         sys(111) = CByte(IIf(CheckBox1.Checked, 1, 0))
-        For i As Integer = 0 To 10
+        For i As Integer = 0 To 15
             pubRcptWords(i) = Trim(DataGridView2.Rows(i).Cells(0).Value & "")
         Next
         PutCRVariables(2)
