@@ -41,7 +41,9 @@ Public Class zARInputCharge
         Else
             My.Forms.zARMaintenance.PutChargeorPayment(thiscustcode, TextBox1.Text, itemprice, 3)
         End If
-        Me.Close()
+        ' Mono's Close does nothing while another modal form is the active one; DialogResult ends
+        ' the dialog in any case.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
