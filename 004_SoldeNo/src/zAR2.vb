@@ -66,6 +66,11 @@ Public Class zAR2
         ' prnDocument is not declared WithEvents, so its page handler has to be wired here by
         ' hand.
         AddHandler prnDocument.PrintPage, AddressOf prnDocument_PrintPage
+        ' Mono's preview print button (Tag 0 on its ToolBar) only writes to the console, so there it
+        ' prints as the form's own Print does.
+        For Each bar As ToolBar In prnPreview.Controls.OfType(Of ToolBar)()
+            AddHandler bar.ButtonClick, Sub(s, a) If Equals(a.Button.Tag, 0) Then btnPrint_Click(s, a)
+        Next
 
         'Add any initialization after the InitializeComponent() call
 
@@ -84,8 +89,10 @@ Public Class zAR2
             Dim da As New SQLiteDataAdapter(InvSql, strCon)
             da.SelectCommand.Parameters.AddWithValue("@CustomerCode", pubInvoiceOrder)
             da.Fill(dsAllOrders)
-            ' This closes the connection that ReadInvoiceData opened with its reader. The adapter
-            ' above opens and closes its own connection from strCon.
+            ' This closes the reader and the connection that ReadInvoiceData opened (an open reader
+            ' keeps Inventory.db3 locked). The adapter above opens and closes its own connection
+            ' from strCon.
+            rdrInvoice.Close()
             cnn.Close()
             dgv1.DataSource = Nothing
             dgv1.DataSource = dsAllOrders.Tables(0)
