@@ -85,7 +85,7 @@ Module SetupSettings
         grid.Columns(2).FillWeight = 15
         For Each s As String In settings
             Dim n As Integer = CInt(s.Split("|"c)(0))
-            grid.Rows.Add(n, s.Split("|"c)(1), values(n))
+            grid.Rows.Add(n, s.Split("|"c)(1), CStr(values(n)))
         Next
     End Sub
 
