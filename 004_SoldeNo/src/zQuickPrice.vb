@@ -24,6 +24,8 @@ Public Class zQuickPrice
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' A price or cost that is not a number writes nothing.
+        If (NumberCheck(0, TextBox2.Text) = 0 And Not IsNumeric(Trim(TextBox2.Text))) Or (NumberCheck(0, TextBox3.Text) = 0 And Not IsNumeric(Trim(TextBox3.Text))) Then Beep() : Exit Sub
         Try
             Using con As New SQLiteConnection(pubConnectionWithFolder & pubTrainMode & "Inventory.db3;busy_timeout=1000")
                 con.Open()
