@@ -422,6 +422,7 @@ Public Class BackOfficeTests
                 CType(Sub(f)
                           Dim q = DirectCast(f, zQuickPrice)
                           q.TextBox1.Text = "P1" : q.Button3.PerformClick()
+                          q.TextBox2.Text = "abc" : q.Button1.PerformClick()                     ' not a price: nothing written, form kept
                           q.TextBox2.Text = "4" : q.TextBox3.Text = "1.25"
                           q.Button1.PerformClick() : q.Close()
                       End Sub, Action(Of Form)))

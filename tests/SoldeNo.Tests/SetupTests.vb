@@ -36,10 +36,13 @@ Friend Module SetupFixture
         Return Sub(f) f.BeginInvoke(New MethodInvoker(Sub() steps(DirectCast(f, T))))
     End Function
 
-    ''' <summary>Sets the value column of the settings grid row numbered n.</summary>
+    ''' <summary>Types a value into the value column of the settings grid row numbered n, as a user edits it.</summary>
     Public Sub SetSettingRow(ByVal grid As DataGridView, ByVal n As Integer, ByVal value As String)
         For Each row As DataGridViewRow In grid.Rows
-            If CInt(row.Cells(0).Value) = n Then row.Cells(2).Value = value
+            If CInt(row.Cells(0).Value) <> n Then Continue For
+            grid.CurrentCell = row.Cells(2)
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = value
         Next
     End Sub
 
@@ -240,6 +243,15 @@ Public Class SetupTests
                                                                             f.Button1.PerformClick()    ' delete C4: has a balance, answered No
                                                                             f.Button4.PerformClick()
                                                                         End Sub)
+        Using boxes As New ModalAnswers(SetupDriveLater(Of zAR3)(Sub(f)
+                                                                 f.btnFind.PerformClick()       ' a detailed statement printed first
+                                                                 f.btnExit.PerformClick()
+                                                             End Sub), SetupDrive(Of zAR2)(Sub(f)
+                                                                                            f.btnPrint.PerformClick()
+                                                                                            f.btnClose.PerformClick()
+                                                                                        End Sub))
+            OfficeMenu(Function(z) z.Accounts2ToolStripMenuItem)
+        End Using
         Using boxes As New ModalAnswers(maintain, "2020/12/31", DialogResult.OK, "2020-12-31", DialogResult.OK, DialogResult.OK, DialogResult.Yes, DialogResult.No)
             OfficeMenu(Function(z) z.AccountMaintenanceToolStripMenuItem)
             Assert.Contains("yyyy-mm-dd", boxes.Texts(2))
@@ -354,6 +366,30 @@ Public Class SetupTests
         Assert.Equal("Corner Store", wpinvoice(0))
         Assert.Equal(4, sys(105))
         sys(105) = 0 : sys(111) = 0
+    End Sub
+
+    <Fact>
+    Public Sub ASaleWithTheOwnReceiptWordsOnPrintsThemAndKeepsTheCopy()
+        Dim since = Date.UtcNow
+        Dim register = StartRegister(Sub(store)
+                                         SetSys(store, 111, 1)
+                                         Sql(store & "RPOS.db3", "INSERT INTO Variables (Vsys, StringVar) VALUES (10081, 'PAID IN CASH')")
+                                         AddProduct(store, "MUG1", "OWN WORDS MUG", 4.5D)
+                                     End Sub)
+        Try
+            Enter(register, "MUG1")
+            Using boxes As New ModalAnswers(SetupDrive(Of TenderScrn)(Sub(f)
+                                                                     f.txttend0.Text = "5"
+                                                                     Tendered(f)
+                                                                     f.BeginInvoke(New MethodInvoker(AddressOf f.Button1.PerformClick))
+                                                                 End Sub), CType(Sub(f) f.Close(), Action(Of Form)))
+                Press(register, Keys.F8)
+            End Using
+            Assert.Contains(Printed("OWN WORDS MUG", since), Function(p) p.Contains("PAID IN CASH"))
+            Assert.Equal(1L, Sql(Store & "Receipts.db3", "SELECT COUNT(*) FROM ReceiptCopys"))
+        Finally
+            CloseRegister(register)
+        End Try
     End Sub
 
     <Fact>
