@@ -43,6 +43,7 @@ Public Class CstmrMngr
         custState = NulltoEmpty(row("State"))
         ZIP = NulltoEmpty(row("PostalCode"))
         Phone = NulltoEmpty(row("Phone"))
+        pubEmailOutAddress = NulltoEmpty(row("Email"))
         pubCustPriceCode = NulltoEmpty(row("PriceCode"))
         pubTaxXNum = NulltoEmpty(row("TaxXID"))
         clssTaxCode = NulltoInteger(row("TaxCode"))
@@ -145,6 +146,7 @@ Public Class CstmrMngr
         custState = ""
         ZIP = ""
         Phone = ""
+        pubEmailOutAddress = ""
         pubCustPriceCode = ""
         pubTaxXNum = ""
         Me.Close()

@@ -471,6 +471,22 @@ Module DBCommands
         Return answer
     End Function
 
+    ''' <summary>The number of the last sale this PC recorded (SavedTransInfo), 0 when none.</summary>
+    Public Function GetLastTransNumber() As Integer
+        Try
+            Using con As New SQLiteConnection(DBConnection("Receipts.db3"))
+                con.Open()
+                Using cmd As New SQLiteCommand("SELECT IFNULL(MAX(TransNumber), 0) FROM SavedTransInfo WHERE TransNumber > 0 AND PastPCName = @pc", con)
+                    cmd.Parameters.AddWithValue("@pc", pubPCName & "")
+                    Return Convert.ToInt32(cmd.ExecuteScalar())
+                End Using
+            End Using
+        Catch ex As Exception
+            MessageBox.Show(ex.Message & vbCrLf & vbCrLf & "At:   GetLastTransNumber", ErrTitle)
+            Return 0
+        End Try
+    End Function
+
     ''' <summary>Drawer totals of one PC into wptend(0..12) (0 where it has none).</summary>
     Public Sub GetDrawersNet(ByVal pcName As String)
         Array.Clear(wptend, 0, 13)

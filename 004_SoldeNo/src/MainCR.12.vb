@@ -73,6 +73,8 @@ Partial Public Class MainCR
     ''' PubGiftRcpt describes, 3 prints the last sale's stored receipt as it was.
     ''' </summary>
     Public Sub RePrint(ByVal which As Integer)
+        ' After a start no sale has been rung up yet: the last one this register recorded is meant.
+        If pubTNumInteger = 0 Then pubTNumInteger = GetLastTransNumber()
         Select Case which
             Case 0
                 PassBackFromFormInteger = pubTNumInteger

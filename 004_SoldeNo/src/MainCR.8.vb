@@ -115,6 +115,9 @@ Partial Public Class MainCR
                 pubVoidFlag = 1
                 If pubCustIDed = 1 Then CustResult = CstmrMngr.GetCustomer()
                 upDateTotal(0)
+                ' The sale's change (its tenders over its total) never stayed in the drawer, so the void
+                ' takes back only the rest.
+                TenderScrn.recalcALLTender()
                 pubHoldDate = Today
                 pubHoldTime = Now
 

@@ -174,6 +174,8 @@ Public Class Receipt
     End Sub
 
     Private Sub tellthem()
+        ' Stored receipts end their lines with CR alone, which Mono's text box runs together.
+        TextBox1.Text = Replace(Replace(TextBox1.Text, vbCrLf, vbCr), vbCr, vbCrLf)
         If TextBox1.Text = "" Then
             ' This placeholder becomes the box text, so a print or email made now sends it.
             TextBox1.Text = vbCr & vbCr & vbLf & "  No Receipt for Transaction #" & NextOne.ToString
@@ -214,7 +216,9 @@ Public Class Receipt
             Exit Sub
         End If
         ' The address must be copied out first, because the next line reuses
-        ' PassBackFromFormString to carry the receipt text.
+        ' PassBackFromFormString to carry the receipt text. The open sale's customer keeps its own
+        ' address, put back after.
+        Dim saleAddress As String = pubEmailOutAddress
         pubEmailOutAddress = PassBackFromFormString
         PassBackFromFormString = TextBox1.Text
         For Each c As Char In PassBackFromFormString
@@ -226,6 +230,7 @@ Public Class Receipt
         PutImage(1)
         Application.DoEvents()
         sendEmail(0)
+        pubEmailOutAddress = saleAddress
         Application.DoEvents()
         MessageBox.Show("Email Sent", "BriraRo Plus", MessageBoxButtons.OK, MessageBoxIcon.Information)
 

@@ -73,7 +73,7 @@ Partial Public Class TenderScrn
     ''' <summary>
     ''' Adds an approved card amount of slots 3 to 7 to the total of its card type (the slot's own
     ''' type when the processor named none); those totals replace wptend(3..7) when the sale is
-    ''' filed.
+    ''' filed with card processing on (keyed cards stay as typed).
     ''' </summary>
     Public Sub GetCardTotals(ByVal cardType As Byte, ByVal slot As Integer, ByVal amount As Decimal)
         If slot < 3 Or slot > 7 Then Exit Sub

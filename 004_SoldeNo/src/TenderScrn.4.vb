@@ -550,7 +550,7 @@ L1:
 
 
         '**********************************FILE The TRANS, record any CC't
-        If (sys(16) = 1 Or sys(16) = 4) And pubReturnFlag = 0 Then
+        If (sys(16) = 1 Or sys(16) = 4) And pubReturnFlag = 0 And TurnOffCardProcessingToolStripMenuItem.Checked = False Then
             wptend(3) = clssVisaTotal
             wptend(4) = clssMCTotal
             wptend(5) = clssAmexTotal

@@ -31,7 +31,8 @@ Public Class RecallTests
         Dim form = NewRegister()
         Try
             Sale(form, "A1", "B2")
-            Record(form, 6.5D)
+            Record(form, 10D)
+            Assert.Equal(6.5D, Sql(Store & "RPOS.db3", "SELECT Tender0 FROM DrawersNet"))
             Using boxes As New ModalAnswers(Click("Button6"), DialogResult.Yes)
                 form.ToolStripButton5.PerformClick()
                 Assert.Contains("Transaction #" & pubTNumInteger & " Voided.", boxes.Texts)
@@ -195,10 +196,10 @@ Public Class RecallTests
         Dim since = Date.UtcNow
         Dim seen As New List(Of String)
         Try
-            Sql(Store & "Receipts.db3", "INSERT INTO ReceiptCopys (TransNumber, ReceiptInfo, Sequence) VALUES (1, 'first ' || @p0, 1), (2, 'second ' || @p0, 1)", marker)
+            Sql(Store & "Receipts.db3", "INSERT INTO ReceiptCopys (TransNumber, ReceiptInfo, Sequence) VALUES (1, 'first' || char(13) || @p0, 1), (2, 'second ' || @p0, 1)", marker)
             Dim viewer As Action(Of Form) = Sub(f As Form)
                              Dim r = DirectCast(f, Receipt)
-                             seen.Add(r.TextBox1.Text)
+                             seen.Add(String.Join("|", r.TextBox1.Lines))
                              r.buttonNext.PerformClick()
                              seen.Add(r.TextBox1.Text)
                              r.Button1.PerformClick()
@@ -209,7 +210,7 @@ Public Class RecallTests
             Using boxes As New ModalAnswers(Click("Button4"), Typed("1"), viewer)
                 form.ToolStripButton5.PerformClick()
             End Using
-            Assert.Equal("first " & marker, seen(0))
+            Assert.Equal("first|" & marker, seen(0))                       ' stored with a CR alone between the lines
             Assert.Equal("second " & marker, seen(1))
             Assert.Contains("No Receipt for Transaction #3", seen(2))
             Assert.Contains("second " & marker, Printed("second " & marker, since).Single())
@@ -225,7 +226,8 @@ Public Class RecallTests
         Dim since = Date.UtcNow
         Try
             Sql(Store & "Receipts.db3", "INSERT INTO ReceiptCopys (TransNumber, ReceiptInfo, Sequence) VALUES (5, @p0, 1)", marker)
-            pubTNumInteger = 5
+            Sql(Store & "Receipts.db3", "INSERT INTO SavedTransInfo (TransNumber, PastPCName) VALUES (5, @p0)", pubPCName)
+            pubTNumInteger = 0                                             ' just started: no sale rung up yet
             Dim shown As String = ""
             Using boxes As New ModalAnswers(New Action(Of Form)(Sub(f)
                                                                     shown = DirectCast(f, Receipt).TextBox1.Text
@@ -431,17 +433,38 @@ Public Class RecallTests
     End Sub
 
     <Fact>
-    Public Sub TheBluetoothHelperIsOutsideAndItsAbsenceIsSaid()
+    Public Sub BluetoothPrintingStartsTheReceiverAndPrintsWhatAHandheldSends()
         Dim form = NewRegister()
+        Dim folder = Environment.CurrentDirectory
+        Dim marker = "BT" & Guid.NewGuid().ToString("N").Substring(0, 8).ToUpper()
+        Dim since = Date.UtcNow
         Try
+            Environment.CurrentDirectory = LocalPath                       ' the register's folder, with the receiver beside it
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BlueToothR1.exe"), LocalPath & "/BlueToothR1.exe")
+            Directory.CreateDirectory("c:/BriraRoV4/TrnsFiles")              ' TrnsFiles, as the build links it
             Using boxes As New ModalAnswers()
-                form.ToolStripMenuItem31.PerformClick()
                 form.ToolStripMenuItem36.PerformClick()
-                Assert.Equal(2, boxes.Texts.Count)
+                Assert.True(form.Timer3.Enabled)
+                File.WriteAllText("c:/BriraRoV4/TrnsFiles/printa.txt", """P1"",""" & marker & """,2,4.50,""""" & vbCrLf & """T"",""T"",9,0,""77""" & vbCrLf)
+                For i = 1 To 300                                           ' the receiver hands it on, Timer3 prints it, both take it away
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(50)
+                    If Not File.Exists("c:/BriraRoV4/TrnsFiles/printa.txt") Then Exit For
+                Next
+                Assert.Empty(boxes.Texts)
             End Using
-            Assert.True(form.ToolStripMenuItem36.Checked)
-            Assert.False(form.Timer3.Enabled)
+            Dim receipt = Printed(marker, since).Single()
+            Assert.Contains("#77", receipt)
+            Assert.Contains("9.00", receipt)
         Finally
+            form.Timer3.Stop()
+            For Each p In Diagnostics.Process.GetProcesses()                ' the receiver the register started (Mono names it mono)
+                Try
+                    If File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(LocalPath & "\BlueToothR1.exe") Then p.Kill()
+                Catch ex As IOException
+                End Try
+            Next
+            Environment.CurrentDirectory = folder
             Close(form)
         End Try
     End Sub
@@ -567,11 +590,11 @@ Friend Module RecallFixture
         Next
     End Sub
 
-    ''' <summary>Records the sale on screen as the tender screen does, paid in cash, and clears it as F8 does after.</summary>
+    ''' <summary>Records the sale on screen as the tender screen does, paid in cash (the rest given as change), and clears it as F8 does after.</summary>
     Public Sub Record(form As MainCR, cash As Decimal)
         PubHoldLastTNumber = GetNextTransNumberNet(0)
         Array.Clear(wptend, 0, 13)
-        wptend(0) = cash : pubHoldDate = Today : pubHoldTime = Now
+        wptend(0) = cash : pubChange = cash - pubSubTotal - pubTotalAllTax : pubHoldDate = Today : pubHoldTime = Now
         Using boxes As New ModalAnswers()
             Invoke(Global.SoldeNo.My.MyProject.Forms.TenderScrn, "ControlRecording")
         End Using

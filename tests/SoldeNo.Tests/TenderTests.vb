@@ -46,10 +46,10 @@ Friend NotInheritable Class TenderFixture
         Application.DoEvents()
     End Sub
 
-    ''' <summary>A customer C1 identified for the sale, with an e-mail address when one is given.</summary>
+    ''' <summary>A customer C1, with an e-mail address when one is given, identified for the sale as the register does.</summary>
     Public Sub Customer(Optional email As String = "")
-        Sql(Store & "Inventory.db3", "INSERT INTO Customers (CustomerCode, Company) VALUES ('C1', 'Acme')")
-        pubCustIDed = 1 : CustCode = "C1" : cFirstName = "Ann" : cLastName = "Lee" : pubEmailOutAddress = email
+        Sql(Store & "Inventory.db3", "INSERT INTO Customers (CustomerCode, Company, Email) VALUES ('C1', 'Acme', @p0)", email)
+        CstmrMngr.Identify("C1")
     End Sub
 
     ''' <summary>Types an amount into a tender row as the cashier does: into the box, then out of it.</summary>
@@ -229,6 +229,8 @@ Public Class TenderTests
             sale.Screen.Button1.PerformClick()
             Assert.True(sale.Recorded)
             Assert.Single(XCeXpressLink.Calls)
+            Assert.Equal("VISA", sale.Db("History.db3", "SELECT TenderType FROM TransactionLog"))
+            Assert.Equal(12.5D, sale.Drawer(3))
         End Using
         Using boxes As New ModalAnswers(), sale As New TenderFixture(12.5D, Sub(s) sys(16) = 1)
             XCeXpressLink.ApproveUpTo = 100D
@@ -334,8 +336,11 @@ Public Class TenderTests
     End Sub
 
     <Fact>
-    Public Sub TheReceiptIsMailedToACustomerWithAnAddress()
-        Using boxes As New ModalAnswers(), sale As New TenderFixture(12.5D, Sub(s) s.Customer("ann@example.test"))
+    Public Sub TheReceiptIsMailedToTheIdentifiedCustomersOwnAddress()
+        Using boxes As New ModalAnswers(), sale As New TenderFixture(12.5D, Sub(s)
+                                                             pubEmailOutAddress = "past@example.test"   ' as mailing a past receipt from Recall leaves it
+                                                             s.Customer("ann@example.test")
+                                                         End Sub)
             PassBackFromFormInteger = 0
             pubSMTP = "127.0.0.1" : sys(39) = 3 : pubFromEmailAddress = "shop@example.test" : pubEmailSubject = sale.Marker
             Dim before = SmtpServer.SmtpStandIn.Mails.Count
