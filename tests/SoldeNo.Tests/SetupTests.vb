@@ -296,6 +296,7 @@ Public Class SetupTests
             OfficeMenu(Function(z) z.DefaultStatementHeadingsToolStripMenuItem)
             pubStatementDefaults(0) = ""
             GetAllAlphaVariables(0)
+            PassBackFromFormByte = 0                                       ' what an earlier test left would pick zAR's all-customers view
             OfficeMenu(Function(z) z.Accounts2ToolStripMenuItem)
         End Using
         Assert.Equal({"34.50", "34.50", "34.50"}, due)
