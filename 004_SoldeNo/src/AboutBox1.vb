@@ -6,7 +6,7 @@ Public Class AboutBox1
     Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = "About " & My.Application.Info.Title
         Label1.Text = My.Application.Info.Title
-        Label2.Text = "Version " & String.Join(".", pubVersionInteger.ToString.ToCharArray())
+        Label2.Text = "Version " & String.Join(Of Char)(".", pubVersionInteger.ToString)
         Label3.Text = My.Application.Info.Copyright
     End Sub
 

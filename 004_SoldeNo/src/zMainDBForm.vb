@@ -978,6 +978,19 @@ Public Class zMainDBForm
 
     End Sub
 
+    Private Sub dgv_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs) Handles dgv.DataError
+        ' Mono parses the edited text before CellValidating runs, so an emptied or non-number numeric
+        ' cell comes here instead: it gets CellValidating's check.
+        Dim typed As String = dgv(e.ColumnIndex, e.RowIndex).EditedFormattedValue.ToString
+        If ColumnDataType(e.ColumnIndex) = 0 Or (typed <> "" And IsNumeric(typed)) Then Exit Sub
+        dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "0"
+        If typed <> "" Then
+            dgv.Rows(e.RowIndex).ErrorText = "Must be a numeric data type."
+            MessageBox.Show("Please Enter a numeric value.", "Not a Number", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+        dgv.CancelEdit()
+    End Sub
+
     Private Sub dgv_ClientSizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv.ClientSizeChanged
 
 

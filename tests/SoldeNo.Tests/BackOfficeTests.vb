@@ -462,16 +462,32 @@ Public Class BackOfficeTests
     Public Sub DepartmentNamesGridIsPrinted()
         Dim store = NewOffice()
         Dim marker = "Dept" & Guid.NewGuid().ToString("N").Substring(0, 10)
-        Sql(store & "RPOS.db3", "UPDATE Variables SET StringVar = @p0, IntegerVar = 5 WHERE Vsys = 12005", marker)
+        Sql(store & "RPOS.db3", "UPDATE Variables SET StringVar = @p0 WHERE Vsys = 12005", marker)
         Dim since = Date.UtcNow
+        Dim numbers As New List(Of Object)
         Using office As New ZMain, boxes As New ModalAnswers(WhenUp(Sub(f)
+                                                                        numbers.AddRange(DirectCast(f, zMainDBForm).dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).FormattedValue))
                                                                         DirectCast(f, zMainDBForm).PrintToolStripButton.PerformClick()
                                                                         f.Close()
                                                                     End Sub))
             office.DepartmentNamesToolStripMenuItem.PerformClick()
             Assert.Equal({"Department Names"}, boxes.Texts)
         End Using
+        Assert.Equal(Enumerable.Range(1, 99).Select(Function(n) CObj(n.ToString)), numbers)
         Assert.Single(Printed(marker, since))
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheDottedVersion()
+        NewOffice()
+        Dim version As String = ""
+        Using office As New ZMain, boxes As New ModalAnswers(CType(Sub(f)
+                                                                       version = DirectCast(f, AboutBox1).Label2.Text
+                                                                       f.Close()
+                                                                   End Sub, Action(Of Form)))
+            office.AbourtBriraRoToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal("Version 4.0.6.1", version)
     End Sub
     <Fact>
     Public Sub EveryTableTheOfficeOffersOpensAndASavedTouchTableReloadsTheButtons()
