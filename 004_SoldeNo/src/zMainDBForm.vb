@@ -991,6 +991,17 @@ Public Class zMainDBForm
         dgv.CancelEdit()
     End Sub
 
+    Private Sub dgv_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv.CurrentCellChanged
+        ' Mono's grid, adding a row itself on its new-row line, saves a blank row with it and keeps the next
+        ' row typed unbound: the row is added to the table here instead, with the new-row line off meanwhile.
+        If dgv.NewRowIndex < 0 Or dgv.CurrentCellAddress.Y <> dgv.NewRowIndex Or Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+        Dim column As Integer = dgv.CurrentCellAddress.X
+        dgv.AllowUserToAddRows = False
+        ds.Tables(0).Rows.Add(ds.Tables(0).NewRow())
+        dgv.AllowUserToAddRows = True
+        dgv.CurrentCell = dgv.Rows(dgv.NewRowIndex - 1).Cells(column)
+    End Sub
+
     Private Sub dgv_ClientSizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv.ClientSizeChanged
 
 
@@ -1014,8 +1025,7 @@ Public Class zMainDBForm
 
         Try
             ' Moving the current cell away from row 0 and back forces the grid to end the edit on
-            ' the top row. The last row with data is taken: under Mono, leaving the new-row line
-            ' adds two empty rows to the table.
+            ' the top row. The last row with data is taken, not the new-row line.
             If dgv.CurrentCell.RowIndex = 0 And dgv.Rows.Count > 1 Then
                 dgv.CurrentCell = dgv.Rows(dgv.Rows.Count - If(dgv.AllowUserToAddRows, 2, 1)).Cells(0)
                 Application.DoEvents()
@@ -1031,6 +1041,13 @@ Public Class zMainDBForm
             Else
                 dgv.CurrentCell = dgv.Rows(dgv.CurrentCellAddress.Y).Cells(1)
             End If
+
+            ' Rows added on the new-row line (dgv_CurrentCellChanged) and left empty are not saved; with no
+            ' current cell the grid does not step onto the new-row line as they go.
+            dgv.CurrentCell = Nothing
+            For Each row As DataRow In ds.Tables(0).Select("", "", DataViewRowState.Added)
+                If row.ItemArray.All(Function(v) IsDBNull(v)) Then row.Delete()
+            Next
 
             Dim momo1 As Integer = 0
             Do While momo1 < dgv.Rows.Count

@@ -63,6 +63,27 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
+    Public Sub TwoRowsAddedInOneOpeningAreBothSavedAndNoBlankRow()
+        Dim store = NewOffice()
+        Using office As New ZMain, boxes As New ModalAnswers(WhenUp(Sub(f)
+                                                                        Dim grid = DirectCast(f, zMainDBForm)
+                                                                        Try
+                                                                            For Each id In {"E1", "E2", ""}
+                                                                                grid.ToolStripMenuItem13.PerformClick()             ' Records > Add New Record
+                                                                                If id <> "" Then grid.dgv.CurrentRow.Cells("CashierID").Value = id
+                                                                            Next
+                                                                            grid.SaveToolStripButton.PerformClick()
+                                                                        Finally
+                                                                            f.Close()
+                                                                        End Try
+                                                                    End Sub))
+            office.ToolStripMenuItem5.PerformClick()
+            Assert.Contains("Database Table Saved", boxes.Texts)
+        End Using
+        Assert.Equal("E1,E2", Sql(store & "Inventory.db3", "SELECT group_concat(CashierID) FROM Employee"))
+    End Sub
+
+    <Fact>
     Public Sub MonthCloseMovesTheMonthAndZeroesItYearCloseAndLifeClearZeroTheirs()
         Dim db = NewOffice() & "Inventory.db3"
         Sql(db, "UPDATE SalesTotals SET CurrentTotals = 40 WHERE Record IN (5, 105, 205)")
