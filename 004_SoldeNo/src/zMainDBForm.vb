@@ -979,6 +979,30 @@ Public Class zMainDBForm
 
     End Sub
 
+    Private Sub dgv_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs) Handles dgv.DataError
+        ' Mono parses the edited text before CellValidating runs, so an emptied or non-number numeric
+        ' cell comes here instead: it gets CellValidating's check.
+        Dim typed As String = dgv(e.ColumnIndex, e.RowIndex).EditedFormattedValue.ToString
+        If ColumnDataType(e.ColumnIndex) = 0 Or (typed <> "" And IsNumeric(typed)) Then Exit Sub
+        dgv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "0"
+        If typed <> "" Then
+            dgv.Rows(e.RowIndex).ErrorText = "Must be a numeric data type."
+            MessageBox.Show("Please Enter a numeric value.", "Not a Number", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+        dgv.CancelEdit()
+    End Sub
+
+    Private Sub dgv_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv.CurrentCellChanged
+        ' Mono's grid, adding a row itself on its new-row line, saves a blank row with it and keeps the next
+        ' row typed unbound: the row is added to the table here instead, with the new-row line off meanwhile.
+        If dgv.NewRowIndex < 0 Or dgv.CurrentCellAddress.Y <> dgv.NewRowIndex Or Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+        Dim column As Integer = dgv.CurrentCellAddress.X
+        dgv.AllowUserToAddRows = False
+        ds.Tables(0).Rows.Add(ds.Tables(0).NewRow())
+        dgv.AllowUserToAddRows = True
+        dgv.CurrentCell = dgv.Rows(dgv.NewRowIndex - 1).Cells(column)
+    End Sub
+
     Private Sub dgv_ClientSizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv.ClientSizeChanged
 
 
@@ -1002,8 +1026,7 @@ Public Class zMainDBForm
 
         Try
             ' Moving the current cell away from row 0 and back forces the grid to end the edit on
-            ' the top row. The last row with data is taken: under Mono, leaving the new-row line
-            ' adds two empty rows to the table.
+            ' the top row. The last row with data is taken, not the new-row line.
             If dgv.CurrentCell.RowIndex = 0 And dgv.Rows.Count > 1 Then
                 dgv.CurrentCell = dgv.Rows(dgv.Rows.Count - If(dgv.AllowUserToAddRows, 2, 1)).Cells(0)
                 Application.DoEvents()
@@ -1019,6 +1042,13 @@ Public Class zMainDBForm
             Else
                 dgv.CurrentCell = dgv.Rows(dgv.CurrentCellAddress.Y).Cells(1)
             End If
+
+            ' Rows added on the new-row line (dgv_CurrentCellChanged) and left empty are not saved; with no
+            ' current cell the grid does not step onto the new-row line as they go.
+            dgv.CurrentCell = Nothing
+            For Each row As DataRow In ds.Tables(0).Select("", "", DataViewRowState.Added)
+                If row.ItemArray.All(Function(v) IsDBNull(v)) Then row.Delete()
+            Next
 
             Dim momo1 As Integer = 0
             Do While momo1 < dgv.Rows.Count

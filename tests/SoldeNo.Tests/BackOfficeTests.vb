@@ -63,6 +63,27 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
+    Public Sub TwoRowsAddedInOneOpeningAreBothSavedAndNoBlankRow()
+        Dim store = NewOffice()
+        Using office As New ZMain, boxes As New ModalAnswers(WhenUp(Sub(f)
+                                                                        Dim grid = DirectCast(f, zMainDBForm)
+                                                                        Try
+                                                                            For Each id In {"E1", "E2", ""}
+                                                                                grid.ToolStripMenuItem13.PerformClick()             ' Records > Add New Record
+                                                                                If id <> "" Then grid.dgv.CurrentRow.Cells("CashierID").Value = id
+                                                                            Next
+                                                                            grid.SaveToolStripButton.PerformClick()
+                                                                        Finally
+                                                                            f.Close()
+                                                                        End Try
+                                                                    End Sub))
+            office.ToolStripMenuItem5.PerformClick()
+            Assert.Contains("Database Table Saved", boxes.Texts)
+        End Using
+        Assert.Equal("E1,E2", Sql(store & "Inventory.db3", "SELECT group_concat(CashierID) FROM Employee"))
+    End Sub
+
+    <Fact>
     Public Sub MonthCloseMovesTheMonthAndZeroesItYearCloseAndLifeClearZeroTheirs()
         Dim db = NewOffice() & "Inventory.db3"
         Sql(db, "UPDATE SalesTotals SET CurrentTotals = 40 WHERE Record IN (5, 105, 205)")
@@ -463,16 +484,32 @@ Public Class BackOfficeTests
     Public Sub DepartmentNamesGridIsPrinted()
         Dim store = NewOffice()
         Dim marker = "Dept" & Guid.NewGuid().ToString("N").Substring(0, 10)
-        Sql(store & "RPOS.db3", "UPDATE Variables SET StringVar = @p0, IntegerVar = 5 WHERE Vsys = 12005", marker)
+        Sql(store & "RPOS.db3", "UPDATE Variables SET StringVar = @p0 WHERE Vsys = 12005", marker)
         Dim since = Date.UtcNow
+        Dim numbers As New List(Of Object)
         Using office As New ZMain, boxes As New ModalAnswers(WhenUp(Sub(f)
+                                                                        numbers.AddRange(DirectCast(f, zMainDBForm).dgv.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).FormattedValue))
                                                                         DirectCast(f, zMainDBForm).PrintToolStripButton.PerformClick()
                                                                         f.Close()
                                                                     End Sub))
             office.DepartmentNamesToolStripMenuItem.PerformClick()
             Assert.Equal({"Department Names"}, boxes.Texts)
         End Using
+        Assert.Equal(Enumerable.Range(1, 99).Select(Function(n) CObj(n.ToString)), numbers)
         Assert.Single(Printed(marker, since))
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheDottedVersion()
+        NewOffice()
+        Dim version As String = ""
+        Using office As New ZMain, boxes As New ModalAnswers(CType(Sub(f)
+                                                                       version = DirectCast(f, AboutBox1).Label2.Text
+                                                                       f.Close()
+                                                                   End Sub, Action(Of Form)))
+            office.AbourtBriraRoToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal("Version 4.0.6.1", version)
     End Sub
     <Fact>
     Public Sub EveryTableTheOfficeOffersOpensAndASavedTouchTableReloadsTheButtons()
