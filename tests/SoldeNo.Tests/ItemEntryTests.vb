@@ -152,13 +152,7 @@ Public Class ItemEntryTests
                 Assert.Single(boxes.Texts)
             End Using
             Assert.Equal(2, LinesInTrans)
-            Dim payCash As Action(Of Form) = Sub(tender)
-                                                 Dim screen = DirectCast(tender, TenderScrn)
-                                                 screen.txttend0.Text = "20"
-                                                 Tendered(screen)
-                                                 screen.BeginInvoke(New MethodInvoker(AddressOf screen.Button1.PerformClick))
-                                             End Sub
-            Using boxes As New ModalAnswers(payCash, DialogResult.OK)
+            Using boxes As New ModalAnswers(PayCash(), DialogResult.OK)
                 PressKey(register, Keys.F8)
             End Using
             Assert.Equal(3.1D, Sql(POSPath & "Inventory.db3", "SELECT DaySales FROM Products WHERE ProductCode = 'NEW9'"))
