@@ -74,10 +74,11 @@ Partial Public Class MainCR
     ''' </summary>
     Public Sub RePrint(ByVal which As Integer)
         ' After a start no sale has been rung up yet: the last one this register recorded is meant.
-        If pubTNumInteger = 0 Then pubTNumInteger = GetLastTransNumber()
+        Dim lastTNum As Integer = pubTNumInteger
+        If lastTNum = 0 Then lastTNum = GetLastTransNumber()
         Select Case which
             Case 0
-                PassBackFromFormInteger = pubTNumInteger
+                PassBackFromFormInteger = lastTNum
                 Receipt.ShowDialog()
                 Receipt.Dispose()
             Case 1
@@ -87,9 +88,9 @@ Partial Public Class MainCR
                 Next
                 PrintOnReceiptPrinter(gift & " " & vbCr & "*** GIFT RECEIPT ***" & vbCr & " " & vbCr & PubGiftRcpt)
             Case 3
-                Dim past As String = GetReceiptFromDB(pubTNumInteger, 0)
+                Dim past As String = GetReceiptFromDB(lastTNum, 0)
                 If past = "" Then
-                    MessageBox.Show("No Receipt for Transaction #" & pubTNumInteger.ToString, "BriraRo Plus", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    MessageBox.Show("No Receipt for Transaction #" & lastTNum.ToString, "BriraRo Plus", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Else
                     PrintOnReceiptPrinter(past)
                 End If

@@ -225,9 +225,11 @@ Public Class RecallTests
         Dim marker = "LAST" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim since = Date.UtcNow
         Try
-            Sql(Store & "Receipts.db3", "INSERT INTO ReceiptCopys (TransNumber, ReceiptInfo, Sequence) VALUES (5, @p0, 1)", marker)
-            Sql(Store & "Receipts.db3", "INSERT INTO SavedTransInfo (TransNumber, PastPCName) VALUES (5, @p0)", pubPCName)
-            pubTNumInteger = 0                                             ' just started: no sale rung up yet
+            Sql(Store & "Inventory.db3", "INSERT INTO Products (ProductCode, DescriptionOne, StandardPrice, StandardSalesQty, DepartmentNumber) VALUES ('L5', @p0, 3, 1, 3)", marker)
+            Sale(form, "L5")
+            Record(form, 3D)
+            since = Date.UtcNow
+            pubTNumInteger = 0 : PubHoldLastTNumber = -1                  ' just started: no sale rung up yet
             Dim shown As String = ""
             Using boxes As New ModalAnswers(New Action(Of Form)(Sub(f)
                                                                     shown = DirectCast(f, Receipt).TextBox1.Text
@@ -235,9 +237,15 @@ Public Class RecallTests
                                                                 End Sub))
                 form.PrintLastReceiptToolStripMenuItem.PerformClick()
             End Using
-            Assert.Equal(marker, shown)
+            Assert.Contains(marker, shown)
             form.ToolStripMenuItem27.PerformClick()
             Assert.Single(Printed(marker, since))
+            Dim f7 As Action(Of Form) = Sub(f) f.BeginInvoke(New Action(Sub() GetType(Recall).GetMethod("Recall_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, New KeyEventArgs(Keys.F7)})))
+            Using boxes As New ModalAnswers(f7, DialogResult.Yes)          ' F7 reaches the greyed "Void the Last Transaction"
+                form.ToolStripButton5.PerformClick()
+                Assert.StartsWith("Past transaction information is not available.", boxes.Texts.Last())
+            End Using
+            Assert.Equal(1L, Sql(Store & "History.db3", "SELECT COUNT(*) FROM TransactionLog"))
         Finally
             Close(form)
         End Try
