@@ -945,13 +945,12 @@ Public Class zMainDBForm
             Dim lmax As Integer
             Dim lthis As Integer
 
-            ' The edit is committed first so the length is measured on the stored value.
-            dgv.EndEdit()
+            ' The length is measured on the value being validated: ending the edit here would validate it again.
             Dim columnIndex As Integer = dgv.CurrentCell.ColumnIndex
             lmax = GetLength(dgv.Columns(columnIndex).Name)
             ' 0 means the column has no limit.
             If lmax = 0 Then Exit Sub
-            s = NulltoEmpty(dgv.CurrentRow.Cells(dgv.Columns(columnIndex).Name).Value)
+            s = e.FormattedValue.ToString
             lthis = Len(s)
 
             If lthis > lmax Then
@@ -1001,6 +1000,15 @@ Public Class zMainDBForm
         ds.Tables(0).Rows.Add(ds.Tables(0).NewRow())
         dgv.AllowUserToAddRows = True
         dgv.CurrentCell = dgv.Rows(dgv.NewRowIndex - 1).Cells(column)
+    End Sub
+
+    Private Sub dgv_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgv.MouseDown
+        ' A click on the new-row line moves the table's position to the last row before the row is entered, and Mono's
+        ' grid then adds a row of its own that the handler above cancels without end: the last row is entered first, as
+        ' the Down key leaves it.
+        If dgv.NewRowIndex > 0 AndAlso dgv.HitTest(e.X, e.Y).RowIndex = dgv.NewRowIndex AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
+            dgv.CurrentCell = dgv.Rows(dgv.NewRowIndex - 1).Cells(Math.Max(dgv.CurrentCellAddress.X, 0))
+        End If
     End Sub
 
     Private Sub dgv_ClientSizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv.ClientSizeChanged

@@ -84,6 +84,63 @@ Public Class BackOfficeTests
     End Sub
 
     <Fact>
+    Public Sub AClickOnTheNewRowLineBelowLoadedRowsGivesOneRowSavedOnce()
+        Dim store = NewOffice()
+        Sql(store & "Inventory.db3", "INSERT INTO Employee (CashierID) VALUES ('E1'), ('E2')")
+        Dim rows As Integer
+        Using office As New ZMain, boxes As New ModalAnswers(WhenUp(Sub(f)
+                                                                        Dim grid = DirectCast(f, zMainDBForm)
+                                                                        Try
+                                                                            Dim at = grid.dgv.GetCellDisplayRectangle(0, grid.dgv.NewRowIndex, False)
+                                                                            Dim click As New MouseEventArgs(MouseButtons.Left, 1, at.X + 5, at.Y + 5, 0)
+                                                                            For Each name In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+                                                                                GetType(DataGridView).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid.dgv, {click})
+                                                                            Next
+                                                                            grid.dgv.CurrentRow.Cells("CashierID").Value = "E3"
+                                                                            rows = grid.dgv.Rows.Count
+                                                                            grid.SaveToolStripButton.PerformClick()
+                                                                        Finally
+                                                                            f.Close()
+                                                                        End Try
+                                                                    End Sub))
+            office.ToolStripMenuItem5.PerformClick()
+            Assert.Contains("Database Table Saved", boxes.Texts)
+        End Using
+        Assert.Equal(4, rows)                                                                         ' three rows and the new-row line
+        Assert.Equal("E1,E2,E3", Sql(store & "Inventory.db3", "SELECT group_concat(CashierID) FROM Employee"))
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptiedTextCellIsKeptEmptyAndATooLongCodeIsRefused()
+        Dim store = NewOffice()
+        Sql(store & "Inventory.db3", "INSERT INTO Products (ProductCode, DescriptionOne) VALUES ('P1', 'Mug')")
+        Dim emptied As Object = Nothing
+        Dim enter = Sub(grid As DataGridView, column As String, text As String)
+                        grid.CurrentCell = grid.Rows(0).Cells(column)
+                        grid.BeginEdit(True)
+                        grid.EditingControl.Text = text
+                        GetType(DataGridView).GetMethod("ProcessEnterKey", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {Keys.Enter})
+                    End Sub
+        Using office As New ZMain, boxes As New ModalAnswers(WhenUp(Sub(f)
+                                                                        Dim grid = DirectCast(f, zMainDBForm)
+                                                                        Try
+                                                                            enter(grid.dgv, "DescriptionOne", "")
+                                                                            emptied = grid.dgv.Rows(0).Cells("DescriptionOne").Value
+                                                                            enter(grid.dgv, "ProductCode", New String("C"c, 19))
+                                                                            grid.dgv.CancelEdit()
+                                                                            grid.SaveToolStripButton.PerformClick()
+                                                                        Finally
+                                                                            f.Close()
+                                                                        End Try
+                                                                    End Sub))
+            office.ProductsTableToolStripMenuItem.PerformClick()
+            Assert.Contains("Field Size Limit for ProductCode = 18", boxes.Texts)
+        End Using
+        Assert.Equal("", emptied)
+        Assert.Equal("P1", Sql(store & "Inventory.db3", "SELECT ProductCode FROM Products WHERE IFNULL(DescriptionOne, '') = ''"))
+    End Sub
+
+    <Fact>
     Public Sub MonthCloseMovesTheMonthAndZeroesItYearCloseAndLifeClearZeroTheirs()
         Dim db = NewOffice() & "Inventory.db3"
         Sql(db, "UPDATE SalesTotals SET CurrentTotals = 40 WHERE Record IN (5, 105, 205)")
