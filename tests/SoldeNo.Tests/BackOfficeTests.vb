@@ -65,10 +65,19 @@ Public Class BackOfficeTests
     <Fact>
     Public Sub TwoRowsAddedInOneOpeningAreBothSavedAndNoBlankRow()
         Dim store = NewOffice()
+        Sql(store & "Inventory.db3", "INSERT INTO Employee (CashierID) VALUES ('D1'), ('D2')")
+        Dim rows As Integer
         Using office As New ZMain, boxes As New ModalAnswers(WhenUp(Sub(f)
                                                                         Dim grid = DirectCast(f, zMainDBForm)
                                                                         Try
-                                                                            For Each id In {"E1", "E2", ""}
+                                                                            Dim at = grid.dgv.GetCellDisplayRectangle(0, grid.dgv.NewRowIndex, False)
+                                                                            Dim click As New MouseEventArgs(MouseButtons.Left, 1, at.X + 5, at.Y + 5, 0)
+                                                                            For Each name In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}  ' a click on the new-row line below the loaded rows
+                                                                                GetType(DataGridView).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid.dgv, {click})
+                                                                            Next
+                                                                            grid.dgv.CurrentRow.Cells("CashierID").Value = "E1"
+                                                                            rows = grid.dgv.Rows.Count
+                                                                            For Each id In {"E2", ""}
                                                                                 grid.ToolStripMenuItem13.PerformClick()             ' Records > Add New Record
                                                                                 If id <> "" Then grid.dgv.CurrentRow.Cells("CashierID").Value = id
                                                                             Next
@@ -80,34 +89,8 @@ Public Class BackOfficeTests
             office.ToolStripMenuItem5.PerformClick()
             Assert.Contains("Database Table Saved", boxes.Texts)
         End Using
-        Assert.Equal("E1,E2", Sql(store & "Inventory.db3", "SELECT group_concat(CashierID) FROM Employee"))
-    End Sub
-
-    <Fact>
-    Public Sub AClickOnTheNewRowLineBelowLoadedRowsGivesOneRowSavedOnce()
-        Dim store = NewOffice()
-        Sql(store & "Inventory.db3", "INSERT INTO Employee (CashierID) VALUES ('E1'), ('E2')")
-        Dim rows As Integer
-        Using office As New ZMain, boxes As New ModalAnswers(WhenUp(Sub(f)
-                                                                        Dim grid = DirectCast(f, zMainDBForm)
-                                                                        Try
-                                                                            Dim at = grid.dgv.GetCellDisplayRectangle(0, grid.dgv.NewRowIndex, False)
-                                                                            Dim click As New MouseEventArgs(MouseButtons.Left, 1, at.X + 5, at.Y + 5, 0)
-                                                                            For Each name In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
-                                                                                GetType(DataGridView).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid.dgv, {click})
-                                                                            Next
-                                                                            grid.dgv.CurrentRow.Cells("CashierID").Value = "E3"
-                                                                            rows = grid.dgv.Rows.Count
-                                                                            grid.SaveToolStripButton.PerformClick()
-                                                                        Finally
-                                                                            f.Close()
-                                                                        End Try
-                                                                    End Sub))
-            office.ToolStripMenuItem5.PerformClick()
-            Assert.Contains("Database Table Saved", boxes.Texts)
-        End Using
-        Assert.Equal(4, rows)                                                                         ' three rows and the new-row line
-        Assert.Equal("E1,E2,E3", Sql(store & "Inventory.db3", "SELECT group_concat(CashierID) FROM Employee"))
+        Assert.Equal(4, rows)                                                                         ' D1, D2, E1 and the new-row line
+        Assert.Equal("D1,D2,E1,E2", Sql(store & "Inventory.db3", "SELECT group_concat(CashierID) FROM Employee"))
     End Sub
 
     <Fact>
