@@ -182,8 +182,9 @@ stoper:
         ' rather than skipped.
         labelUsed(EditingLabel) = 0  ' this clears the line that is being edited
 
-        ' The count is converted here with no check of its own. TextBox1_LostFocus limits it to 30
-        ' and turns non-numeric text into 1.
+        ' Non-numeric text becomes 1 here as well, since the box may not have lost focus.
+        ' TextBox1_LostFocus limits it to 30 and turns non-numeric text into 1.
+        If Not IsNumeric(TextBox1.Text) Then TextBox1.Text = "1"
         holdtxtbox1 = CInt(TextBox1.Text)
 
         looper = holdtxtbox1
@@ -639,6 +640,12 @@ bumpout:
 
         Dim gtlooper As Integer = 0
 
+        Dim fntDesc As New System.Drawing.Font("Arial", 10, FontStyle.Regular)
+        Dim fntPrice As New System.Drawing.Font("Arial", 9, FontStyle.Regular)
+        Dim fntBar26 As New System.Drawing.Font("api3of9", 26, FontStyle.Regular)
+        Dim fntBar28 As New System.Drawing.Font("api3of9", 28, FontStyle.Regular)
+        Dim fntCode As New System.Drawing.Font("Arial", 7, FontStyle.Regular)
+
 
 
         drTextFormat.Alignment = StringAlignment.Center
@@ -665,12 +672,12 @@ bumpout:
                     ' Within a label the description is at +5, the price at +20, the barcode at
                     ' +42 and the readable code at +77, each centred in a 250-wide box.
                     rectPrintingRect = New Rectangle(horizonalOffset, 5 + verticalOffset, 250, 100)
-                    args.Graphics.DrawString(Desc(lngPrintAddress), New System.Drawing.Font("Arial", 10, FontStyle.Regular), Brushes.Black, rectPrintingRect, drTextFormat)
+                    args.Graphics.DrawString(Desc(lngPrintAddress), fntDesc, Brushes.Black, rectPrintingRect, drTextFormat)
                 End If
                 If PriceonLabel = 1 Then
                     rectPrintingRect = New Rectangle(horizonalOffset, 20 + verticalOffset, 250, 100)
 
-                    args.Graphics.DrawString(Price(lngPrintAddress), New System.Drawing.Font("Arial", 9, FontStyle.Regular), Brushes.Black, rectPrintingRect, drTextFormat)
+                    args.Graphics.DrawString(Price(lngPrintAddress), fntPrice, Brushes.Black, rectPrintingRect, drTextFormat)
                 End If
                 rectPrintingRect = New Rectangle(horizonalOffset, 42 + verticalOffset, 250, 100)
                 ' Codes of 12 or 13 characters get the 26 point barcode font and shorter ones get
@@ -678,13 +685,13 @@ bumpout:
                 If Len(ProdCode(lngPrintAddress)) > 11 Then
                     ' The asterisks are the start and stop characters the 3 of 9 barcode needs;
                     ' Label7 in the preview wraps the code the same way.
-                    args.Graphics.DrawString("*" & ProdCode(lngPrintAddress) & "*", New System.Drawing.Font("api3of9", 26, FontStyle.Regular), Brushes.Black, rectPrintingRect, drTextFormat)
+                    args.Graphics.DrawString("*" & ProdCode(lngPrintAddress) & "*", fntBar26, Brushes.Black, rectPrintingRect, drTextFormat)
                 Else
-                    args.Graphics.DrawString("*" & ProdCode(lngPrintAddress) & "*", New System.Drawing.Font("api3of9", 28, FontStyle.Regular), Brushes.Black, rectPrintingRect, drTextFormat)
+                    args.Graphics.DrawString("*" & ProdCode(lngPrintAddress) & "*", fntBar28, Brushes.Black, rectPrintingRect, drTextFormat)
                 End If
 
                 rectPrintingRect = New Rectangle(horizonalOffset, 77 + verticalOffset, 250, 100)
-                args.Graphics.DrawString(ProdCode(lngPrintAddress), New System.Drawing.Font("Arial", 7, FontStyle.Regular), Brushes.Black, rectPrintingRect, drTextFormat)
+                args.Graphics.DrawString(ProdCode(lngPrintAddress), fntCode, Brushes.Black, rectPrintingRect, drTextFormat)
 
             End If
 
@@ -698,22 +705,22 @@ bumpout:
 
                 If DescOnLabel = 1 Then
                     rectPrintingRect = New Rectangle(horizonalOffset, 5 + verticalOffset, 250, 100)
-                    args.Graphics.DrawString(Desc(lngPrintAddress), New System.Drawing.Font("Arial", 10, FontStyle.Regular), Brushes.Black, rectPrintingRect, drTextFormat)
+                    args.Graphics.DrawString(Desc(lngPrintAddress), fntDesc, Brushes.Black, rectPrintingRect, drTextFormat)
                 End If
                 If PriceonLabel = 1 Then
                     rectPrintingRect = New Rectangle(horizonalOffset, 20 + verticalOffset, 250, 100)
 
-                    args.Graphics.DrawString(Price(lngPrintAddress), New System.Drawing.Font("Arial", 9, FontStyle.Regular), Brushes.Black, rectPrintingRect, drTextFormat)
+                    args.Graphics.DrawString(Price(lngPrintAddress), fntPrice, Brushes.Black, rectPrintingRect, drTextFormat)
                 End If
                 rectPrintingRect = New Rectangle(horizonalOffset, 42 + verticalOffset, 250, 100)
                 If Len(ProdCode(lngPrintAddress)) > 11 Then
-                    args.Graphics.DrawString("*" & ProdCode(lngPrintAddress) & "*", New System.Drawing.Font("api3of9", 26, FontStyle.Regular), Brushes.Black, rectPrintingRect, drTextFormat)
+                    args.Graphics.DrawString("*" & ProdCode(lngPrintAddress) & "*", fntBar26, Brushes.Black, rectPrintingRect, drTextFormat)
                 Else
-                    args.Graphics.DrawString("*" & ProdCode(lngPrintAddress) & "*", New System.Drawing.Font("api3of9", 28, FontStyle.Regular), Brushes.Black, rectPrintingRect, drTextFormat)
+                    args.Graphics.DrawString("*" & ProdCode(lngPrintAddress) & "*", fntBar28, Brushes.Black, rectPrintingRect, drTextFormat)
                 End If
 
                 rectPrintingRect = New Rectangle(horizonalOffset, 77 + verticalOffset, 250, 100)
-                args.Graphics.DrawString(ProdCode(lngPrintAddress), New System.Drawing.Font("Arial", 7, FontStyle.Regular), Brushes.Black, rectPrintingRect, drTextFormat)
+                args.Graphics.DrawString(ProdCode(lngPrintAddress), fntCode, Brushes.Black, rectPrintingRect, drTextFormat)
             End If
 
             'end of column 2
@@ -724,25 +731,31 @@ bumpout:
 
                 If DescOnLabel = 1 Then
                     rectPrintingRect = New Rectangle(horizonalOffset, 5 + verticalOffset, 250, 100)
-                    args.Graphics.DrawString(Desc(lngPrintAddress), New System.Drawing.Font("Arial", 10, FontStyle.Regular), Brushes.Black, rectPrintingRect, drTextFormat)
+                    args.Graphics.DrawString(Desc(lngPrintAddress), fntDesc, Brushes.Black, rectPrintingRect, drTextFormat)
                 End If
                 If PriceonLabel = 1 Then
                     rectPrintingRect = New Rectangle(horizonalOffset, 20 + verticalOffset, 250, 100)
 
-                    args.Graphics.DrawString(Price(lngPrintAddress), New System.Drawing.Font("Arial", 9, FontStyle.Regular), Brushes.Black, rectPrintingRect, drTextFormat)
+                    args.Graphics.DrawString(Price(lngPrintAddress), fntPrice, Brushes.Black, rectPrintingRect, drTextFormat)
                 End If
                 rectPrintingRect = New Rectangle(horizonalOffset, 42 + verticalOffset, 250, 100)
                 If Len(ProdCode(lngPrintAddress)) > 11 Then
-                    args.Graphics.DrawString("*" & ProdCode(lngPrintAddress) & "*", New System.Drawing.Font("api3of9", 26, FontStyle.Regular), Brushes.Black, rectPrintingRect, drTextFormat)
+                    args.Graphics.DrawString("*" & ProdCode(lngPrintAddress) & "*", fntBar26, Brushes.Black, rectPrintingRect, drTextFormat)
                 Else
-                    args.Graphics.DrawString("*" & ProdCode(lngPrintAddress) & "*", New System.Drawing.Font("api3of9", 28, FontStyle.Regular), Brushes.Black, rectPrintingRect, drTextFormat)
+                    args.Graphics.DrawString("*" & ProdCode(lngPrintAddress) & "*", fntBar28, Brushes.Black, rectPrintingRect, drTextFormat)
                 End If
 
                 rectPrintingRect = New Rectangle(horizonalOffset, 77 + verticalOffset, 250, 100)
-                args.Graphics.DrawString(ProdCode(lngPrintAddress), New System.Drawing.Font("Arial", 7, FontStyle.Regular), Brushes.Black, rectPrintingRect, drTextFormat)
+                args.Graphics.DrawString(ProdCode(lngPrintAddress), fntCode, Brushes.Black, rectPrintingRect, drTextFormat)
             End If
 
         Next
+
+        fntDesc.Dispose()
+        fntPrice.Dispose()
+        fntBar26.Dispose()
+        fntBar28.Dispose()
+        fntCode.Dispose()
 
     End Sub
 
