@@ -167,16 +167,12 @@ Public Class Form1
         ' for the current table only.
         count = 0
 
-        'Open the connections
-        myAccessConn.Open()
-        dbConn.Open()
-
         ' Local data buffer 
         ' Get Product data from MDB
         ' Read data 
 
 
-        Dim myReader As OleDb.OleDbDataReader = mycommand.ExecuteReader
+        Dim myReader As OleDb.OleDbDataReader = Nothing
         Dim part As String
         Dim D1, D2, D3, D4, D5, D6, D7, D8, D9 As Decimal
         Dim D10, D11, D12, D13, D14, D15, D16, D17, D18 As Decimal
@@ -187,6 +183,10 @@ Public Class Form1
         Dim S1, S2, S3, S4, S5, S6, S7, S8, S9, S10, S11, S12, S13, S14 As String
         Dim mynumber As Integer
         Try
+            'Open the connections
+            myAccessConn.Open()
+            dbConn.Open()
+            myReader = mycommand.ExecuteReader
 
 
             'Read a row of product data from the MDB table call Product1
@@ -309,7 +309,7 @@ Public Class Form1
                     S8 = ""
                 ElseIf myLen >= 11 Then ' remove the time after first space
                     myLen = InStr(1, S8, " ")
-                    S8 = Strings.Left(S8, myLen - 1)
+                    If myLen > 0 Then S8 = Strings.Left(S8, myLen - 1)
                     ' If the part before the space is still longer than 10 characters, it is not a
                     ' plain date and is dropped.
                     If Len(S8) > 10 Then S8 = ""
@@ -440,7 +440,7 @@ skiprecord:
         Finally
             'Be sure to close the connections to the database 
 
-            myReader.Close()
+            If myReader IsNot Nothing Then myReader.Close()
             myAccessConn.Close()
             dbConn.Close()
 
@@ -489,18 +489,17 @@ skiprecord:
 
         count = 0
 
-        myAccessConn.Open()
-        dbConn.Open()
-
-
         'Get Customer info
 
 
         'Using this open connection and command, read a customer from the MDB
         ' Local data buffer 
-        Dim myReader As OleDb.OleDbDataReader = mycommand.ExecuteReader
+        Dim myReader As OleDb.OleDbDataReader = Nothing
 
         Try
+            myAccessConn.Open()
+            dbConn.Open()
+            myReader = mycommand.ExecuteReader
             While myReader.Read
 
                 part = NulltoEmpty(myReader("Customer Code"))
@@ -548,7 +547,7 @@ skiprecord:
                     S14 = ""
                 ElseIf myLen >= 11 Then ' remove the time after first space
                     myLen = InStr(1, S14, " ")
-                    S14 = Strings.Left(S14, myLen - 1)
+                    If myLen > 0 Then S14 = Strings.Left(S14, myLen - 1)
                     If Len(S14) > 10 Then S14 = ""
                 End If
 
@@ -602,7 +601,7 @@ skiprecord:
             MessageBox.Show(ex.Message & "  Customer Code: " & part, "Error")
         Finally
             'Be sure to close the connections to the databases
-            myReader.Close()
+            If myReader IsNot Nothing Then myReader.Close()
             myAccessConn.Close()
             dbConn.Close()
 
@@ -642,16 +641,15 @@ skiprecord:
         count = 0
 
 
-        'Open the databases
-        myAccessConn.Open()
-        dbConn.Open()
-
-
         'Get Employee info
 
-        Dim myReader As OleDb.OleDbDataReader = mycommand.ExecuteReader
+        Dim myReader As OleDb.OleDbDataReader = Nothing
 
         Try
+            'Open the databases
+            myAccessConn.Open()
+            dbConn.Open()
+            myReader = mycommand.ExecuteReader
 
             While myReader.Read
 
@@ -723,7 +721,7 @@ skiprecord:
             MessageBox.Show(ex.Message, "Error")
         Finally
             'Close the database connections
-            myReader.Close()
+            If myReader IsNot Nothing Then myReader.Close()
             myAccessConn.Close()
             dbConn.Close()
 
