@@ -68,7 +68,7 @@ Public Class Drawers
                 PrintDrawer()
             Case Keys.F5
                 e.SuppressKeyPress = True
-                Button4_Click(sender, New System.EventArgs())
+                If Button4.Enabled Then Button4_Click(sender, New System.EventArgs())
         End Select
     End Sub
 
