@@ -3,6 +3,8 @@
 ''' so typing and scanning keep going to the till.
 ''' </summary>
 Public Class MM
+    Dim imgStandardAD As Image
+    Dim adStream As IO.Stream
 
     Private Sub MM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
@@ -16,8 +18,6 @@ Public Class MM
         Me.dgv1.Width = (Me.Width / 2) + 120
         Me.dgv1.Height = Me.Height - 210
         Me.dgv1.RowTemplate.Height = 27 + pubMMAdjuster
-
-        Dim imgStandardAD As Image
 
         With dgv1
             .Columns(0).HeaderText = pubMonitorWords(0)
@@ -35,7 +35,8 @@ Public Class MM
 
             ' The picture is read from a file stream that stays open while the image is in use, so
             ' the picture cannot be replaced while this form shows it.
-            imgStandardAD = Image.FromStream(IO.File.OpenRead(LocalPath & "\Images\" & PubLocalMMImage))
+            adStream = IO.File.OpenRead(LocalPath & "\Images\" & PubLocalMMImage)
+            imgStandardAD = Image.FromStream(adStream)
 
             Me.PictureBox1.Image = imgStandardAD
             Me.PictureBox1.SizeMode = PictureBoxSizeMode.Zoom
@@ -105,5 +106,10 @@ Public Class MM
 
     Private Sub Label7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label7.Click
 
+    End Sub
+
+    Private Sub MM_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        If imgStandardAD IsNot Nothing Then imgStandardAD.Dispose()
+        If adStream IsNot Nothing Then adStream.Dispose()
     End Sub
 End Class
