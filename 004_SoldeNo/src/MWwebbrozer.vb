@@ -22,23 +22,23 @@ Public Class MWwebbrozer
         End If
 
         postDataAscii = postDataAscii & "TransType=Sale"
-        postDataAscii = postDataAscii & "&Name=" & pubMWCertName
-        postDataAscii = postDataAscii & "&SiteID=" & pubMWSiteID
-        postDataAscii = postDataAscii & "&Key=" & pubMWKey
-        postDataAscii = postDataAscii & "&Amount=" & pubPassAmounttoCC
+        postDataAscii = postDataAscii & "&Name=" & Uri.EscapeDataString(CStr(pubMWCertName))
+        postDataAscii = postDataAscii & "&SiteID=" & Uri.EscapeDataString(CStr(pubMWSiteID))
+        postDataAscii = postDataAscii & "&Key=" & Uri.EscapeDataString(CStr(pubMWKey))
+        postDataAscii = postDataAscii & "&Amount=" & Uri.EscapeDataString(CStr(pubPassAmounttoCC))
         postDataAscii = postDataAscii & "&AddressLine1="
         postDataAscii = postDataAscii & "&Zip="
-        postDataAscii = postDataAscii & "&OrderNumber=" & TNumString
+        postDataAscii = postDataAscii & "&OrderNumber=" & Uri.EscapeDataString(CStr(TNumString))
         postDataAscii = postDataAscii & "&Cardholder="
         postDataAscii = postDataAscii & "&LogoLocation=http://staging.merchantware.net/transportweb/style/mw.png"
         postDataAscii = postDataAscii & "&RedirectLocation="
-        postDataAscii = postDataAscii & "&ClerkID=" & EmployID
-        postDataAscii = postDataAscii & "&DBA=" & pubMWStoreName
+        postDataAscii = postDataAscii & "&ClerkID=" & Uri.EscapeDataString(CStr(EmployID))
+        postDataAscii = postDataAscii & "&DBA=" & Uri.EscapeDataString(CStr(pubMWStoreName))
         postDataAscii = postDataAscii & "&SoftwareName=BriraRo"
         postDataAscii = postDataAscii & "&SoftwareVersion=2.0"
         postDataAscii = postDataAscii & "&ForceDuplicate=" & forceDuplicateStr
-        postDataAscii = postDataAscii & "&TransactionID=" & TNumString
-        ' ASCIIEncoding turns any non-ASCII character in these values into '?'.
+        postDataAscii = postDataAscii & "&TransactionID=" & Uri.EscapeDataString(CStr(TNumString))
+        ' The escaped values hold only ASCII characters, so ASCIIEncoding keeps them intact.
         postData = ascii.GetBytes(postDataAscii)
 
         wb.Left = 0
@@ -239,7 +239,11 @@ Public Class MWwebbrozer
             resulturlarray(loadST) = ""
         Next
 
-        txResponse = txRetail.IssueVoid(pubMWCertName, pubMWSiteID, pubMWKey, strRefNum, "", "")
+        Try
+            txResponse = txRetail.IssueVoid(pubMWCertName, pubMWSiteID, pubMWKey, strRefNum, "", "")
+        Finally
+            CloseClient(txRetail)
+        End Try
         resulturlarray(0) = "VOID"
         resulturlarray(1) = txResponse.ApprovalStatus 'result
         resulturlarray(2) = "RefID=" & txResponse.ReferenceID
@@ -275,7 +279,11 @@ Public Class MWwebbrozer
         pubStrCardType = ""
         pubStrCardNumber = ""
         ' The refund amount is pubTendered, and the order is tied to it through TNumString.
-        txResponse = txRetail.IssueRefundByReference(pubMWCertName, pubMWSiteID, pubMWKey, "", strRefNum, pubTendered, "", "", TNumString)
+        Try
+            txResponse = txRetail.IssueRefundByReference(pubMWCertName, pubMWSiteID, pubMWKey, "", strRefNum, pubTendered, "", "", TNumString)
+        Finally
+            CloseClient(txRetail)
+        End Try
         For loadST As Integer = 0 To 20
             resulturlarray(loadST) = ""
         Next
@@ -310,5 +318,17 @@ Public Class MWwebbrozer
         End If
 
         PutCardDataMW(resulturlarray)
+    End Sub
+
+    Private Sub CloseClient(ByVal client As System.ServiceModel.ICommunicationObject)
+        If client.State = System.ServiceModel.CommunicationState.Faulted Then
+            client.Abort()
+        Else
+            Try
+                client.Close()
+            Catch
+                client.Abort()
+            End Try
+        End If
     End Sub
 End Class
