@@ -37,6 +37,7 @@ Partial Public Class MainCR
             PassBackFromFormString = SaveFileDialog1.FileName
             TfileBinary(11)
             If PubBinaryLocation < 0 Then
+                Exit Sub
             End If
 
             ' Saving ends the current sale: it is deleted and cleared.
@@ -242,11 +243,12 @@ Partial Public Class MainCR
                 If qtyLines <= totalLines Then
                     If OutFile(qtyLines) = "" Then GoTo 010
                     TextBox1.Text = OutFile(qtyLines)
+                    errLn = 0
 020:                Do
                         totNotDis = 0
                         If pubremoting = 1 And pubremoteSys147 = 0 Then totNotDis = 1
-                        ' errLn counts every pass through 020 for the whole load and is never
-                        ' reset. The 76th entry or carry-along step aborts the load and clears the
+                        ' errLn counts passes through 020 since the last entry was read from the
+                        ' file. The 76th step for one entry aborts the load and clears the
                         ' sale.
                         errLn = errLn + 1
                         If errLn > 75 Then
@@ -282,6 +284,10 @@ Partial Public Class MainCR
                                 If Len(gggg) > 14 Then
                                     TextBox1.Text = ""
                                     Exit Sub
+                                End If
+                                If Not IsNumeric(gggg) Then
+                                    TextBox1.Text = ""
+                                    GoTo 010
                                 End If
                                 qty1 = CDec(gggg)
                             End If
@@ -366,7 +372,7 @@ Partial Public Class MainCR
                                 wpProductNum(LinesInTrans + 1) = Microsoft.VisualBasic.Left(wp, 6)
                                 clssPassByteBetweenSubs = 0
                                 GetProductsLong()
-                                If clssPassByteBetweenSubs <> 0 Then
+                                If clssPassByteBetweenSubs <> 0 OrElse wpPrice(LinesInTrans + 1) = 0 Then
                                     MessageBox.Show("Error in Random Weight Calculation.", "BriraRo Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                     TextBox1.Text = ""
                                     TextBox1.Focus()
