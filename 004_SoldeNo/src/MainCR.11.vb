@@ -18,12 +18,14 @@ Partial Public Class MainCR
         Dim i As Integer, myversion As String
         Try
             myrequest = WebRequest.Create("http://www.pos-vendor.example/about.htm")
-            Dim response As WebResponse = myrequest.GetResponse()
-            myStreamReader = New StreamReader(response.GetResponseStream)
-            ' Only the first 20 lines are read, so both markers must appear within them.
-            For i = 1 To 20
-                myhtml = myhtml + myStreamReader.ReadLine
-            Next
+            Using response As WebResponse = myrequest.GetResponse()
+                myStreamReader = New StreamReader(response.GetResponseStream)
+                ' Only the first 20 lines are read, so both markers must appear within them.
+                For i = 1 To 20
+                    myhtml = myhtml + myStreamReader.ReadLine
+                Next
+                myStreamReader.Close()
+            End Using
             ' The 9 added to each marker's position skips the nine letters of the marker itself.
             ' The 4 characters after "reversion" hold the release number, and the 7 characters
             ' from offset 14 hold the version text shown in the title.
@@ -37,7 +39,7 @@ Partial Public Class MainCR
             If (myint - pubVersionInteger) < intb Then
                 Exit Sub
             End If
-            myhtml = "Your BriraRo Version 4.0.6.1 is out of date.  Our FREE Upgrade patches provide new features and fixes for any reported problems.  They only take a minute "
+            myhtml = "Your BriraRo Version " & String.Join(Of Char)(".", pubVersionInteger.ToString) & " is out of date.  Our FREE Upgrade patches provide new features and fixes for any reported problems.  They only take a minute "
             myhtml = myhtml & "to download and install and will not affect your existing data." & vbCrLf & vbCrLf & "Do you want to go to the Download Page Now?"
             If MessageBox.Show(myhtml, "BriraRo's Current Version is " & myversion, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 MessageBox.Show("After downloading, you will need to exit out of BriraRo before you can install the upgrade.", "BriraRo Plus", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -105,9 +107,9 @@ Partial Public Class MainCR
                 Timer3.Enabled = True
                 Timer3.Start()
             End If
-        Catch
-            Timer3.Enabled = True
-            Timer3.Start()
+        Catch ex As Exception
+            ToolStripMenuItem36.Checked = False
+            MessageBox.Show(ex.Message, "BriraRo Error Message")
         End Try
     End Sub
     Public Sub CloseTenderScrn()
