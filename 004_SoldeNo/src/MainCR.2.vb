@@ -29,7 +29,7 @@ Partial Public Class MainCR
             pubMMFontSize = 20 : LinesOnScreenMM = 23 : pubMMAdjuster = 8
         ElseIf myScreenWidth = 1600 Then
             pubMMFontSize = 18 : LinesOnScreenMM = 24 : pubMMAdjuster = 0
-        ElseIf myScreenWidth = 1280 And (myScreenHeight = 720 Or myScreenHeight = 800) Then
+        ElseIf myScreenWidth = 1280 And myScreenHeight = 720 Then
             pubMMFontSize = 14 : LinesOnScreenMM = 21 : pubMMAdjuster = -4
         ElseIf myScreenWidth = 1280 And myScreenHeight = 800 Then
             pubMMFontSize = 14 : LinesOnScreenMM = 24 : pubMMAdjuster = -2
