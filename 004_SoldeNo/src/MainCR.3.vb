@@ -399,6 +399,11 @@ Partial Public Class MainCR
         Dim holdLabx As Integer = 0
         Dim holdLaby As Integer = 0
         Dim btncounter As Integer = 0
+        For j As Integer = Panel5.Controls.Count - 1 To 0 Step -1
+            Dim oldCtl As Control = Panel5.Controls(j)
+            If oldCtl.BackgroundImage IsNot Nothing Then oldCtl.BackgroundImage.Dispose()
+            oldCtl.Dispose()
+        Next
         Panel5.Controls.Clear()
         Dim TheColor As Integer
         ' The colour is read from RGBAnswer, not from the returned value, so the RGBToColor call
@@ -448,7 +453,7 @@ Partial Public Class MainCR
             ' The image is optional; a missing file leaves the button without a background.
             If File.Exists(LocalPath & "\images\" & btnImage(btncounter)) Then
                 btn.BackgroundImageLayout = ImageLayout.Stretch
-                btn.BackgroundImage = Image.FromStream(File.OpenRead(LocalPath & "\images\" & btnImage(btncounter)))
+                btn.BackgroundImage = Image.FromStream(New MemoryStream(File.ReadAllBytes(LocalPath & "\images\" & btnImage(btncounter))))
             End If
 
             ' Values of sys(143) other than 0, 1 or 2 leave the default alignment.
@@ -491,8 +496,12 @@ Partial Public Class MainCR
                 If sys(145) = 1 And clssTouchLevel <> 0 Then
                     'test touch level once and then pop back to zero
                     clssTouchLevel = 0
-                    OpenTouch()
-                    AddButtons()
+                    Try
+                        OpenTouch()
+                        AddButtons()
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message, "BriraRo Error Message")
+                    End Try
                 End If
             End If
 
@@ -522,7 +531,7 @@ Partial Public Class MainCR
                 End If
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "BriraRo Error Message")
         End Try
 
     End Sub
@@ -543,17 +552,25 @@ Partial Public Class MainCR
         mytouchconnection = New SQLiteConnection(mytouchconstring)
         mytouchcommand = New SQLiteCommand(mytouchsqlstatement, mytouchconnection)
         mytouchcommand.Parameters.AddWithValue("@Level", holdlevel)
-        ' Open and ExecuteReader are outside the Try, so a failure there goes to the caller
+        ' Open and ExecuteReader are outside the reading Try, so a failure there goes to the caller
         ' instead of the message box.
-        mytouchconnection.Open()
-        rdcustload = mytouchcommand.ExecuteReader()
+        Try
+            mytouchconnection.Open()
+            rdcustload = mytouchcommand.ExecuteReader()
+        Catch
+            mytouchcommand.Dispose()
+            mytouchconnection.Close()
+            Throw
+        End Try
 
         Try
             For i As Integer = 0 To 25
-                ' Exactly 26 rows are read. If a level has fewer, Read returns False and the next
-                ' Item call throws. The message box then shows, and the remaining entries keep the
-                ' values from the previously loaded level.
-                rdcustload.Read()
+                ' Up to 26 rows are read. If a level has fewer, Read returns False and the
+                ' remaining entries are left empty.
+                If Not rdcustload.Read() Then
+                    btnPCode(i) = "" : btnText(i) = "" : btnImage(i) = ""
+                    Continue For
+                End If
 
                 btnPCode(i) = NulltoEmpty(rdcustload.Item("ProductCode"))
                 btnText(i) = NulltoEmpty(rdcustload.Item("Text"))
@@ -649,9 +666,8 @@ Partial Public Class MainCR
         If hitkey = 13 And pubWhichChar <> 0 Then
             SendKeys.Send(getFunctionKey())
             If pubWhichChar = 14 Then
-                ' This needs at least 5 characters in TextBox1; with fewer, Strings.Left gets a
-                ' negative length and throws.
-                TextBox1.Text = Strings.Left(TextBox1.Text, Len(TextBox1.Text) - 5)
+                ' This drops the last 5 characters of TextBox1; with fewer, the box is emptied.
+                TextBox1.Text = Strings.Left(TextBox1.Text, Math.Max(0, Len(TextBox1.Text) - 5))
             Else
                 TextBox1.Text = ""
             End If
