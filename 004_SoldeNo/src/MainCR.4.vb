@@ -33,7 +33,7 @@ Partial Public Class MainCR
             MM.dgv1.Rows.Add(Des, Format(Qty, qFormat), Format(linePrice, pubDollarSign))
             MM.dgv1.ClearSelection()
             If LinesInTrans >= LinesOnScreenMM Then
-                MM.dgv1.FirstDisplayedScrollingRowIndex = LinesInTrans - (LinesOnScreen - 1)
+                MM.dgv1.FirstDisplayedScrollingRowIndex = LinesInTrans - (LinesOnScreenMM - 1)
                 MM.dgv1.FirstDisplayedScrollingRowIndex = MM.dgv1.FirstDisplayedScrollingRowIndex + 1
             Else
                 If OnLine - MM.dgv1.FirstDisplayedScrollingRowIndex + 1 >= LinesOnScreenMM Then
@@ -126,7 +126,12 @@ Partial Public Class MainCR
         commandInv.Parameters.AddWithValue("@ProductCode", wpProductNum(LinesInTrans + 1))
 
         ' === 5. Run the SQLcommand & check the read ===
-        readerInv = commandInv.ExecuteReader()
+        Try
+            readerInv = commandInv.ExecuteReader()
+        Catch
+            connInv.Close()
+            Throw
+        End Try
         ' This check is outside the Try, so the reader and connection are closed by hand. A
         ' missing product reports 1 to the caller.
         If readerInv.HasRows = False Then
@@ -537,7 +542,7 @@ Partial Public Class MainCR
                     If OnLine - 1 <= MM.dgv1.FirstDisplayedScrollingRowIndex Then
                         MM.dgv1.FirstDisplayedScrollingRowIndex = OnLine - 1
                     Else
-                        If OnLine > LinesOnScreen + MM.dgv1.FirstDisplayedScrollingRowIndex - 1 Then
+                        If OnLine > LinesOnScreenMM + MM.dgv1.FirstDisplayedScrollingRowIndex - 1 Then
                             MM.dgv1.FirstDisplayedScrollingRowIndex = OnLine - LinesOnScreenMM
                         End If
                     End If
