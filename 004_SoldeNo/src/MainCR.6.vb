@@ -13,7 +13,7 @@ Partial Public Class MainCR
 
         Dim aCost As Decimal
 
-        Dim myReader As SQLiteDataReader
+        Dim myReader As SQLiteDataReader = Nothing
         Dim tempPrice As Decimal
         Dim tempPerCent As Decimal
         Dim tempvar As Integer
@@ -21,13 +21,13 @@ Partial Public Class MainCR
         sql = "SELECT * FROM Products WHERE ProductCode = @ProductCode"
         connection = New SQLiteConnection(pubConnectionWithFolder & pubTrainMode & "Inventory.db3;busy_timeout=1000")
         command = New SQLiteCommand(sql, connection)
-        connection.Open()
-        command.Parameters.AddWithValue("@ProductCode", wpProductNum(WhichLine))
-        ' Only the first row is read; if the product code is missing, reading a field throws and
-        ' the catch zeroes the prices.
-        myReader = command.ExecuteReader(CommandBehavior.SingleRow)
-
         Try
+            connection.Open()
+            command.Parameters.AddWithValue("@ProductCode", wpProductNum(WhichLine))
+            ' Only the first row is read; if the product code is missing, reading a field throws
+            ' and the catch zeroes the prices.
+            myReader = command.ExecuteReader(CommandBehavior.SingleRow)
+
             myReader.Read()
             clssSPriceOR = NulltoInteger(myReader("PromotionalOnOff"))
             ' The promotional price is read only when the promotion flag is on.
@@ -77,9 +77,11 @@ Partial Public Class MainCR
             ' price is never taken as the promo.
             For tempvar = 0 To 3
                 QtyPrice(tempvar) = 0
+                clssCustomerPrice(tempvar) = 0
             Next
+            clssSPriceOR = 0
             clssSPrice = 0
-            myReader.Close()
+            If myReader IsNot Nothing Then myReader.Close()
             connection.Close()
         End Try
     End Sub
