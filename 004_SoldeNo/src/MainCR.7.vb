@@ -75,6 +75,11 @@ ReStart:
                 Exit Sub
             End If
 
+            If Not IsNumeric(work1) Then
+                TextBox1.Text = ""
+                Exit Sub
+            End If
+
             quant = CDec(work1)
 
 theqwerty:
@@ -193,6 +198,12 @@ theqwerty:
             clssAmount = clssAmount / 100
 
             clssAmount = Math.Round(clssAmount, pubdecimals, MidpointRounding.AwayFromZero)
+            If wpPrice(LinesInTrans + 1) = 0 Then
+                MessageBox.Show("Error in Random Weight Calculation.", "BriraRo Error Message", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                TextBox1.Text = ""
+                TextBox1.Focus()
+                Exit Sub
+            End If
             wpQuantity(LinesInTrans + 1) = clssAmount / wpPrice(LinesInTrans + 1)
             wpQuantity(LinesInTrans + 1) = Math.Round(wpQuantity(LinesInTrans + 1), 3, MidpointRounding.AwayFromZero)
             ' A random weight line skips customer repricing and combining and is added directly.
