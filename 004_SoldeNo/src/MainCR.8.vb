@@ -166,7 +166,7 @@ Partial Public Class MainCR
                     If sys(16) = 1 And pubHoldRefPosition(13) <> 0 Then
                         TenderScrn.ExpressLink(4)
                     End If
-                    If sys(16) = 3 And pubHoldRefPosition(2) <> 0 Then
+                    If sys(16) = 3 And pubHoldRefPosition(13) <> 0 Then
                         pubPassAmounttoCC = pubHoldRefNums(13)
                         ' DebitTrans is raised only around this call and dropped right after, so
                         ' later card calls don't run as debit.
@@ -323,7 +323,7 @@ Partial Public Class MainCR
             OnLine = LinesInTrans
 
             If LinesInTrans >= LinesOnScreenMM Then
-                MM.dgv1.FirstDisplayedScrollingRowIndex = LinesInTrans - (LinesOnScreen - 1)
+                MM.dgv1.FirstDisplayedScrollingRowIndex = LinesInTrans - (LinesOnScreenMM - 1)
                 MM.dgv1.FirstDisplayedScrollingRowIndex = MM.dgv1.FirstDisplayedScrollingRowIndex + 1
             Else
                 If OnLine - MM.dgv1.FirstDisplayedScrollingRowIndex + 1 >= LinesOnScreenMM Then
