@@ -711,36 +711,40 @@ Partial Public Class MainCR
         Dim dbPath As String = pubConnectionWithFolder & pubTrainMode & "Inventory.db3" & ";busy_timeout=1000"
         Dim cmd As SQLiteCommand
         Dim con As SQLiteConnection
-        Dim dr As SQLiteDataReader
+        Dim dr As SQLiteDataReader = Nothing
 
         Dim sql As String = "SELECT * FROM Products WHERE SKU = @SKU"  'SKU is product Number.
 
         con = New SQLiteConnection(dbPath)
         cmd = New SQLiteCommand(sql, con)
-
-        con.Open()
-        ' Index LinesInTrans + 1 is the line being entered, not a line already in the transaction.
-        cmd.Parameters.AddWithValue("@SKU", wpProductNum(LinesInTrans + 1))
-
-        dr = cmd.ExecuteReader()
-
-        ' clssPassByteBetweenSubs reports back to the caller: 1 means the SKU was not found and 0
-        ' means it was found. When found, the entered number is replaced by the product's
-        ' ProductCode.
-        If Not dr.HasRows Then
-            clssPassByteBetweenSubs = 1
-            dr.Close()
-            con.Close()
-            Exit Sub
-        End If
-        clssPassByteBetweenSubs = 0
         Try
+            con.Open()
+            ' Index LinesInTrans + 1 is the line being entered, not a line already in the transaction.
+            cmd.Parameters.AddWithValue("@SKU", wpProductNum(LinesInTrans + 1))
+
+            dr = cmd.ExecuteReader()
+
+            ' clssPassByteBetweenSubs reports back to the caller: 1 means the SKU was not found and 0
+            ' means it was found. When found, the entered number is replaced by the product's
+            ' ProductCode.
+            If Not dr.HasRows Then
+                clssPassByteBetweenSubs = 1
+                dr.Close()
+                con.Close()
+                Exit Sub
+            End If
+            clssPassByteBetweenSubs = 0
             dr.Read()
             wpProductNum(LinesInTrans + 1) = NulltoEmpty(dr("ProductCode"))
             dr.Close()
             con.Close()
+        Catch ex As Exception
+            ' A failed query leaves the SKU as not found.
+            clssPassByteBetweenSubs = 1
+            MessageBox.Show(ex.Message, "BriraRo Error Message")
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
+            cmd.Dispose()
             con.Close()
 
         End Try
