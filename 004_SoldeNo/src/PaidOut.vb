@@ -86,12 +86,12 @@ Public Class PaidOut
    
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         ' A zero amount records nothing and shows no message.
-        If POutAmount = 0.00 Then
-            Exit Sub
-        End If
         ' Moving focus first fires the focused text box's LostFocus, so both fields hold the
         ' latest text. Disabling the button blocks a second click from recording twice.
         Button1.Focus()
+        If POutAmount = 0.00 Then
+            Exit Sub
+        End If
         Button1.Enabled = False
         ' Order matters: PutPaidOutDB sets clssLastID and PassBackFromFormString2, and the
         ' pass-backs are set before VoucherFile reads them.
@@ -204,7 +204,6 @@ Public Class PaidOut
             Dim ofile As New System.IO.StreamWriter(POSPath & ofilename)
             rLine = file.ReadLine
             While rLine IsNot Nothing
-                rLine = file.ReadLine
                 Dim ucfirst As String = UCase(Trim(rLine))
                 ' A marker line is matched after trimming and uppercasing, and the whole line is
                 ' replaced.
@@ -227,6 +226,7 @@ Public Class PaidOut
                     End If
                 End If
                 ofile.WriteLine(rLine)
+                rLine = file.ReadLine
             End While
             ofile.WriteLine(" ")
             file.Close()
