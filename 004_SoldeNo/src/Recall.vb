@@ -102,6 +102,7 @@ Public Class Recall
     End Sub
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
+        If PubHoldLastTNumber < 0 Then Return
         If pwtest(22, 0) = 1 Then Return
         PassBackFromFormByte = 7 ''  void last transaction
         Me.Close() '' here and only here because there is no code to save for process within CheckoutForm
@@ -109,6 +110,7 @@ Public Class Recall
 
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
         ' Restore shares permission 22 with Button6 because it voids the last transaction first.
+        If PubHoldLastTNumber < 0 Then Return
         If pwtest(22, 0) = 1 Then Return
         PassBackFromFormByte = 5 ''  void and restore
         Me.Close()

@@ -240,11 +240,17 @@ Public Class RecallTests
             Assert.Contains(marker, shown)
             form.ToolStripMenuItem27.PerformClick()
             Assert.Single(Printed(marker, since))
-            Dim f7 As Action(Of Form) = Sub(f) f.BeginInvoke(New Action(Sub() GetType(Recall).GetMethod("Recall_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, New KeyEventArgs(Keys.F7)})))
-            Using boxes As New ModalAnswers(f7, DialogResult.Yes)          ' F7 reaches the greyed "Void the Last Transaction"
+            Dim stillOpen As Boolean
+            Dim f7 As Action(Of Form) = Sub(f) f.BeginInvoke(New Action(Sub()
+                                                                           GetType(Recall).GetMethod("Recall_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, New KeyEventArgs(Keys.F7)})
+                                                                           stillOpen = f.Visible
+                                                                           f.Close()
+                                                                       End Sub))
+            Using boxes As New ModalAnswers(f7)          ' F7 leaves the greyed "Void the Last Transaction" alone
                 form.ToolStripButton5.PerformClick()
-                Assert.StartsWith("Past transaction information is not available.", boxes.Texts.Last())
+                Assert.Single(boxes.Texts)
             End Using
+            Assert.True(stillOpen)
             Assert.Equal(1L, Sql(Store & "History.db3", "SELECT COUNT(*) FROM TransactionLog"))
         Finally
             Close(form)
