@@ -40,14 +40,14 @@ Public Class Receipt
         Dim path As String
         Dim imageleft As Integer
 
+        If pwtest(25, 0) = 1 Then Exit Sub
+
         ' The Printer object created below uses the system default printer, so the receipt printer
         ' must be made the default before it is created.
         SelectPrinter.SetDefaultSystemPrinter(pubReceiptPrinter)
         Application.DoEvents()
 
         Dim ReceiptPrinter As New Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.Printer
-
-        If pwtest(25, 0) = 1 Then Exit Sub
 
         Try
 
@@ -109,6 +109,7 @@ Public Class Receipt
         Finally
             ' The cursor is reset even after an error message.
             Cursor.Current = Cursors.Default
+            If receiptImage IsNot Nothing Then receiptImage.Dispose()
         End Try
 
     End Sub
