@@ -28,9 +28,9 @@ Public Class SelectPrinter
             PrintDialog1.PrinterSettings.PrinterName = ListBox1.SelectedItem
             Application.DoEvents()
 
-            ' With no row selected, SelectedItem is Nothing and the first name comparison throws.
+            ' With no receipt printer row selected, SelectedItem is Nothing and the first name comparison throws.
             ' The Catch shows the message and the form still closes.
-            bRet = SetDefaultSystemPrinter2(ListBox1.SelectedItem) 'set printer
+            If PassBackFromFormByte = 0 Then bRet = SetDefaultSystemPrinter2(ListBox1.SelectedItem) Else bRet = True 'set printer
             ' False only shows a message; the selection is still saved below.
             If bRet = False Then MessageBox.Show("Printer selection not available.", "Printer Unavailable", MessageBoxButtons.OK)
 
@@ -92,10 +92,11 @@ Public Class SelectPrinter
     Private Function SetDefaultSystemPrinter2(ByVal strPrinterName As String) As Boolean
 
         Dim QueryString As String = "Select * from Win32_Printer"
-        Dim oSearch As New Management.ManagementObjectSearcher(QueryString)
+        Using oSearch As New Management.ManagementObjectSearcher(QueryString)
         Dim oPrinter As Management.ManagementObject
 
-        For Each oPrinter In oSearch.Get()
+        Using oResults As Management.ManagementObjectCollection = oSearch.Get()
+        For Each oPrinter In oResults
             Dim oReturn As Object = Nothing
 
             ' Names match after trimming and ignoring case. The first match wins, and True only
@@ -105,6 +106,8 @@ Public Class SelectPrinter
                 Return True
             End If
         Next
+        End Using
+        End Using
 
         Return False
 
@@ -141,7 +144,7 @@ Public Class SelectPrinter
             End If
 
         Catch excep As Exception
-            oWshNetwork.SetDefaultPrinter(strOldDefault)
+            If oWshNetwork IsNot Nothing Then oWshNetwork.SetDefaultPrinter(strOldDefault)
             Return False
         Finally
             oWshNetwork = Nothing

@@ -2,6 +2,7 @@
 Imports System.Management
 Namespace Management
 Friend Class ManagementObjectSearcher
+    Implements IDisposable
     Private _p1 As String
     Private _Get As ManagementObjectCollection
 
@@ -29,10 +30,16 @@ Friend Class ManagementObjectSearcher
         End Set
     End Property
 
+    Public Sub Dispose() Implements IDisposable.Dispose
+    End Sub
 End Class
 
 Friend Class ManagementObjectCollection
     Inherits List(Of ManagementObject)
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+    End Sub
 End Class
 
 ''' <summary>
