@@ -151,8 +151,13 @@ Public Class SigFiles
             TextBox1.Text = InputString(filenumber, CInt(LOF(filenumber) - datalength - 4))
             FileClose(filenumber)
             fsbitmap2 = New FileStream(LocalPath & "\sTmpPix.bmp", FileMode.Open, FileAccess.Read)
-            Me.Picture1.Image = Image.FromStream(fsbitmap2)
-            fsbitmap2.Close()
+            Try
+                Using img As Image = Image.FromStream(fsbitmap2)
+                    Me.Picture1.Image = New Bitmap(img)
+                End Using
+            Finally
+                fsbitmap2.Close()
+            End Try
 
         Catch ex As Exception
             ' Clears both views so a file that cannot be read does not leave the previous
