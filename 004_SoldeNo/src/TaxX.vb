@@ -188,6 +188,8 @@ Friend Class TaxX
                         Me.Check3.CheckState = System.Windows.Forms.CheckState.Checked ' set it checked
                     End If
                 End If
+            Case Else
+                Exit Sub
         End Select
         changed = 1
     End Sub
