@@ -135,6 +135,7 @@ Partial Public Class TenderScrn
                     clssCmd.Dispose()
 
                 Catch ex As Exception
+                    If clssCmd IsNot Nothing Then clssCmd.Dispose()
                     MessageBox.Show(ex.Message & " -- In GetAndPutSalesTotals", "BriraRo Error Message")
                     ' Updates already run stay inside the transaction; undoing them is left to
                     ' whoever checks clssRollitBack.
@@ -415,6 +416,7 @@ Partial Public Class TenderScrn
             clssCmd.Dispose()
 
         Catch ex As Exception
+            If clssCmd IsNot Nothing Then clssCmd.Dispose()
 
             ' Error number 5 returns silently with no message and without setting clssRollitBack.
             If Err.Number = 5 Then Exit Sub
