@@ -89,10 +89,11 @@ Partial Public Class TenderScrn
 
             If intFlag = 0 Then 'If we are inserting a new row
                 clssCmd.Parameters.AddWithValue("@Company", "Inserted To Return or Void")
-                ' A new row starts from zero, so it stores the negated net amount directly: a net
-                ' of 43.20 is saved as -43.20.
-                clssCmd.Parameters.AddWithValue("@LifeReturns", sngTempTotal * Decimal.MinusOne)
-                clssCmd.Parameters.AddWithValue("@YearReturns", sngTempTotal * Decimal.MinusOne)
+                ' A new row starts from zero, so the sales totals store the negated net amount
+                ' directly: a net of 43.20 is saved as -43.20. Returns keep the sign the update
+                ' path adds, and a void stores no returns.
+                clssCmd.Parameters.AddWithValue("@LifeReturns", If(pubReturnFlag <> 0, sngTempTotal, Decimal.Zero))
+                clssCmd.Parameters.AddWithValue("@YearReturns", If(pubReturnFlag <> 0, sngTempTotal, Decimal.Zero))
                 clssCmd.Parameters.AddWithValue("@MonthToDateSales", sngTempTotal * Decimal.MinusOne)
                 clssCmd.Parameters.AddWithValue("@YearToDateSales", sngTempTotal * Decimal.MinusOne)
                 clssCmd.Parameters.AddWithValue("@LifeSales", sngTempTotal * Decimal.MinusOne)
@@ -131,6 +132,7 @@ Partial Public Class TenderScrn
             clssCmd.Dispose()
 
         Catch ex As Exception
+            If clssCmd IsNot Nothing Then clssCmd.Dispose()
             MessageBox.Show(ex.Message + " -- In PutCustomerTender", "BriraRo Error Message")
             ' A failure only sets clssRollitBack. The caller must check it and roll back the
             ' shared transaction.
@@ -202,6 +204,7 @@ Partial Public Class TenderScrn
                     clssCmd.ExecuteNonQuery()
                     clssCmd.Dispose()
                 Catch ex As Exception
+                    clssCmd.Dispose()
                     MessageBox.Show(ex.Message + " -- In PutTaxX", "BriraRo Error Message")
                     clssRollitBack = 1
                     ' The remaining lines are not logged. Rows already inserted stay in the
