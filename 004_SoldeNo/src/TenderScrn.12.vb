@@ -34,6 +34,8 @@ Partial Public Class TenderScrn
 
             'put all lines bought today
             For Line = 1 To LinesInTrans
+                ' A sale's payment lines are posted by PutPayment; a return has no PutPayment.
+                If wpType(Line) = 2 And pubReturnFlag = 0 Then Continue For
                 sourceAmount = wpPrice(Line) * wpQuantity(Line)
                 ' Each line is rounded on its own before posting, so the item rows can sum
                 ' differently from a rounded sale total. Away-from-zero means 0.125 becomes 0.13
@@ -350,6 +352,7 @@ Partial Public Class TenderScrn
         Dim invstring(3) As String
         Dim plinelen As Integer
         Dim signaturenum As Integer
+        Dim signatureimage As Image = Nothing
         tempstring = ""
         ' From here on, any runtime error jumps to err1 instead of raising.
         On Error GoTo err1
@@ -479,9 +482,9 @@ NewAttempt:
                 If System.IO.File.Exists(APPPATH & "\BridgePay\PayGuardian\Config\receipts\signature\" & pubStrRefID & ".BMP") = True Then
                     ThePrinter.NewPage()
                     Dim filepath As String = APPPATH & "\BridgePay\PayGuardian\Config\receipts\signature\" & pubStrRefID & ".BMP"
-                    Dim signatureimage As Image
-                    signatureimage = New Bitmap(filepath)
-                    signatureimage = ResizeImage(signatureimage)
+                    Dim loadedimage As Image = New Bitmap(filepath)
+                    signatureimage = ResizeImage(loadedimage)
+                    loadedimage.Dispose()
                     signaturenum = 10
                     ' ScaleMode 3 means pixels, so the image is placed 30 pixels from the left
                     ' edge at the top of the page.
@@ -509,6 +512,10 @@ NewAttempt:
             ThePrinter.Print(".") ' a little more whitespace after slip is the last printed line on slip
         End If
         ThePrinter.EndDoc()
+        If signatureimage IsNot Nothing Then
+            signatureimage.Dispose()
+            signatureimage = Nothing
+        End If
         System.Windows.Forms.Application.DoEvents()
         ' Printing repeats at most once, because signum is set on the first repeat. The second
         ' copy includes the signature image again. When sys(58) is 1 the cashier is asked first;
