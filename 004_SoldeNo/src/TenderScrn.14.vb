@@ -271,7 +271,7 @@ Partial Public Class TenderScrn
 			For i1 = 1 To count1 - 1
 				strValue = Trim(discList(i1))
 				' Whole quantities print without decimals, for example 2 rather than 2.00.
-				If InStr(qtyList(i1).ToString(), ".") = 0 Then
+				If InStr(qtyList(i1).ToString(System.Globalization.CultureInfo.InvariantCulture), ".") = 0 Then
 					frmtstr = "########0"
 				Else
 					frmtstr = pubQtyFormat
@@ -284,7 +284,6 @@ Partial Public Class TenderScrn
 				' With 2 decimals, 3 × 0.335 = 1.005 rounds to 1.01.
 				colItemTot = Math.Round(colItemTot, pubdecimals, MidpointRounding.AwayFromZero)
 				itemTotStr.Value = RSet(VB6.Format(colItemTot, format2), Len(itemTotStr.Value))
-				rcptLayout = 0
 				Select Case rcptLayout
 					Case 0, 1
 						tempvar = CStr(prcptPrpts(i1))
@@ -354,6 +353,7 @@ Partial Public Class TenderScrn
 				prnPrntr.Print(".")
 			End If
 			prnPrntr.EndDoc()
+			If logoBmp IsNot Nothing Then logoBmp.Dispose()
 			Application.DoEvents()
 			Exit Sub
 		End If
