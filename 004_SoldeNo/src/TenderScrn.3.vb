@@ -199,9 +199,10 @@ Partial Public Class TenderScrn
                 ToolStripButton6.Enabled = True
             End If
             pubTNumInteger = GetNextTransNumberNet(0)
-            ' Close does not end this method, so the remaining setup still runs after it.
+            ' Close does not end this method, so setup is left here when no number is available.
             If pubTNumInteger = -1 Then
                 Me.Close()
+                Exit Sub
             End If
             PubHoldLastTNumber = pubTNumInteger
             Dim transname As String
@@ -455,7 +456,7 @@ Partial Public Class TenderScrn
                 ExpressLink(4)
             End If
 
-            If sys(16) = 3 And pubHoldRefPosition(2) <> 0 Then
+            If sys(16) = 3 And pubHoldRefPosition(13) <> 0 Then
 
                 'XDebit Trans
                 pubPassAmounttoCC = pubHoldRefNums(13)
@@ -601,9 +602,10 @@ Partial Public Class TenderScrn
                 expandLabel10(labelMode)
                 MainCR.Label10.Text = "Total:  " & Format((pubSubTotal + pubTotalAllTax), pubDollarSign)
                 MainCR.PoleDisplayExternal(2, pubSubTotal + pubTotalAllTax)
-                ' For returns c is not advanced past Total Due, so a later mode-1 call would draw
-                ' Tendered on top of it.
+                ' For returns c is advanced past Total Due before leaving, so a later mode-1 call
+                ' draws Tendered below it.
                 If pubReturnFlag = 1 Then
+                    c = c + 23
                     Exit Sub
                 End If
 
