@@ -24,6 +24,8 @@ Partial Public Class TenderScrn
         Dim CountF As Integer
         Dim mx As New VB6.FixedLengthString(9)
         Dim aa, tp, tp1, zz, l1, y, p, ll, TaxXFlag As Integer
+        Dim objectImage As Bitmap = Nothing
+        Dim sr As IO.StreamReader = Nothing
 
         af = New VB6.FixedLengthString(10)
 
@@ -119,7 +121,6 @@ Start1:
         p = 0
         On Error Resume Next
         If bitCheck(128, 1) Then
-            Dim objectImage As Bitmap
 
             Dim insertPicturePath As String = LocalPath & "\poslogo.bmp"
 
@@ -241,7 +242,7 @@ Start1:
             End If
             ' Whole quantities print as integers unless sys(11) is set. For example, 3 prints as
             ' "3", while 2.5 uses the QuantityFix format.
-            If InStr(wpQuantity(x).ToString, ".") = 0 And sys(11) = 0 Then
+            If InStr(wpQuantity(x).ToString(System.Globalization.CultureInfo.InvariantCulture), ".") = 0 And sys(11) = 0 Then
                 fq = "########0"
             Else
                 fq = fp
@@ -446,6 +447,8 @@ Start1:
                 p1.Print(".")
             End If
             p1.EndDoc() ' wait until line feeds done until this statement moves to the printer.
+            If objectImage IsNot Nothing Then objectImage.Dispose()
+            objectImage = Nothing
             Application.DoEvents()
 
             Exit Sub
@@ -545,22 +548,19 @@ Start1:
             PolicyPath = POSPath & "policy.txt"
             p1.Print(fs)
             If System.IO.File.Exists(PolicyPath) = True Then
-                Dim sr As IO.StreamReader
                 sr = New IO.StreamReader(PolicyPath)
                 TLine = ""
                 TLine = sr.ReadLine
 
-                ' The first line prints as read. Only later lines are cut to 40 characters, or 27
-                ' in big font.
-                p1.Print(TLine)
+                ' Every line is cut to 40 characters, or 27 in big font.
                 Do While TLine IsNot Nothing
-                    TLine = sr.ReadLine
                     If Len(TLine) > 40 And sys(116) <> 3 Then
                         TLine = Strings.Left(TLine, 40)
                     ElseIf Len(TLine) > 27 And sys(116) = 3 Then
                         TLine = Strings.Left(TLine, 27)
                     End If
                     p1.Print(TLine)
+                    TLine = sr.ReadLine
                 Loop
                 sr.Close()
             End If
@@ -607,6 +607,8 @@ Start1:
         End If
 
         p1.EndDoc() ' wait until line feeds done until this statement moves to the printer.
+        If objectImage IsNot Nothing Then objectImage.Dispose()
+        objectImage = Nothing
 
         Application.DoEvents()
         ' loopmax allows only one extra pass, even when sys(126) is greater than 2. If sys(107) is
@@ -650,6 +652,8 @@ Error1:
 ' This is reached only from the error handler. The normal exits above leave pubTellitIsAQuote
 ' unchanged.
 Error2:
+        If sr IsNot Nothing Then sr.Close()
+        If objectImage IsNot Nothing Then objectImage.Dispose()
         FileClose(idx)
         pubTellitIsAQuote = 0
 
