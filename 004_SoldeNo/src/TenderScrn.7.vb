@@ -73,12 +73,13 @@ Partial Public Class TenderScrn
                 ' together with the rest of the sale.
                 clssCmd.Transaction = clssTransaction
                 clssCmd.ExecuteNonQuery()
-                clssCmd.Dispose()
             Catch ex As Exception
                 MessageBox.Show(ex.Message & " -- In GetAndPutProducts", "BriraRo Error Message")
                 ' A failed line only raises the rollback flag. The loop goes on, and the caller
                 ' decides whether to roll back.
                 clssRollitBack = 1
+            Finally
+                If clssCmd IsNot Nothing Then clssCmd.Dispose()
             End Try
         Next
 
@@ -100,6 +101,7 @@ Partial Public Class TenderScrn
         Dim p As Printer = New Printer
         Dim tforeach As Integer
         Dim thePath As String = ""
+        Dim FileStrm As FileStream = Nothing
         thePath = POSPath
         On Error GoTo nosig
         Picture3.Image = Nothing
@@ -168,10 +170,10 @@ Partial Public Class TenderScrn
             chargeprint(3) = Space(tforeach) & wpinvoice(3)
         End If
         slipstring = ""
-        slipstring = chargeprint(0) & vbCrLf & chargeprint(1) & vbCrLf & chargeprint(2) & vbCrLf & chargeprint(3) & vbCr & " " & vbCr
+        slipstring = chargeprint(0) & vbCrLf & chargeprint(1) & vbCrLf & chargeprint(2) & vbCrLf & chargeprint(3) & vbCrLf & " " & vbCrLf
         slipstring = slipstring & "  DATE: " & DateString & vbCrLf & "  TIME: " & VB6.Format(pubHoldTime, "medium time") & vbCrLf & " " & vbCrLf
         slipstring = slipstring & "Transaction Type: Purchase" & vbCrLf & "Approval Code: " & theapprovalcode & vbCrLf & "Receipt No. " & TNumString & vbCrLf
-        slipstring = slipstring & "Account No. " & theaccount & vbCrLf & "Transaction ID: " & thetransid & vbCr
+        slipstring = slipstring & "Account No. " & theaccount & vbCrLf & "Transaction ID: " & thetransid & vbCrLf
         slipstring = slipstring & "Card Issuer: " & thiscardholder & vbCrLf & "      Amount: " & theamount & vbCrLf & afterstring
         slipstring = slipstring & " " & vbCrLf
         '******************************************************************************************************
@@ -204,9 +206,11 @@ Partial Public Class TenderScrn
                 extension = ".001"
                 '******************************************
 nofile1:
-                Dim FileStrm As New FileStream(thePath & "Sigfiles\SIGNATURE.BMP", FileMode.Open, FileAccess.Read)
+                FileStrm = New FileStream(thePath & "Sigfiles\SIGNATURE.BMP", FileMode.Open, FileAccess.Read)
 
-                Picture3.Image = System.Drawing.Image.FromStream(FileStrm)
+                Dim srcImg As System.Drawing.Image = System.Drawing.Image.FromStream(FileStrm)
+                Picture3.Image = New System.Drawing.Bitmap(srcImg)
+                srcImg.Dispose()
 
                 ' The stream is closed before Rename, which fails while the file is still open.
                 FileStrm.Close()
@@ -335,6 +339,7 @@ nosig:
         On Error Resume Next
         FileClose(z)
         FileClose(x)
+        If FileStrm IsNot Nothing Then FileStrm.Close()
     End Sub
 
 
