@@ -205,7 +205,7 @@ Partial Class TenderScrn
                 End If
             End If
 
-            If InStr(wpQuantity(LineCount).ToString, ".") = 0 And sys(11) = 0 Then 'Qty whole numbers
+            If InStr(wpQuantity(LineCount).ToString(System.Globalization.CultureInfo.InvariantCulture), ".") = 0 And sys(11) = 0 Then 'Qty whole numbers
                 QtyFormat = "########0"
             Else
                 QtyFormat = aPrice
@@ -603,9 +603,7 @@ Partial Class TenderScrn
                 ' default encoding.
                 ws = New System.IO.StreamReader(tranLine, False)
                 tenFigure = ws.ReadLine
-                Print(pubPrint, tenFigure & vbCr)
                 Do While tenFigure IsNot Nothing
-                    tenFigure = ws.ReadLine
                     If Len(tenFigure) > 40 And sys(116) <> 3 Then
                         ' Policy lines are cut to the paper width: 40 characters, or 27 on the
                         ' narrow layout.
@@ -614,6 +612,7 @@ Partial Class TenderScrn
                         tenFigure = Microsoft.VisualBasic.Left(tenFigure, 27)
                     End If
                     Print(pubPrint, tenFigure & vbCr)
+                    tenFigure = ws.ReadLine
                 Loop
                 ws.Close()
             End If
@@ -705,9 +704,9 @@ Partial Class TenderScrn
         'fill the rows of 3999
         For RowCtr = 1 To 9
             ' The text is split into 3999-character rows. For example, 9000 characters give rows
-            ' of 3999, 3999 and 1002, and RowLimit becomes 3. Nine rows hold at most 35,991
-            ' characters.
-            If LineLength <= 3999 Then
+            ' of 3999, 3999 and 1002, and RowLimit becomes 3. The ninth row takes all text left
+            ' after eight full rows.
+            If LineLength <= 3999 Or RowCtr = 9 Then
                 RowsOfSix(RowCtr) = CurrentRcpt
                 Exit For
             End If
@@ -734,6 +733,7 @@ Partial Class TenderScrn
                 TranCmd.Parameters.AddWithValue("@ReceiptInfo", RowsOfSix(RowCtr))
                 TranCmd.Parameters.AddWithValue("@Sequence", RowCtr)
                 TranCmd.ExecuteNonQuery()
+                TranCmd.Dispose()
             Next RowCtr
         Catch Exc As System.Exception
             MessageBox.Show(Exc.Message, "BriraRo Error Message")
