@@ -154,7 +154,7 @@ Partial Class TenderScrn
         Me.txttend11.Location = New System.Drawing.Point(352, 145)
         Me.txttend11.Name = "txttend11"
         Me.txttend11.Size = New System.Drawing.Size(98, 26)
-        Me.txttend11.TabIndex = 24
+        Me.txttend11.TabIndex = 23
         Me.txttend11.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'txttend10
@@ -164,7 +164,7 @@ Partial Class TenderScrn
         Me.txttend10.Location = New System.Drawing.Point(352, 122)
         Me.txttend10.Name = "txttend10"
         Me.txttend10.Size = New System.Drawing.Size(98, 26)
-        Me.txttend10.TabIndex = 23
+        Me.txttend10.TabIndex = 21
         Me.txttend10.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'lbltend12
@@ -174,7 +174,7 @@ Partial Class TenderScrn
         Me.lbltend12.Location = New System.Drawing.Point(204, 173)
         Me.lbltend12.Name = "lbltend12"
         Me.lbltend12.Size = New System.Drawing.Size(143, 24)
-        Me.lbltend12.TabIndex = 22
+        Me.lbltend12.TabIndex = 24
         Me.lbltend12.Text = "User Defined 6:"
         Me.lbltend12.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -185,7 +185,7 @@ Partial Class TenderScrn
         Me.lbltend11.Location = New System.Drawing.Point(200, 149)
         Me.lbltend11.Name = "lbltend11"
         Me.lbltend11.Size = New System.Drawing.Size(143, 24)
-        Me.lbltend11.TabIndex = 21
+        Me.lbltend11.TabIndex = 22
         Me.lbltend11.Text = "User Defined 5:"
         Me.lbltend11.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -207,7 +207,7 @@ Partial Class TenderScrn
         Me.lbltend9.Location = New System.Drawing.Point(205, 101)
         Me.lbltend9.Name = "lbltend9"
         Me.lbltend9.Size = New System.Drawing.Size(143, 24)
-        Me.lbltend9.TabIndex = 19
+        Me.lbltend9.TabIndex = 18
         Me.lbltend9.Text = "User Defined 3:"
         Me.lbltend9.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -218,7 +218,7 @@ Partial Class TenderScrn
         Me.lbltend8.Location = New System.Drawing.Point(201, 71)
         Me.lbltend8.Name = "lbltend8"
         Me.lbltend8.Size = New System.Drawing.Size(143, 24)
-        Me.lbltend8.TabIndex = 18
+        Me.lbltend8.TabIndex = 16
         Me.lbltend8.Text = "On Account:"
         Me.lbltend8.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -229,7 +229,7 @@ Partial Class TenderScrn
         Me.lbltend7.Location = New System.Drawing.Point(203, 37)
         Me.lbltend7.Name = "lbltend7"
         Me.lbltend7.Size = New System.Drawing.Size(143, 24)
-        Me.lbltend7.TabIndex = 17
+        Me.lbltend7.TabIndex = 14
         Me.lbltend7.Text = "&Other Credit Card:"
         Me.lbltend7.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -240,7 +240,7 @@ Partial Class TenderScrn
         Me.lbltend6.Location = New System.Drawing.Point(0, 217)
         Me.lbltend6.Name = "lbltend6"
         Me.lbltend6.Size = New System.Drawing.Size(99, 24)
-        Me.lbltend6.TabIndex = 16
+        Me.lbltend6.TabIndex = 12
         Me.lbltend6.Text = "D&iscover:"
         Me.lbltend6.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -251,7 +251,7 @@ Partial Class TenderScrn
         Me.lbltend5.Location = New System.Drawing.Point(0, 189)
         Me.lbltend5.Name = "lbltend5"
         Me.lbltend5.Size = New System.Drawing.Size(99, 24)
-        Me.lbltend5.TabIndex = 15
+        Me.lbltend5.TabIndex = 10
         Me.lbltend5.Text = "&Amex:"
         Me.lbltend5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -262,7 +262,7 @@ Partial Class TenderScrn
         Me.lbltend4.Location = New System.Drawing.Point(0, 159)
         Me.lbltend4.Name = "lbltend4"
         Me.lbltend4.Size = New System.Drawing.Size(99, 24)
-        Me.lbltend4.TabIndex = 14
+        Me.lbltend4.TabIndex = 8
         Me.lbltend4.Text = "&MasterCard:"
         Me.lbltend4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -273,7 +273,7 @@ Partial Class TenderScrn
         Me.lbltend3.Location = New System.Drawing.Point(0, 122)
         Me.lbltend3.Name = "lbltend3"
         Me.lbltend3.Size = New System.Drawing.Size(99, 24)
-        Me.lbltend3.TabIndex = 13
+        Me.lbltend3.TabIndex = 6
         Me.lbltend3.Text = "&Visa:"
         Me.lbltend3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -284,7 +284,7 @@ Partial Class TenderScrn
         Me.lbltend2.Location = New System.Drawing.Point(1, 92)
         Me.lbltend2.Name = "lbltend2"
         Me.lbltend2.Size = New System.Drawing.Size(98, 24)
-        Me.lbltend2.TabIndex = 12
+        Me.lbltend2.TabIndex = 4
         Me.lbltend2.Text = "&Debit:"
         Me.lbltend2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -295,7 +295,7 @@ Partial Class TenderScrn
         Me.lbltend1.Location = New System.Drawing.Point(1, 62)
         Me.lbltend1.Name = "lbltend1"
         Me.lbltend1.Size = New System.Drawing.Size(98, 24)
-        Me.lbltend1.TabIndex = 11
+        Me.lbltend1.TabIndex = 2
         Me.lbltend1.Text = "C&heck:"
         Me.lbltend1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -306,7 +306,7 @@ Partial Class TenderScrn
         Me.lbltend0.Location = New System.Drawing.Point(1, 32)
         Me.lbltend0.Name = "lbltend0"
         Me.lbltend0.Size = New System.Drawing.Size(98, 24)
-        Me.lbltend0.TabIndex = 10
+        Me.lbltend0.TabIndex = 0
         Me.lbltend0.Text = "&Cash:"
         Me.lbltend0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -317,7 +317,7 @@ Partial Class TenderScrn
         Me.txttend9.Location = New System.Drawing.Point(352, 92)
         Me.txttend9.Name = "txttend9"
         Me.txttend9.Size = New System.Drawing.Size(98, 26)
-        Me.txttend9.TabIndex = 9
+        Me.txttend9.TabIndex = 19
         Me.txttend9.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'txttend8
@@ -327,7 +327,7 @@ Partial Class TenderScrn
         Me.txttend8.Location = New System.Drawing.Point(352, 62)
         Me.txttend8.Name = "txttend8"
         Me.txttend8.Size = New System.Drawing.Size(98, 26)
-        Me.txttend8.TabIndex = 8
+        Me.txttend8.TabIndex = 17
         Me.txttend8.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'txttend7
@@ -337,7 +337,7 @@ Partial Class TenderScrn
         Me.txttend7.Location = New System.Drawing.Point(352, 32)
         Me.txttend7.Name = "txttend7"
         Me.txttend7.Size = New System.Drawing.Size(98, 26)
-        Me.txttend7.TabIndex = 7
+        Me.txttend7.TabIndex = 15
         Me.txttend7.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'txttend6
@@ -347,7 +347,7 @@ Partial Class TenderScrn
         Me.txttend6.Location = New System.Drawing.Point(105, 212)
         Me.txttend6.Name = "txttend6"
         Me.txttend6.Size = New System.Drawing.Size(98, 26)
-        Me.txttend6.TabIndex = 6
+        Me.txttend6.TabIndex = 13
         Me.txttend6.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'txttend5
@@ -357,7 +357,7 @@ Partial Class TenderScrn
         Me.txttend5.Location = New System.Drawing.Point(105, 182)
         Me.txttend5.Name = "txttend5"
         Me.txttend5.Size = New System.Drawing.Size(98, 26)
-        Me.txttend5.TabIndex = 5
+        Me.txttend5.TabIndex = 11
         Me.txttend5.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'txttend4
@@ -367,7 +367,7 @@ Partial Class TenderScrn
         Me.txttend4.Location = New System.Drawing.Point(105, 152)
         Me.txttend4.Name = "txttend4"
         Me.txttend4.Size = New System.Drawing.Size(98, 26)
-        Me.txttend4.TabIndex = 4
+        Me.txttend4.TabIndex = 9
         Me.txttend4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'txttend3
@@ -377,7 +377,7 @@ Partial Class TenderScrn
         Me.txttend3.Location = New System.Drawing.Point(105, 122)
         Me.txttend3.Name = "txttend3"
         Me.txttend3.Size = New System.Drawing.Size(98, 26)
-        Me.txttend3.TabIndex = 3
+        Me.txttend3.TabIndex = 7
         Me.txttend3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'txttend2
@@ -387,7 +387,7 @@ Partial Class TenderScrn
         Me.txttend2.Location = New System.Drawing.Point(105, 92)
         Me.txttend2.Name = "txttend2"
         Me.txttend2.Size = New System.Drawing.Size(98, 26)
-        Me.txttend2.TabIndex = 2
+        Me.txttend2.TabIndex = 5
         Me.txttend2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'txttend1
@@ -397,7 +397,7 @@ Partial Class TenderScrn
         Me.txttend1.Location = New System.Drawing.Point(105, 62)
         Me.txttend1.Name = "txttend1"
         Me.txttend1.Size = New System.Drawing.Size(98, 26)
-        Me.txttend1.TabIndex = 1
+        Me.txttend1.TabIndex = 3
         Me.txttend1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'txttend0
@@ -407,7 +407,7 @@ Partial Class TenderScrn
         Me.txttend0.Location = New System.Drawing.Point(105, 32)
         Me.txttend0.Name = "txttend0"
         Me.txttend0.Size = New System.Drawing.Size(98, 26)
-        Me.txttend0.TabIndex = 0
+        Me.txttend0.TabIndex = 1
         Me.txttend0.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'ToolStrip1
