@@ -22,20 +22,20 @@ Public Class TransO
 
     Private Sub TransO_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
-            ' F-keys call the click handlers directly and bypass the buttons' Enabled state, so
-            ' each handler repeats its own pwtest check.
+            ' F-keys call the click handlers directly; F4, F7 and F8 check the buttons' Enabled
+            ' state here, and each handler repeats its own pwtest check.
             Case Keys.F3
                 e.SuppressKeyPress = True
                 Button3_Click(sender, New System.EventArgs)
             Case Keys.F4
                 e.SuppressKeyPress = True
-                Button4_Click(sender, New System.EventArgs)
+                If Button4.Enabled Then Button4_Click(sender, New System.EventArgs)
             Case Keys.F7
                 e.SuppressKeyPress = True
-                Button5_Click(sender, New System.EventArgs)
+                If Button5.Enabled Then Button5_Click(sender, New System.EventArgs)
             Case Keys.F8
                 e.SuppressKeyPress = True
-                Button6_Click(sender, New System.EventArgs)
+                If Button6.Enabled Then Button6_Click(sender, New System.EventArgs)
             Case Keys.F9
                 e.SuppressKeyPress = True
                 Button7_Click(sender, New System.EventArgs)
