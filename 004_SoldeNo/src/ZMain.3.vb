@@ -116,12 +116,13 @@ Partial Public Class ZMain
                 Process.Start(test3, "/" & (POSPath & "eDMSR.txt").Replace("\"c, IO.Path.DirectorySeparatorChar) & " /"" " & pubFont & """")
             End If
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "BriraRo Plus")
         Finally
 
 
-            ' This runs even when CurrentDMSR or Process.Start throws. Those errors are dropped by
-            ' the empty Catch, so a missing editor shows nothing.
+            ' This runs even when CurrentDMSR or Process.Start throws. Those errors are shown by
+            ' the Catch above, so a missing editor reports its error.
             Cursor.Current = Cursors.Default
         End Try
 
@@ -384,14 +385,21 @@ Partial Public Class ZMain
 
         ExportProducts()
 
-        ' This message appears even after ExportProducts has shown an error.
+        ' This message is skipped when ExportProducts has shown an error.
+        If productExportFailed Then
+            Return
+        End If
         MessageBox.Show("Records were exported to " & POSPath & "export.csv", "BriraRo Plus", _
                   MessageBoxButtons.OK, MessageBoxIcon.Information)
 
     End Sub
 
+    Private productExportFailed As Boolean
+    Private customerExportFailed As Boolean
+
     Private Sub ExportProducts()
 
+        productExportFailed = False
         Dim strSQL As String = "SELECT * FROM Products"
         ' With busy_timeout=1000, SQLite waits up to 1000 ms for a lock held elsewhere before the
         ' query fails. pubTrainMode is inserted in front of the file name.
@@ -401,13 +409,14 @@ Partial Public Class ZMain
         Dim thesqlCommand As New SQLiteCommand(strSQL, thesqlConnection)
 
         thesqlConnection.Open()
-        ' The connection, reader and file are opened before the Try, so only errors while reading
-        ' rows reach the Catch below.
+        ' The connection and reader are opened before the Try, so only errors while opening or
+        ' writing the file and reading rows reach the Catch below.
         Dim thesqlReader1 As SQLiteDataReader = thesqlCommand.ExecuteReader()
 
         Dim OutFile As Integer
 
         OutFile = FreeFile()
+        Try
         ' OpenMode.Output replaces any existing export.csv. The customer export reports the same
         ' path, so each export overwrites the last one.
         FileOpen(OutFile, POSPath & "export.csv", OpenMode.Output)
@@ -418,7 +427,6 @@ Partial Public Class ZMain
 
         Cursor.Current = Cursors.WaitCursor
 
-        Try
 
             While thesqlReader1.Read()
 
@@ -466,7 +474,8 @@ Partial Public Class ZMain
 
         Catch ex As Exception
             ' If a row fails, the rows already written stay in the file after Finally closes it.
-            ' The caller still shows its export message afterwards.
+            ' The caller then skips its export message.
+            productExportFailed = True
             MessageBox.Show(ex.Message, "BriraRo Plus")
         Finally
             thesqlReader1.Close()
@@ -493,6 +502,10 @@ Partial Public Class ZMain
 
         ExportCustomers()
 
+        ' This message is skipped when ExportCustomers has shown an error.
+        If customerExportFailed Then
+            Return
+        End If
         MessageBox.Show("Records were exported to " & POSPath & "export.csv", "BriraRo Plus", _
                   MessageBoxButtons.OK, MessageBoxIcon.Information)
 
