@@ -72,7 +72,13 @@ Partial Public Class ZMain
         ' The connection opens outside the Try, so a failure to open reaches the caller's handler
         ' rather than the message below.
         dbConnection.Open()
-        Dim dbTable As SQLiteDataReader = Product.ExecuteReader()
+        Dim dbTable As SQLiteDataReader
+        Try
+            dbTable = Product.ExecuteReader()
+        Catch
+            dbConnection.Close()
+            Throw
+        End Try
         Dim clsTmpI, clsPosition As Integer
         Dim clsTaxCode As Integer
 
@@ -326,14 +332,14 @@ Partial Public Class ZMain
             If clsTotalCostYear(WhichDept) > 0 Then
                 pubPassToFormInt(2) = ((clsTotalCostYear(WhichDept) / clsTotalMSales) * 100)
             End If
-            If (clsTotalCostShift(WhichDept) - clsDaySales(WhichDept)) > 0 Then
+            If (clsTotalCostShift(WhichDept) - clsDaySales(WhichDept)) > 0 AndAlso clsTotalRProfit > 0 Then
                 ' Profit shares divide department profit by total profit for the same period.
                 pubPassToFormInt(3) = ((clsTotalCostShift(WhichDept) - clsDaySales(WhichDept)) / clsTotalRProfit) * 100
             End If
-            If (clsTotalCostMonth(WhichDept) - clsMonthSales(WhichDept)) > 0 Then
+            If (clsTotalCostMonth(WhichDept) - clsMonthSales(WhichDept)) > 0 AndAlso clsTotalSProfit > 0 Then
                 pubPassToFormInt(4) = ((clsTotalCostMonth(WhichDept) - clsMonthSales(WhichDept)) / clsTotalSProfit) * 100
             End If
-            If (clsTotalCostYear(WhichDept) - clsYearSales(WhichDept)) > 0 Then
+            If (clsTotalCostYear(WhichDept) - clsYearSales(WhichDept)) > 0 AndAlso clsTotalMProfit > 0 Then
                 pubPassToFormInt(5) = ((clsTotalCostYear(WhichDept) - clsYearSales(WhichDept)) / clsTotalMProfit) * 100
             End If
             ' All pass-back values are set before the dialog opens.
