@@ -90,10 +90,10 @@ Partial Public Class ZMain
         Dim rs As SQLiteDataReader
         Dim DC As SQLiteConnection = New SQLiteConnection(DB3FileName)
         Dim cmd As SQLiteCommand = New SQLiteCommand(cmdstring, DC)
-        DC.Open()
-        rs = cmd.ExecuteReader()
-        Dim I As Integer = 0
         Try
+            DC.Open()
+            rs = cmd.ExecuteReader()
+            Dim I As Integer = 0
             Do While rs.Read
                 I = NulltoInteger(rs.Item("Vsys")) - 12000
                 clssDeptName(I) = NulltoEmpty(rs.Item("StringVar")) 'save in class name array
@@ -105,7 +105,7 @@ Partial Public Class ZMain
             MessageBox.Show(ex.Message & vbCrLf & vbCrLf & "At:   REOne-40", "BriraRo Error Message")
         Finally
             cmd.Dispose()
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             DC.Close()
         End Try
 
@@ -167,8 +167,13 @@ Partial Public Class ZMain
         ' InputBox also returns "" on Cancel, so cancelling lands here as -1.
         If tempA = "" Then Beep() : Return -1
         ' Returning the string converts it to Integer with rounding, so "7.6" becomes 8. A numeric
-        ' entry outside the Integer range makes the conversion throw.
-        If IsNumeric(tempA) = True Then Return tempA Else Beep() : Return -1
+        ' entry outside the Integer range is rejected as -1.
+        If IsNumeric(tempA) = False Then Beep() : Return -1
+        Try
+            Return tempA
+        Catch ex As OverflowException
+            Beep() : Return -1
+        End Try
     End Function
 
     Private Sub CardSalesLogToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CardSalesLogToolStripMenuItem.Click
@@ -430,11 +435,11 @@ Partial Public Class ZMain
 
         DC01 = New SQLiteConnection(DB3FileName)
         cmd01 = New SQLiteCommand(cmdstring, DC01)
-        DC01.Open()
-        rs = cmd01.ExecuteReader()
         ' If reading fails partway, the message is shown and the report is still written from the
         ' rows counted before the failure.
         Try
+            DC01.Open()
+            rs = cmd01.ExecuteReader()
             Dim InventoryQuantity As Decimal
 
             Do While rs.Read
@@ -463,7 +468,7 @@ Partial Public Class ZMain
         Catch ex As Exception
             MessageBox.Show(ex.Message & vbCrLf & vbCrLf & "At:   REOne-41", "BriraRo Error Message")
         Finally
-            rs.Close()
+            If rs IsNot Nothing Then rs.Close()
             DC01.Close()
 
         End Try
