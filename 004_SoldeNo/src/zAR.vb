@@ -40,7 +40,7 @@ Public Class zAR
         PassBackFromFormByte = 0
         connectionString = pubConnectionWithFolder & pubTrainMode & "Inventory.db3;foreign keys=True;busy_timeout=1000"
         dgv1.Width = 700
-        dgv1.Left = Me.Left + 20
+        dgv1.Left = 20
         dgv1.Width = 560
         Me.Width = 650
         If WhichForm = 0 Then
@@ -59,6 +59,7 @@ Public Class zAR
             Label3.Visible = False
             Label3.Text = "A Negative account balance indicates that the customer has a credit balance."
             getupdate()
+            If dgv1.Columns.Count = 0 Then Exit Sub
             dgv1.Columns(0).HeaderText = "Date"
             dgv1.Columns(0).Width = 100
             dgv1.Columns(1).HeaderText = "Transaction No."
@@ -90,6 +91,7 @@ Public Class zAR
             Label3.Visible = True
             Label3.Text = "A Negative account balance indicates that the customer has a credit balance."
             getupdate()
+            If dgv1.Columns.Count = 0 Then Exit Sub
             dgv1.Columns(0).HeaderText = "Customer Code"
             dgv1.Columns(0).Width = 120
             dgv1.Columns(1).HeaderText = "Last Name"
@@ -141,6 +143,8 @@ Public Class zAR
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            con.Close()
         End Try
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
