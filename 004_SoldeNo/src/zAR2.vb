@@ -405,7 +405,7 @@ Public Class zAR2
         ' CurrentY is left just under this rule, and the data methods start their column headings
         ' from there.
         CurrentY = CurrentY + InvSubTitleHeight + 8
-        g.DrawLine(New Pen(Brushes.Black), leftMargin, CurrentY, rightMargin, CurrentY)
+        g.DrawLine(Pens.Black, leftMargin, CurrentY, rightMargin, CurrentY)
 
     End Sub
 
@@ -427,7 +427,7 @@ Public Class zAR2
         ' Itemised pages use the 10-point font set in Load, which leaves room for more lines than
         ' the 25 on consolidated pages.
         Dim entries As Integer = 35
-        Dim LastRecord As Boolean = False
+        Dim LastRecord As Boolean = Not rdrInvoice.HasRows
         Dim RightHeaderPosition As Integer
         Dim ReferencePosition As Integer
         Dim RightAmountPosition As Integer = rightMargin - 1
@@ -451,7 +451,7 @@ Public Class zAR2
 
         ' Each page holds at most 35 lines. ILoop counts rows and ILoop2 counts the blank lines
         ' put between transactions, so the gaps use up the same budget.
-        While ILoop + ILoop2 < entries
+        While ILoop + ILoop2 < entries And Not LastRecord
 
             InvoiceText = rdrInvoice("TransactionNumber").ToString
             If InvoiceText = "0" Then
@@ -529,9 +529,9 @@ Public Class zAR2
         ILoop1 = CurrentX + (InvoiceWidth - MessageLength) / 2
         g.DrawString(PageNoMessage, InvoiceFont, BlackBrush, ILoop1, CenterPosition)
 
-        ' A page that stops early because the rows ran out ends the document. A full page asks for
-        ' another.
-        If ILoop + ILoop2 < entries Then
+        ' The page that holds the last row ends the document, even when a gap filled it. A full
+        ' page asks for another.
+        If LastRecord OrElse ILoop + ILoop2 < entries Then
             e.HasMorePages = False
         Else
             e.HasMorePages = True
@@ -637,7 +637,7 @@ Public Class zAR2
 
 
         CurrentY = CurrentY + 8
-        g.DrawLine(New Pen(Brushes.Black), leftMargin, CurrentY, rightMargin, CurrentY)
+        g.DrawLine(Pens.Black, leftMargin, CurrentY, rightMargin, CurrentY)
 
         Dim InvoiceAmount As String
         Dim LeftPosition As Integer
@@ -814,6 +814,10 @@ Public Class zAR2
         ' pages carry on from the same reader. Preview and Print clear it before each run, and the
         ' last page clears it again.
         If ReadInvoice = False Then
+            HoldTrnsNo = ""
+            If rdrInvoice IsNot Nothing Then rdrInvoice.Close()
+            If cnn IsNot Nothing Then cnn.Close()
+            PageNo = 0
             ReadInvoiceData()
         End If
         ReadInvoice = True
