@@ -17,7 +17,7 @@ Public Class zARMaintenance
     Private Sub zARMaintence_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         subPassback = 0
         getupdate()
-        If subPassback = 0 Then
+        If subPassback = 0 AndAlso dgv1.Rows.Count > 0 Then
             dgv1.Rows(0).Selected = True
         End If
     End Sub
@@ -73,6 +73,8 @@ Public Class zARMaintenance
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            con.Close()
         End Try
 
     End Sub
@@ -100,7 +102,7 @@ Public Class zARMaintenance
         Catch ex As Exception
             MessageBox.Show(ex.Message & vbCrLf & vbCrLf & "At:   REOne-35", "BriraRo Error Message")
         Finally
-            sqlc.Dispose()
+            If sqlc IsNot Nothing Then sqlc.Dispose()
             con.Close()
         End Try
     End Sub
@@ -126,12 +128,13 @@ Public Class zARMaintenance
         cmd = New SQLiteCommand(sql, con)
         cmd.Parameters.AddWithValue("@CustomerCode", CustCode)
         cmd.Parameters.AddWithValue("@TransactionDate", bfDate)
-        con.Open()
-        sdrAC = cmd.ExecuteReader
         Try
+            con.Open()
+            sdrAC = cmd.ExecuteReader
             While sdrAC.Read()
                 BalToForward = BalToForward + NullToDecimal(sdrAC("Balance"))
             End While
+            sdrAC.Close()
             cmd.Dispose()
 
             sql = "DELETE FROM CustomerAccounts" & _
@@ -152,9 +155,9 @@ Public Class zARMaintenance
             ' row, with both amounts zero and AccountCode 5.
             If BalToForward > 0 Then
                 aPayment = 0.0
-                bfPayment = BalToForward
+                bfPayment = 0.0
                 aCharge = BalToForward
-                bfCharge = 0.0
+                bfCharge = BalToForward
                 AccountCode = 5
             ElseIf BalToForward < 0 Then
                 aPayment = BalToForward * -1
