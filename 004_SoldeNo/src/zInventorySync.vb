@@ -9,6 +9,7 @@ Public Class zInventorySync
     Dim clssTypeUpdate As Byte = 0
     Dim clssQtyAdjustment As Decimal
     Dim clssProductHere As String
+    Dim clssUpdateFailed As Boolean = False
 
     Private Sub zInventorySync_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
@@ -135,9 +136,13 @@ PROC_ERR:
             Else
                 clssProductHere = ProductCode
                 PutNewQtyProducts()
-                NumberInterfaced += 1
-                Label6.Text = NumberInterfaced.ToString()
-                PrintLine(LogFile, "" & ProductCode & " - inventory quantity " & FieldDesc & Str(clssQtyAdjustment))
+                If clssUpdateFailed Then
+                    PrintLine(LogFile, "" & ProductCode & " - update failed--inventory quantity not changed: " & Str(clssQtyAdjustment))
+                Else
+                    NumberInterfaced += 1
+                    Label6.Text = NumberInterfaced.ToString()
+                    PrintLine(LogFile, "" & ProductCode & " - inventory quantity " & FieldDesc & Str(clssQtyAdjustment))
+                End If
             End If
 
             NumberRecords += 1
@@ -206,16 +211,18 @@ PROC_ERR:
 
         End Select
 
+        clssUpdateFailed = False
         dbcon2.Open()
         Try
             comSent = New SQLiteCommand(strSQL, dbcon2)
-            comSent.Parameters.AddWithValue("@Qty", CStr(clssQtyAdjustment))
+            comSent.Parameters.AddWithValue("@Qty", clssQtyAdjustment.ToString(System.Globalization.CultureInfo.InvariantCulture))
             comSent.Parameters.AddWithValue("@Code", clssProductHere)
             comSent.ExecuteNonQuery()
             comSent.Dispose()
 
         Catch reopen As Exception
 
+            clssUpdateFailed = True
             MessageBox.Show(reopen.Message & vbNewLine & vbNewLine & "At:   REOne-39", "BriraRo Error Message")
         Finally
 
@@ -239,6 +246,8 @@ PROC_ERR:
             Exit Sub
         End If
 
+        FileName = Trim(TextBox1.Text)
+
         If RadioButton1.Checked = False And RadioButton2.Checked = False And RadioButton3.Checked = False Then
             MessageBox.Show("Please select a type of update (i.e. Replace, Add, or Subtract).", "Type Update Not Selected", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
@@ -253,8 +262,8 @@ PROC_ERR:
 
         Button1.Text = "Testing!"
 
-        ' doAsciitest sets this to 1 when a record has the wrong field count, which stops the
-        ' update before any stock is changed.
+        ' doAsciitest sets this to 1 when a record has the wrong field count or the test fails,
+        ' which stops the update before any stock is changed.
         PassBackFromFormInteger = 0
 
         doAsciitest()
@@ -314,9 +323,9 @@ PROC_ERR:
 
         Dim PLen As Short
         PLen = Len(FileName)
-        ' The temp file name is the source name with its last character replaced by "2", e.g.
-        ' "C:\stock.txt" becomes "C:\stock.tx2"; it is deleted once every record passes.
-        TempFileNameX = Strings.Left(FileName, PLen - 1) & "2"
+        ' The temp file is a new uniquely named file in the system temp folder; it is deleted
+        ' once every record passes.
+        TempFileNameX = Path.GetTempFileName()
 
         ' Open real ascii Import File - read one line - test if enough fields for each record - or
         ' too many fields in each record - count the record tested.
@@ -406,8 +415,10 @@ PROC_ERR1:
         Exit Sub
 
 PROC_ERR:
+        MsgBox(Err.Description, , "BriraRo Error Message")
         FileClose()
         Cursor.Current = Cursors.Default
+        PassBackFromFormInteger = 1
 
     End Sub
 
