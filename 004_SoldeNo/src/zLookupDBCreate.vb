@@ -47,6 +47,7 @@ Public Class zLookupDBCreate
        Label5.Visible = True
        Label7.Visible = True
        ProgressBar1.Visible = True
+       ProgressBar1.Value = ProgressBar1.Minimum
        ProgressBar1.PerformStep()
        Application.DoEvents()
        Cursor.Current = Cursors.WaitCursor
@@ -62,6 +63,7 @@ Public Class zLookupDBCreate
         'initialize progress bar
         count = 0
 
+        Try
         LookupConnection.Open()
         LookupCommand = New SQLiteCommand(tmpSelectCommandText, LookupConnection)
         ' The count query uses the same WHERE clause as pubSelectQuery. This keeps the progress
@@ -82,7 +84,6 @@ Public Class zLookupDBCreate
         lookupReader = LookupCommand.ExecuteReader()
 
         '=== OPEN TABLE to READ= ====
-        Try
             While lookupReader.Read()
                 stat1 = NulltoEmpty(lookupReader("ProductCode"))
                 stat4 = NulltoEmpty(lookupReader("DescriptionOne"))
@@ -206,8 +207,8 @@ Public Class zLookupDBCreate
             regLookupCommand.Dispose()
 
             reglookupConnection.Close()
-            ' A step of 100 fills the bar in one call, wherever the loop left it.
-            ProgressBar1.Step = 100
+            ' Setting Value to Maximum fills the bar in one call, wherever the loop left it.
+            ProgressBar1.Value = ProgressBar1.Maximum
             Application.DoEvents()
             ProgressBar1.PerformStep()
             Application.DoEvents()
@@ -219,7 +220,7 @@ Public Class zLookupDBCreate
             ' Each insert commits on its own, so rows written before the error stay in lookup.db3.
             ' The version row is then missing.
             MessageBox.Show(ex.Message, "Error")
-            lookupReader.Close()
+            If lookupReader IsNot Nothing Then lookupReader.Close()
             LookupConnection.Close()
             reglookupConnection.Close()
             Cursor.Current = Cursors.Default
@@ -252,12 +253,10 @@ Public Class zLookupDBCreate
 
         ' Try execute query
         Try
-            ' A failure here is silently ignored. If the Kill above could not delete an old
-            ' lookup.db3, the table already exists, and rows from the old file whose codes are not
-            ' exported again stay in it.
+            ' A failure here is passed on to the caller, which stops the export.
             cmd.ExecuteNonQuery()
         Catch ex As Exception
-
+            Throw
         Finally
 
             cmd.Dispose()
@@ -268,14 +267,23 @@ Public Class zLookupDBCreate
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
-        ' Kill throws when the file is missing. The empty Catch lets the first run go on.
+        ' Kill throws when the file is missing. The empty FileNotFoundException Catch lets the first
+        ' run go on; any other failure to delete, or to create the table, stops the export.
         Dim strFileName As String = LocalPath + "\TrnsFiles\lookup.db3"
         Try
             'if file exists, kill it.
             Kill(strFileName)
+        Catch ex As FileNotFoundException
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error")
+            Exit Sub
         End Try
-        createRemote()
+        Try
+            createRemote()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error")
+            Exit Sub
+        End Try
         ' Order matters: the file is deleted, the Items table is created, and only then filled.
         ' convertInventory has no CREATE of its own and needs the table to exist.
         convertInventory()
