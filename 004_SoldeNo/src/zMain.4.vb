@@ -8,6 +8,7 @@ Partial Public Class ZMain
     ''' </summary>
     Private Sub ExportCustomers()
 
+        customerExportFailed = False
         ' Common
         Dim HoldPhone, cLastName, cAddress, cFirstName, cEmail, cCity As String
         Dim cCompany, cCustomerCode, HoldPState, ZipCode As String
@@ -25,8 +26,9 @@ Partial Public Class ZMain
         InitConnectStringWithFolder = pubConnectionWithFolder & pubTrainMode & "Inventory.db3;busy_timeout=1000"
         MyConnection = New SQLite.SQLiteConnection(InitConnectStringWithFolder)
         MyCommand = New SQLite.SQLiteCommand(sqlStr, MyConnection)
-        ' Open and ExecuteReader run before the Try, so a failure here goes to the caller, not to
-        ' the message box, and the export file is not yet opened.
+        ' Open and ExecuteReader run inside the Try, so a failure here goes to the message box,
+        ' and the export file is not yet opened.
+        Try   ' if error goes to Catch
         MyConnection.Open()
         MyReader = MyCommand.ExecuteReader
 
@@ -37,7 +39,6 @@ Partial Public Class ZMain
         WriteLine(AppNum, "CustomerCode", "LastName", "FirstName", "Company", "Address", "City", "State", "PostalCode", "Phone", "Email")
 
         Cursor.Current = Cursors.WaitCursor
-        Try   ' if error goes to Catch
 
             ' Output file
             While MyReader.Read()
@@ -60,13 +61,14 @@ Partial Public Class ZMain
             End While
 
         Catch ex As Exception
+            customerExportFailed = True
             MessageBox.Show(ex.Message, "BriraRo Plus")
         Finally
             ' Finally runs on success and on error. It closes the reader before its connection,
             ' then the file, and restores the cursor.
-            MyReader.Close()
+            If MyReader IsNot Nothing Then MyReader.Close()
             MyConnection.Close()
-            FileClose(AppNum)
+            If AppNum <> 0 Then FileClose(AppNum)
             Cursor.Current = Cursors.Default
         End Try
 
