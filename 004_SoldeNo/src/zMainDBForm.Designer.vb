@@ -762,7 +762,7 @@ Partial Class zMainDBForm
         Me.SaveFileDialog1.DefaultExt = "csv"
         Me.SaveFileDialog1.FileName = "data.csv"
         Me.SaveFileDialog1.Filter = "All files (*.*)|*.*|csv files (*.csv)|*.csv|ASCII files (*.asc)|*.asc"
-        Me.SaveFileDialog1.InitialDirectory = "Environment.SpecialFolder.MyDocuments"
+        Me.SaveFileDialog1.InitialDirectory = System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyDocuments)
         Me.SaveFileDialog1.RestoreDirectory = True
         Me.SaveFileDialog1.Title = "Export to .CSV File"
         '
