@@ -351,6 +351,8 @@ Public Class zMainDBForm
 
         Catch err As Exception
             MsgBox(err.ToString)
+        Finally
+            con.Close()
         End Try
 
     End Sub
@@ -428,7 +430,7 @@ Public Class zMainDBForm
             cmdBuilder.ConflictOption = ConflictOption.OverwriteChanges
             changes = ds.GetChanges()
             If Not changes Is Nothing Then
-                adapter.Update(changes)
+                adapter.Update(ds.Tables(0))
                 ' Accepting only after a successful Update keeps failed rows marked as changed in
                 ' ds.
                 ds.AcceptChanges()
@@ -557,7 +559,7 @@ Public Class zMainDBForm
     End Sub
     ''' <summary>
     ''' Inserts when CheckIfQueryExists finds no row for this table and name. Otherwise the UPDATE
-    ''' matches on QueryName alone. Queries are always stored in Inventory.db3 with SelectorUpdate
+    ''' matches on the same table and name. Queries are always stored in Inventory.db3 with SelectorUpdate
     ''' 0.
     ''' </summary>
     Private Sub putQuery()
@@ -570,7 +572,7 @@ Public Class zMainDBForm
                   "VALUES (@DBTableNumber,@SelectorUpdate,@QueryName,@Query)"
         Else
             sql = "UPDATE QueryDB SET " & "DBTableNumber = @DBTableNumber, SelectorUpdate = @SelectorUpdate,QueryName=@QueryName,Query=@Query " & _
-                  "WHERE " & "QueryName" & " = @QueryName"
+                  "WHERE " & "QueryName" & " = @QueryName AND DBTableNumber = @DBTableNumber"
         End If
 
         Dim conStringPath As String = pubConnectionWithFolder & pubTrainMode & "Inventory.db3" & ";busy_timeout=1000"
@@ -1159,7 +1161,7 @@ Public Class zMainDBForm
     End Sub
 
     Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem10.Click
-        MessageBox.Show("There are " & dgv.Rows.Count & " records (rows) in this database table (records returned if a Query).", _
+        MessageBox.Show("There are " & If(dgv.NewRowIndex >= 0, dgv.Rows.Count - 1, dgv.Rows.Count) & " records (rows) in this database table (records returned if a Query).", _
                              "BriraRo Plus", MessageBoxButtons.OK, _
                          MessageBoxIcon.Information)
     End Sub
@@ -1553,6 +1555,8 @@ Public Class zMainDBForm
 
         zCommission.ShowDialog()
         zCommission.Dispose()
+
+        If PassBackFromFormString = "" Then Exit Sub
 
         pubSQLMade = "SELECT ProductCode,DescriptionOne,ROUND(SUM(Quantity),3) AS TotalQuantity,ROUND(SUM(SalesValue),2) as TotalSalesValue FROM ProductHistory "
         pubSQLMade = pubSQLMade & "WHERE TransactionDate >= '" & PassBackFromFormString & "' AND " & _
