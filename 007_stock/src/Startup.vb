@@ -142,6 +142,7 @@ Public Class Startup
             End While
         Catch myerror As Exception
             MessageBox.Show(myerror.Message() & vbCrLf & vbCrLf & "At:   RenviTro-41", "Error") 'check 5/25/2015
+            Throw
         Finally
             myreader.Close()
             myconnection.Close()
@@ -275,6 +276,7 @@ P1:     If PassBackFromFormInteger = -12 Then Exit Sub
             mycommand.ExecuteNonQuery()
         Catch myerror As Exception
             MessageBox.Show(myerror.Message().ToString, "Error") 'check 5/25/2015
+            Exit Sub
         Finally
             mycommand.Dispose()
             myconnection.Close()
