@@ -10,6 +10,7 @@ Public Class zInventorySync
     Dim clssTypeUpdate As Byte = 0
     Dim clssQtyAdjustment As Decimal
     Dim clssProductHere As String
+    Dim clssUpdateFailed As Boolean = False
 
     Private Sub zInventorySync_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
@@ -62,7 +63,8 @@ Public Class zInventorySync
                 iTestProduct = LineInput(fnum1)
                 irecCnter = irecCnter + 1
             Loop
-        Catch
+        Catch ex As Exception
+            MessageBox.Show("Unable to read EZ Inventory File:" & vbCrLf & ex.Message, "File Read Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Call FileClose(fnum1)
             Exit Sub
         Finally
@@ -88,7 +90,8 @@ Public Class zInventorySync
                 IFnames(irecCnter) = iTestProduct
                 IFitems(irecCnter) = TempQty
             Loop
-        Catch
+        Catch ex As Exception
+            MessageBox.Show("Unable to read EZ Inventory File:" & vbCrLf & ex.Message, "File Read Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Call FileClose(fnum1)
             Exit Sub
         Finally
@@ -101,6 +104,7 @@ Public Class zInventorySync
         fnum2 = FreeFile()
         ' Append keeps the log entries from earlier imports.
         FileOpen(fnum2, LocalPath & "\POSData\EZInventoryLog.txt", OpenMode.Append)
+        Try
         For iBlank As Integer = 1 To 3
             PrintLine(fnum2, "")
         Next
@@ -122,10 +126,15 @@ Public Class zInventorySync
                 PrintLine(fnum2, IFnames(irteNum) & " - is not a item in this inventory session -- ignored inventory quantity: " & Str(IFitems(irteNum)))
             Else
                 'write the InventoryStockPerInventory Record to DB3
+                clssUpdateFailed = False
                 PutNewQtyProducts(IFnames(irteNum), IFitems(irteNum))
 
-                iCntUpdated = iCntUpdated + 1
-                iTotalAdjustments = iTotalAdjustments + IFitems(irteNum)
+                If clssUpdateFailed Then
+                    PrintLine(fnum2, IFnames(irteNum) & " - update failed -- inventory quantity not applied: " & Str(IFitems(irteNum)))
+                Else
+                    iCntUpdated = iCntUpdated + 1
+                    iTotalAdjustments = iTotalAdjustments + IFitems(irteNum)
+                End If
 
                 Label6.Text = Str(iCntUpdated)
                 Label7.Text = Str(iCntNotFound)
@@ -141,6 +150,9 @@ Public Class zInventorySync
         FileClose(fnum2)
 
         FileClose(fnum2)
+        Finally
+            FileClose(fnum2)
+        End Try
         invstr = "Completed" & vbLf & vbLf & "Records In EZ Inventory File: " & irndx & vbLf & "Number of Updates Made: " & iCntUpdated & vbLf
         invstr = invstr & "Number Not Found in this Inventory Session: " & iCntNotFound
         If iCntNotFound > 0 Then
@@ -176,7 +188,8 @@ Public Class zInventorySync
             cmd1.ExecuteNonQuery()
             cmd1.Dispose()
         Catch ex As Exception
-            ' Errors are only shown, so the caller still counts the item as updated.
+            ' Errors are shown and flagged so the caller does not count the item as updated.
+            clssUpdateFailed = True
             MessageBox.Show(ex.Message & vbCrLf & vbCrLf & "At:   REOne-39", "Error")
         Finally
             sqlConnection1.Close()
@@ -192,12 +205,12 @@ Public Class zInventorySync
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
 
-        ' Only whether TextBox1 is empty is checked; the file actually read is myFileName, set by
-        ' GetFileName.
+        ' The file read is the one named in TextBox1, whether browsed for or typed.
         If Trim(TextBox1.Text) = "" Then
             MessageBox.Show("Please Identify EZ Inventory File Location", "File Not Identified", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
+        myFileName = Trim(TextBox1.Text)
 
         ' Cleared so a failure flag left by an earlier test does not block this run.
         PassBackFromFormInteger = 0
@@ -231,8 +244,8 @@ Public Class zInventorySync
 
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
-        ' Any other error closes all open files and returns with PassBackFromFormInteger
-        ' unchanged.
+        ' Any other error shows a message, closes all open files and sets PassBackFromFormInteger
+        ' to 1.
         On Error GoTo BadRecordCount
 
         Call FixLabels(1)
@@ -241,9 +254,8 @@ Public Class zInventorySync
 
         ' GET THE TEMPORARY FILE NAME
         trml = Len(myFileName)
-        ' The temp file name is the chosen path with its last character replaced by "2", e.g.
-        ' "C:\count.txt" becomes "C:\count.tx2".
-        b_file = Strings.Left(myFileName, trml - 1) & "2"
+        ' The temp file is a new uniquely named file in the system temp folder.
+        b_file = IO.Path.GetTempFileName()
 
         test_file = FreeFile()
         FileOpen(test_file, myFileName, OpenMode.Input)
@@ -251,7 +263,7 @@ TryAgain:
         ' Reaching end of file here means every line passed.
         If EOF(test_file) Then
             System.Windows.Forms.MessageBox.Show("All record lengths tested correct." & Chr(13) & "Records Tested: " & Str(row) & Chr(13) & "Fields per record: " & Str(num_cols) & vbLf & vbLf & "Press OK to begin update.", "ASCII File Test", System.Windows.Forms.MessageBoxButtons.OK, MessageBoxIcon.Information)
-            On Error GoTo BadRecordCount
+            On Error GoTo errex
             FileClose()
             Cursor.Current = Cursors.Default
             Kill(b_file)     ' remove the temp file, it should be closed at this point
@@ -322,6 +334,8 @@ MissingFieldValu:
         Exit Sub
 
 BadRecordCount:
+        PassBackFromFormInteger = 1
+        MessageBox.Show("ASCII File Test failed: " & Err.Description, msg, MessageBoxButtons.OK, MessageBoxIcon.Error)
 errex:
         FileClose()
         Cursor.Current = Cursors.Default
