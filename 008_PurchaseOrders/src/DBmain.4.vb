@@ -30,7 +30,7 @@ Partial Public Class DBMain
             cmd.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message & vbLf & " (Save PO Line)", "Error")
         Finally
             cmd.Dispose()
             conn.Close()
@@ -168,16 +168,18 @@ Partial Public Class DBMain
         Dim CIconnect As New SQLiteConnection(strConnection)
         CIconnect.Open()
         dircomand = New SQLiteCommand(strUpdateInventory, CIconnect)
+        Try
+            ' This adds to the stored quantity instead of replacing it. For example, 10 on hand and 5
+            ' received gives 15, so running it twice for one row gives 20.
+            dircomand.Parameters.AddWithValue("@InventoryQuantity", clssReceived)
 
-        ' This adds to the stored quantity instead of replacing it. For example, 10 on hand and 5
-        ' received gives 15, so running it twice for one row gives 20.
-        dircomand.Parameters.AddWithValue("@InventoryQuantity", clssReceived)
+            dircomand.Parameters.AddWithValue("@ProductCode", clssProductCode)
 
-        dircomand.Parameters.AddWithValue("@ProductCode", clssProductCode)
-
-        dircomand.ExecuteNonQuery()
-        dircomand.Dispose()
-        CIconnect.Close()
+            dircomand.ExecuteNonQuery()
+        Finally
+            dircomand.Dispose()
+            CIconnect.Close()
+        End Try
     End Sub
     Private Sub Updatecost()
         Dim dircomand As SQLiteCommand
@@ -190,14 +192,16 @@ Partial Public Class DBMain
         Dim CIconnect As New SQLiteConnection(strConnection)
         CIconnect.Open()
         dircomand = New SQLiteCommand(strUpdateInventory, CIconnect)
+        Try
+            dircomand.Parameters.AddWithValue("@CurrentCost", clssCost)
 
-        dircomand.Parameters.AddWithValue("@CurrentCost", clssCost)
+            dircomand.Parameters.AddWithValue("@ProductCode", clssProductCode)
 
-        dircomand.Parameters.AddWithValue("@ProductCode", clssProductCode)
-
-        dircomand.ExecuteNonQuery()
-        dircomand.Dispose()
-        CIconnect.Close()
+            dircomand.ExecuteNonQuery()
+        Finally
+            dircomand.Dispose()
+            CIconnect.Close()
+        End Try
     End Sub
 
     Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
@@ -234,14 +238,16 @@ Partial Public Class DBMain
         Dim dDueConnect As New SQLiteConnection(strConnection)
         dDueConnect.Open()
         dircomand = New SQLiteCommand(strUpdateInventory, dDueConnect)
+        Try
+            dircomand.Parameters.AddWithValue("@DueIn", clssDueIn)
 
-        dircomand.Parameters.AddWithValue("@DueIn", clssDueIn)
+            dircomand.Parameters.AddWithValue("@ProductCode", clssProductCode)
 
-        dircomand.Parameters.AddWithValue("@ProductCode", clssProductCode)
-
-        dircomand.ExecuteNonQuery()
-        dircomand.Dispose()
-        dDueConnect.Close()
+            dircomand.ExecuteNonQuery()
+        Finally
+            dircomand.Dispose()
+            dDueConnect.Close()
+        End Try
     End Sub
     Private Sub ToolStripMenuItem19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem19.Click
         Dim counter As Integer = 0
