@@ -52,29 +52,40 @@ Public Class DueIn
         strDB = Module1.pubConnection & Module1.pubTrainMode & "Inventory.db3"
 
         SQLiteConnection1 = New SQLiteConnection(strDB)
-        SQLiteConnection1.Open()
-        SQLiteCommand1 = New SQLiteCommand(strSql, SQLiteConnection1)
-        If WhatOne = 0 Then
-            SQLiteCommand1.Parameters.AddWithValue("@VendorCode", Me.clssVendorCode)
-        End If
-        SQLiteCommand1.ExecuteNonQuery()
-        SQLiteCommand1.Dispose()
-        SQLiteConnection1.Close()
-        Cursor.Current = Cursors.Default
+        SQLiteCommand1 = Nothing
+        Try
+            SQLiteConnection1.Open()
+            SQLiteCommand1 = New SQLiteCommand(strSql, SQLiteConnection1)
+            If WhatOne = 0 Then
+                SQLiteCommand1.Parameters.AddWithValue("@VendorCode", Me.clssVendorCode)
+            End If
+            SQLiteCommand1.ExecuteNonQuery()
+        Finally
+            If SQLiteCommand1 IsNot Nothing Then SQLiteCommand1.Dispose()
+            SQLiteConnection1.Close()
+            SQLiteConnection1.Dispose()
+            Cursor.Current = Cursors.Default
+        End Try
 
     End Sub
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
-        If Me.RadioButton1.Checked = True Then
-            ' The vendor code is read from the bound label, not the list, so that binding must
-            ' stay in place.
-            Me.clssVendorCode = Me.Label1.Text
-            UpdateDueIn(0)
-        ElseIf Me.RadioButton2.Checked = True Then
-            UpdateDueIn(1)
-        Else
-            MessageBox.Show("Please Select an Option.", "Option Not Selected", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Try
+            If Me.RadioButton1.Checked = True Then
+                ' The vendor code is read from the bound label, not the list, so that binding must
+                ' stay in place.
+                Me.clssVendorCode = Me.Label1.Text
+                UpdateDueIn(0)
+            ElseIf Me.RadioButton2.Checked = True Then
+                UpdateDueIn(1)
+            Else
+                MessageBox.Show("Please Select an Option.", "Option Not Selected", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+        Catch excError As Exception
+            'Handle the error.
+            MessageBox.Show(excError.Message, "Due-In Error")
             Exit Sub
-        End If
+        End Try
 
         ' Shown only when UpdateDueIn returns without an exception.
         MessageBox.Show("Due-In Quantities zeroed.", "Due-In", MessageBoxButtons.OK, MessageBoxIcon.Information)
