@@ -73,7 +73,7 @@ Public Class LookUp
         ' Mode 7 matches a whole department number. Every other mode does a contains match, so
         ' "ab" becomes "%ab%" for LIKE.
         If Looking = 7 Then
-            EnteredCriteriaNumeric = CType(LookupPass, Integer)
+            Integer.TryParse(LookupPass, EnteredCriteriaNumeric)
         Else
             EnteredCriteria = "%" & LookupPass & "%"
         End If
