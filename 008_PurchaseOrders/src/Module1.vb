@@ -216,7 +216,7 @@ Module Module1
         If i = 1 Then
             s = Right(s, slen - 1)
         End If
-        If IsNumeric(s) Then
+        If IsNumeric(s) AndAlso Math.Round(CDbl(s)) >= Integer.MinValue AndAlso Math.Round(CDbl(s)) <= Integer.MaxValue Then
             ' A numeric string with a fraction is rounded to a whole number on this assignment.
             n = s
             Return n
@@ -366,7 +366,7 @@ Module Module1
             End If
         Catch ex As Exception
             MessageBox.Show("Please 'Report Printer' and 'Receipt Printer' in BriraRo at FILE, SELECT REPORT PRINTER", "Printer Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            WshNetwork.SetDefaultPrinter(strDefault)
+            If WshNetwork IsNot Nothing Then WshNetwork.SetDefaultPrinter(strDefault)
             Return False
         Finally
             Cursor.Current = Cursors.Default
