@@ -152,7 +152,7 @@ Public Class NewPO
 
     ''' <summary>
     ''' Writes one PO line from the current field values on its own connection. An insert exception
-    ''' is caught with no message, so calcPO's counts include the product either way.
+    ''' is passed on to calcPO, which reports it and stops counting.
     ''' </summary>
     Private Sub putPO()
         Dim PoConnectString As String = pubConnection & pubTrainMode & "PO.db3"
@@ -172,6 +172,7 @@ Public Class NewPO
             cmd.Parameters.AddWithValue("@CostPerItem", cost)
             cmd.ExecuteNonQuery()
         Catch ex As Exception
+            Throw
         Finally
             cmd.Dispose()
             PoConnect.Close()
