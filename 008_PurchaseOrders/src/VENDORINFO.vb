@@ -61,7 +61,11 @@ Public Class VendorInfo
         pubVendorAddress(3) = TextBox4.Text
         pubVendorAddress(4) = TextBox5.Text
 
-        PutVendor()
+        Try
+            PutVendor()
+        Catch
+            Return
+        End Try
 
         Button1.Enabled = False
         MessageBox.Show("Vendor Info Saved.", "Save")
@@ -96,9 +100,10 @@ Public Class VendorInfo
             cm.ExecuteNonQuery()
 
         Catch ex As Exception
-            ' The error is shown but not rethrown, so the caller still disables Save and reports
+            ' The error is shown and rethrown, so the caller keeps Save enabled and does not report
             ' success.
             MessageBox.Show(ex.Message, "PO Error")
+            Throw
 
         Finally
             cm.Dispose()
@@ -122,12 +127,11 @@ Public Class VendorInfo
         Dim cm As SQLiteCommand = New SQLiteCommand(selectSQL, cn)
         cm.Parameters.AddWithValue("@VendorCode", pubVendorCode)
 
-        cn.Open()
-
-        Dim sqlite_datareader As SQLiteDataReader = cm.ExecuteReader()
-
+        Dim sqlite_datareader As SQLiteDataReader = Nothing
 
         Try
+            cn.Open()
+            sqlite_datareader = cm.ExecuteReader()
             sqlite_datareader.Read()
             pubVendorAddress(0) = NulltoEmpty(sqlite_datareader.Item("Line1"))
             pubVendorAddress(1) = NulltoEmpty(sqlite_datareader.Item("Line2"))
@@ -144,7 +148,9 @@ Public Class VendorInfo
             End If
 
         Finally
-            sqlite_datareader.Close()
+            If sqlite_datareader IsNot Nothing Then
+                sqlite_datareader.Close()
+            End If
             cm.Dispose()
             cn.Close()
 
