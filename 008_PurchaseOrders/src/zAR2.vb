@@ -239,8 +239,9 @@ Public Class zAR2
         cnn2.Open()
         rdrVendor = cdb1.ExecuteReader()
         Try
-            ' With no matching vendor, reading the fields throws and the empty Catch keeps
-            ' VendorLine as it was. Finally still closes the reader and connection.
+            ' With no matching vendor, reading the fields throws and the Catch clears
+            ' VendorLine, so the boxes come up blank; any other error is shown too. Finally still
+            ' closes the reader and connection.
             rdrVendor.Read()
             VendorLine(0) = rdrVendor("Line1").ToString
             VendorLine(1) = rdrVendor("Line2").ToString
@@ -248,7 +249,9 @@ Public Class zAR2
             VendorLine(3) = rdrVendor("Line4").ToString
             VendorLine(4) = rdrVendor("Line5").ToString
 
-        Catch
+        Catch ex As Exception
+            Array.Clear(VendorLine, 0, VendorLine.Length)
+            If rdrVendor.HasRows Then MessageBox.Show(ex.ToString())
         Finally
             rdrVendor.Close()
             cnn2.Close()
@@ -420,7 +423,7 @@ Public Class zAR2
         CurrentY = CurrentY + (InvSubTitleHeight + 8)
 
         ' Create the line at the bottom of the heading.
-        g.DrawLine(New Pen(Brushes.Black), leftMargin, CurrentY, rightMargin, CurrentY)
+        g.DrawLine(Pens.Black, leftMargin, CurrentY, rightMargin, CurrentY)
 
     End Sub
 
@@ -592,7 +595,7 @@ Public Class zAR2
         Dim PageWidth As Integer
         Dim PageHeight As Integer
         Dim InvoiceAmount As Decimal = 0.0
-        Dim LastRecord As Boolean = False
+        Dim LastRecord As Boolean = Not rdrInvoice.HasRows
         Dim ProductCode As String = ""
         RightPosition = rightMargin - 1
         ' top line _________________
@@ -655,7 +658,7 @@ Public Class zAR2
 
         ' 25 lines per page
 
-        While (LineCount < RowCount)
+        While (LineCount < RowCount) And Not LastRecord
             If clssLayout < 3 Then
                 ProductCode = rdrInvoice("ProductCode").ToString()
             Else
@@ -729,7 +732,7 @@ Public Class zAR2
     Private Sub SetInvoiceTotal(ByVal g As Graphics)
         ' Draw the ending line.
         CurrentY = CurrentY + 8
-        g.DrawLine(New Pen(Brushes.Black), leftMargin, CurrentY, rightMargin, CurrentY)
+        g.DrawLine(Pens.Black, leftMargin, CurrentY, rightMargin, CurrentY)
 
         Dim RightPosition As Integer = rightMargin - 1
         Dim lastworkingline As Integer
@@ -883,7 +886,12 @@ Public Class zAR2
         ' The query runs only on the first page of a print or preview. Later pages continue from
         ' the same open reader, which the page routines advance row by row. btnPreview and
         ' btnPrint clear ReadInvoice so each run restarts from the first row.
-        If Not (ReadInvoice) Then ReadInvoiceData()
+        If Not (ReadInvoice) Then
+            If rdrInvoice IsNot Nothing Then rdrInvoice.Close()
+            If cnn IsNot Nothing Then cnn.Close()
+            PageNo = 0
+            ReadInvoiceData()
+        End If
         ReadInvoice = True
         If StatementType = 0 Then
             SetInvoiceData(e.Graphics, e)
