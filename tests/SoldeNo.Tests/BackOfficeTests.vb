@@ -582,6 +582,30 @@ Public Class BackOfficeTests
         Assert.Equal("Pears", Sql(store & "Touch.db3", "SELECT Text FROM Touch WHERE Key = 1"))
         Assert.Equal(1, PassBackFromOffice)
     End Sub
+
+    <Fact>
+    Public Sub EzInventoryFileAddsAFractionalQuantityUnderACommaCulture()
+        Dim store = NewOffice()
+        Sql(store & "Inventory.db3", "INSERT INTO Products (ProductCode, InventoryQuantity) VALUES ('P1', 10)")
+        File.WriteAllLines(store & "ez.txt", {"""P1"",""2,5"""})
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Try
+            Dim run = Sub(f As Form)
+                          Dim sync = DirectCast(f, zInventorySync)
+                          sync.TextBox1.Text = store & "ez.txt"
+                          sync.RadioButton2.Checked = True
+                          sync.Button1.PerformClick()
+                          sync.Close()
+                      End Sub
+            Using office As New ZMain, boxes As New ModalAnswers(WhenUp(run))
+                office.SyncEZInventoryFileToolStripMenuItem.PerformClick()
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+        Assert.Equal(12.5D, Sql(store & "Inventory.db3", "SELECT InventoryQuantity FROM Products"))
+    End Sub
 End Class
 
 ''' <summary>A fresh store for the back office: data, TempData and TrnsFiles as the build makes them.</summary>
