@@ -376,4 +376,21 @@ Public Class StockTests
         Assert.Equal("Version 2.3.2 Copyright 2017-2019", seen)
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub ImportReadsTheFileWhosePathIsTypedInTheBox()
+        Dim form = Grid()
+        Dim counts = LocalPath & "typed.txt"
+        File.WriteAllText(counts, "A1,3" & vbCrLf)
+        Using boxes As New ModalAnswers(CType(Sub(f As Form) f.BeginInvoke(Sub()
+                                                                                Dim z = DirectCast(f, zInventorySync)
+                                                                                z.TextBox1.Text = counts
+                                                                                z.Button1.PerformClick()
+                                                                                If Not z.IsDisposed Then z.Close()
+                                                                            End Sub), Action(Of Form)))
+            Fire(form, "ToolStripMenuItem1_Click")
+        End Using
+        Assert.Equal(15D, Sql(Inv, "SELECT StockPerInventory FROM Stock WHERE ProductCode='A1'"))
+        form.Close()
+    End Sub
 End Class
