@@ -662,4 +662,23 @@ Public Class ItemEntryTests
             CloseTill()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub AProductGoneFromTheStoreIsNotSoldAtTheLastItemsPromotion()
+        Dim register = OpenTill()
+        Try
+            StockProduct("B1", 5D)
+            StockProduct("PR", 10D, "PromotionalOnOff = 1, PromotionalPrice = 8")
+            KeyIn(register, "B1") : KeyIn(register, "PR")
+            Sql(POSPath & "Inventory.db3", "DELETE FROM Products WHERE ProductCode = 'B1'")
+            PressKey(register, Keys.Up)
+            Using boxes As New ModalAnswers()     ' the failed product read is reported
+                KeyIn(register, "=2")
+            End Using
+            Assert.Equal(5D, wpPrice(1))
+            Assert.Equal(10D + 8D, pubSubTotal)
+        Finally
+            CloseTill()
+        End Try
+    End Sub
 End Class
