@@ -579,6 +579,25 @@ Public Class RecallTests
             Close(form)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ARemoteScanOfMoreThan75EntriesIsImportedWhole()
+        Dim form = NewRegister()
+        Dim folder = Environment.CurrentDirectory
+        Try
+            Environment.CurrentDirectory = LocalPath
+            Directory.CreateDirectory("c:/BriraRoV4/TrnsFiles")
+            File.WriteAllText("c:/BriraRoV4/TrnsFiles/stock.rmt", String.Join(vbCrLf, Enumerable.Repeat("A1", 40).Concat(Enumerable.Repeat("B2", 40))) & vbCrLf)
+            Using boxes As New ModalAnswers(FileChosen(LocalPath & "/c:/BriraRoV4/TrnsFiles/stock.rmt"))
+                form.ToolStripMenuItem30.PerformClick()
+            End Using
+            Assert.Equal(80, LinesInTrans)
+            Assert.Equal({"A1", "B2"}, {wpProductNum(1), wpProductNum(80)})
+        Finally
+            Environment.CurrentDirectory = folder
+            Close(form)
+        End Try
+    End Sub
 End Class
 
 ''' <summary>A register on a fresh store, with a product A1 (2.50) and the data the start-up reads.</summary>
