@@ -218,4 +218,23 @@ Public Class ModuleTests
         Assert.Equal(0, CheckRegNumber("ABCDEFGHIJK"))
         Assert.Equal(0, CheckRegNumber(""))
     End Sub
+
+    <Fact>
+    Public Sub AViewOnlyCashierCannotZeroTheDrawerTotalsWithF5()
+        NewStore()
+        sys(12) = 1 : EmployeeLevel = 3 : pubPassLevels(15) = 5
+        Array.Clear(wptend, 0, 13) : wptend(0) = 16D
+        PutDrawersNet(1)
+        Try
+            Using drawer As New Drawers(), boxes As New ModalAnswers()
+                drawer.Show()
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(drawer, {New KeyEventArgs(Keys.F5)})
+                drawer.Button1.PerformClick()
+            End Using
+            GetDrawersNet("TESTPC")
+            Assert.Equal(16D, wptend(0))
+        Finally
+            sys(12) = 0 : EmployeeLevel = 0 : pubPassLevels(15) = 0
+        End Try
+    End Sub
 End Class
