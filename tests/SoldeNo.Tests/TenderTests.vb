@@ -385,4 +385,17 @@ Public Class TenderTests
             Assert.Contains("Receipt" & TNumString & ".jpg", mail(2))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AReturnForACustomerWithoutARowStoresTheReturnsAsTheUpdateDoes()
+        Using boxes As New ModalAnswers(), sale As New TenderFixture(12.5D, Sub(s)
+                                                             pubReturnFlag = 1 : pubCustIDed = 1 : CustCode = "C9"   ' identified, but no Customers row
+                                                         End Sub)
+            sale.Type(0, "12.50")
+            sale.Screen.Button1.PerformClick()
+            Assert.True(sale.Recorded)
+            Assert.Equal(12.5D, CDec(sale.Db("Inventory.db3", "SELECT LifeReturns FROM Customers WHERE CustomerCode = 'C9'")))
+            Assert.Equal(-12.5D, CDec(sale.Db("Inventory.db3", "SELECT LifeSales FROM Customers WHERE CustomerCode = 'C9'")))
+        End Using
+    End Sub
 End Class
