@@ -398,4 +398,19 @@ Public Class TenderTests
             Assert.Equal(-12.5D, CDec(sale.Db("Inventory.db3", "SELECT LifeSales FROM Customers WHERE CustomerCode = 'C9'")))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AReceiptLongerThanNineRowsIsStoredWhole()
+        Using boxes As New ModalAnswers(), sale As New TenderFixture(3D, Sub(s) sys(115) = 1)
+            Dim policy = Enumerable.Range(1, 1000).Select(Function(n) ("Policy line " & n).PadRight(40, "."c)).ToList()
+            policy(999) = sale.Marker
+            File.WriteAllLines(sale.Store & "policy.txt", policy)
+            sale.Screen.ToolStripButtonF3.PerformClick()
+            sale.Screen.Button1.PerformClick()
+            Assert.True(sale.Recorded)
+            Dim stored = GetReceiptFromDB(CInt(sale.Db("History.db3", "SELECT TransactionNumber FROM TransactionLog")), 0)
+            Assert.True(stored.Length > 9 * 3999)
+            Assert.Contains(sale.Marker, stored)
+        End Using
+    End Sub
 End Class
