@@ -598,6 +598,27 @@ Public Class RecallTests
             Close(form)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub APaidOutRecordedWithF2FromTheAmountBoxIsKept()
+        Dim form = NewRegister()
+        Try
+            Using boxes As New ModalAnswers(New Action(Of Form)(Sub(f)
+                                                                    Dim p = DirectCast(f, PaidOut)
+                                                                    p.TextBox1.Focus()
+                                                                    p.TextBox1.Text = "1.25"
+                                                                    p.BeginInvoke(New Action(Sub()
+                                                                                                 Handler(p, "PaidOut_KeyDown", New KeyEventArgs(Keys.F2))
+                                                                                                 If p.Visible Then p.Close()
+                                                                                             End Sub))
+                                                                End Sub))
+                form.ToolStripMenuItem19.PerformClick()
+            End Using
+            Assert.Equal(1.25D, Sql(Store & "History.db3", "SELECT Amount FROM PaidOut"))
+        Finally
+            Close(form)
+        End Try
+    End Sub
 End Class
 
 ''' <summary>A register on a fresh store, with a product A1 (2.50) and the data the start-up reads.</summary>
