@@ -606,6 +606,17 @@ Public Class BackOfficeTests
         End Try
         Assert.Equal(12.5D, Sql(store & "Inventory.db3", "SELECT InventoryQuantity FROM Products"))
     End Sub
+
+    <Fact>
+    Public Sub AProductExportThatCannotOpenItsFileShowsTheErrorAndClaimsNoExport()
+        Dim store = NewOffice()
+        Directory.CreateDirectory(store & "export.csv")                                               ' export.csv cannot be opened for writing
+        Using office As New ZMain, boxes As New ModalAnswers()
+            office.ExportProductsToolStripMenuItem.PerformClick()
+            Assert.Single(boxes.Texts)
+            Assert.DoesNotContain("Records were exported", boxes.Texts(0))
+        End Using
+    End Sub
 End Class
 
 ''' <summary>A fresh store for the back office: data, TempData and TrnsFiles as the build makes them.</summary>
