@@ -617,6 +617,15 @@ Public Class BackOfficeTests
             Assert.DoesNotContain("Records were exported", boxes.Texts(0))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ADepartmentNumberTooLargeForTheChartIsRefused()
+        NewOffice()
+        Using office As New ZMain, boxes As New ModalAnswers("99999999999")
+            office.ToolStripMenuItem15.PerformClick()
+            Assert.Equal({"Select Department"}, boxes.Texts)
+        End Using
+    End Sub
 End Class
 
 ''' <summary>A fresh store for the back office: data, TempData and TrnsFiles as the build makes them.</summary>
