@@ -626,6 +626,32 @@ Public Class BackOfficeTests
             Assert.Equal({"Select Department"}, boxes.Texts)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub RowsSavedBeforeARefusedRowAreNotInsertedAgainOnTheNextSave()
+        Dim store = NewOffice()
+        Sql(store & "Inventory.db3", "INSERT INTO Employee (CashierID) VALUES ('D1')")
+        Using office As New ZMain, boxes As New ModalAnswers(WhenUp(Sub(f)
+                                                                        Dim grid = DirectCast(f, zMainDBForm)
+                                                                        Try
+                                                                            Dim table = DirectCast(grid.dgv.DataSource, DataTable)
+                                                                            For Each id In {"E1", "D1"}                    ' D1 is taken
+                                                                                Dim row = table.NewRow()
+                                                                                row("CashierID") = id
+                                                                                table.Rows.Add(row)
+                                                                            Next
+                                                                            grid.SaveToolStripButton.PerformClick()
+                                                                            table.Rows(table.Rows.Count - 1)("CashierID") = "E2"
+                                                                            grid.SaveToolStripButton.PerformClick()
+                                                                        Finally
+                                                                            f.Close()
+                                                                        End Try
+                                                                    End Sub))
+            office.ToolStripMenuItem5.PerformClick()
+            Assert.Equal("Database Table Saved", boxes.Texts.Last())
+        End Using
+        Assert.Equal("D1,E1,E2", Sql(store & "Inventory.db3", "SELECT group_concat(CashierID) FROM (SELECT CashierID FROM Employee ORDER BY CashierID)"))
+    End Sub
 End Class
 
 ''' <summary>A fresh store for the back office: data, TempData and TrnsFiles as the build makes them.</summary>
