@@ -190,4 +190,26 @@ Public Class MainPOTests
         Assert.Contains("My Shop", byCode) : Assert.Contains("Acme Supply", byCode) : Assert.DoesNotContain("SKU-A", byCode)
         Assert.Contains("Extended", byCode) : Assert.Contains("Purchase Order Total", byCode)
     End Sub
+
+    <Fact>
+    Public Sub PrintPOVendorWithNoSavedAddressDoesNotKeepTheLastVendorsAddress()
+        Fresh()
+        Product("A", 1, vendor:="V1") : Product("B", 1, vendor:="V2")
+        Sql(Db("PO"), "INSERT INTO Vendors (VendorCode, Line1) VALUES ('V1', 'Acme Supply')")
+        Dim pick = Function(index As Integer) New Action(Of Form)(Sub(f)
+                                                                      DirectCast(f, SelectVendor).ListBox1.SelectedIndex = index
+                                                                      Press(DirectCast(f, SelectVendor).Button1)
+                                                                  End Sub)
+        Dim shown As New List(Of String)
+        Using answers As New ModalAnswers(pick(0), pick(1))
+            Using form As New zAR2
+                Press(form.Button1)
+                shown.Add(form.TextBox12.Text)
+                Press(form.Button1)
+                shown.Add(form.TextBox12.Text)
+            End Using
+            Assert.Equal(2, answers.Texts.Count)
+        End Using
+        Assert.Equal({"Acme Supply", ""}, shown)
+    End Sub
 End Class
