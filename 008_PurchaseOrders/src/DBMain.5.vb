@@ -163,8 +163,8 @@ Partial Public Class DBMain
     End Sub
     ''' <summary>
     ''' The insert takes every field except the quantity from the pub globals, so all of them must
-    ''' be set before the call. Exceptions are caught and dropped here, so the caller counts the
-    ''' line as added either way.
+    ''' be set before the call. An exception is shown here, and the caller still counts the line
+    ''' as added.
     ''' </summary>
     Public Sub putNewPO(ByVal OrderQty As Decimal)
         'relies on key fields for this po  ponumber ProductCode and VendorCode to be set upon entry
@@ -191,7 +191,7 @@ Partial Public Class DBMain
             cmd.Parameters.AddWithValue("@CostPerItem", pubCost)
             cmd.ExecuteNonQuery()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message & vbLf & " (Save PO Line)", "Error")
         Finally
             cmd.Dispose()
             cn.Close()
