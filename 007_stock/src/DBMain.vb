@@ -454,6 +454,7 @@ Public Class DBMain
         End If
 
 
+        PassBackFromFormString = ""
         zInventorySync.ShowDialog()
         zInventorySync.Dispose()
         ' Reset reloads the table so the imported quantities are shown. Unsaved edits are lost if
