@@ -52,6 +52,7 @@ Public Module TXRetail31
                     context.Response.StatusCode = 500
                     reply = Text.Encoding.UTF8.GetBytes(ex.ToString())
                 End Try
+                context.Response.KeepAlive = False
                 context.Response.OutputStream.Write(reply, 0, reply.Length)
                 context.Response.Close()
             Catch ex As Exception
