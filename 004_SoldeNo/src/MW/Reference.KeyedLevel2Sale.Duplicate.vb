@@ -1,5 +1,5 @@
 ' Left out of the build (SoldeNo.vbproj, Compile Remove): an older copy of IssueKeyedLevel2SaleRequest and
-' IssueKeyedLevel2SaleRequestBody, moved here from Reference.7.vb; the build uses the copy in Reference.6.vb.
+' IssueKeyedLevel2SaleRequestBody, moved here from Reference.KeyedSalePreAuthRefund.vb; the build uses the copy in Reference.KeyedEBTAndForce.vb.
 Namespace MW
     
     ''' <summary>
