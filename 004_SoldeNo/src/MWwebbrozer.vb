@@ -22,22 +22,22 @@ Public Class MWwebbrozer
         End If
 
         postDataAscii = postDataAscii & "TransType=Sale"
-        postDataAscii = postDataAscii & "&Name=" & Uri.EscapeDataString(CStr(pubMWCertName))
-        postDataAscii = postDataAscii & "&SiteID=" & Uri.EscapeDataString(CStr(pubMWSiteID))
-        postDataAscii = postDataAscii & "&Key=" & Uri.EscapeDataString(CStr(pubMWKey))
-        postDataAscii = postDataAscii & "&Amount=" & Uri.EscapeDataString(CStr(pubPassAmounttoCC))
+        postDataAscii = postDataAscii & "&Name=" & Uri.EscapeDataString(pubMWCertName)
+        postDataAscii = postDataAscii & "&SiteID=" & Uri.EscapeDataString(pubMWSiteID)
+        postDataAscii = postDataAscii & "&Key=" & Uri.EscapeDataString(pubMWKey)
+        postDataAscii = postDataAscii & "&Amount=" & Uri.EscapeDataString(pubPassAmounttoCC)
         postDataAscii = postDataAscii & "&AddressLine1="
         postDataAscii = postDataAscii & "&Zip="
-        postDataAscii = postDataAscii & "&OrderNumber=" & Uri.EscapeDataString(CStr(TNumString))
+        postDataAscii = postDataAscii & "&OrderNumber=" & Uri.EscapeDataString(TNumString)
         postDataAscii = postDataAscii & "&Cardholder="
         postDataAscii = postDataAscii & "&LogoLocation=http://staging.merchantware.net/transportweb/style/mw.png"
         postDataAscii = postDataAscii & "&RedirectLocation="
-        postDataAscii = postDataAscii & "&ClerkID=" & Uri.EscapeDataString(CStr(EmployID))
-        postDataAscii = postDataAscii & "&DBA=" & Uri.EscapeDataString(CStr(pubMWStoreName))
+        postDataAscii = postDataAscii & "&ClerkID=" & Uri.EscapeDataString(EmployID)
+        postDataAscii = postDataAscii & "&DBA=" & Uri.EscapeDataString(pubMWStoreName)
         postDataAscii = postDataAscii & "&SoftwareName=BriraRo"
         postDataAscii = postDataAscii & "&SoftwareVersion=2.0"
         postDataAscii = postDataAscii & "&ForceDuplicate=" & forceDuplicateStr
-        postDataAscii = postDataAscii & "&TransactionID=" & Uri.EscapeDataString(CStr(TNumString))
+        postDataAscii = postDataAscii & "&TransactionID=" & Uri.EscapeDataString(TNumString)
         ' The escaped values hold only ASCII characters, so ASCIIEncoding keeps them intact.
         postData = ascii.GetBytes(postDataAscii)
 
