@@ -255,8 +255,6 @@ Public Class zLookupDBCreate
         Try
             ' A failure here is passed on to the caller, which stops the export.
             cmd.ExecuteNonQuery()
-        Catch ex As Exception
-            Throw
         Finally
 
             cmd.Dispose()

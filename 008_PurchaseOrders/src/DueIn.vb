@@ -63,7 +63,6 @@ Public Class DueIn
         Finally
             If SQLiteCommand1 IsNot Nothing Then SQLiteCommand1.Dispose()
             SQLiteConnection1.Close()
-            SQLiteConnection1.Dispose()
             Cursor.Current = Cursors.Default
         End Try
 

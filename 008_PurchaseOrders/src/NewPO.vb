@@ -171,8 +171,6 @@ Public Class NewPO
             cmd.Parameters.AddWithValue("@QuantityOrdered", OrderQty)
             cmd.Parameters.AddWithValue("@CostPerItem", cost)
             cmd.ExecuteNonQuery()
-        Catch ex As Exception
-            Throw
         Finally
             cmd.Dispose()
             PoConnect.Close()
