@@ -409,6 +409,7 @@ Partial Public Class ZMain
     End Sub
 
     Private Sub ToolStripMenuItem10_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem10.Click
+        If pwtest(81) = 1 Then Exit Sub
 
         ' Clears tax exempt records.
         ClearPastALL(3)

@@ -159,6 +159,17 @@ Public Class BackOfficeTests
             office.ToolStripMenuItem7.PerformClick()
         End Using
         Assert.Equal("NEW", Sql(db, "SELECT ProductCode FROM ProductHistory"))
+        Sql(POSPath & "Inventory.db3", "INSERT INTO TaxExempt (CustomerCode, TransactionDate) VALUES ('C1', '2024-01-01')")
+        sys(12) = 1 : EmployeeLevel = 1 : pubPassLevels(81) = 5
+        Try
+            Using office As New ZMain, boxes As New ModalAnswers("2024-01-31", DialogResult.OK)
+                office.ToolStripMenuItem10.PerformClick()                                           ' clear tax exempt, below the level
+                Assert.StartsWith("Your Password Level does not allow this.", boxes.Texts.Single())
+            End Using
+            Assert.Equal(1L, Sql(POSPath & "Inventory.db3", "SELECT COUNT(*) FROM TaxExempt"))
+        Finally
+            sys(12) = 0 : EmployeeLevel = 0 : pubPassLevels(81) = 0
+        End Try
     End Sub
 
     <Fact>
