@@ -438,6 +438,8 @@ L1:
 
                                 Else
 
+                                    ' The reversal is for the amount approved, not the amount asked.
+                                    pubPassAmounttoCC = CStr(DollarsApproved)
                                     If DebitTrans = 1 Then
                                         If sys(16) = 3 Then
                                             PaylinkAssure(1)
@@ -611,6 +613,7 @@ L1:
 
 ' Approvals already made stay read-only, so the next press resumes with the unpaid slots.
 L3:
+        If Err.Number <> 0 Then MessageBox.Show(Err.Description & " (In sub Button1_Click)", "BriraRo Error Message")
         Cursor.Current = Cursors.Default
         clssNoDoubleEntry = 0
         txttend0.Focus()

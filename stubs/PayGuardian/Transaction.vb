@@ -12,7 +12,7 @@ Public Class Transaction
     Private Shared lastId As Integer = 5000
 
     ''' <summary>
-    ''' Runs one transaction: a SALE of the amount, a REVERSAL of the charge refID, or a RETURN of
+    ''' Runs one transaction: a SALE of the amount, a REVERSAL of the charge refID (for its amount), or a RETURN of
     ''' the amount (refID, where given, the original purchase), on a CREDIT or DEBIT card, and
     ''' answers APPROVED or DECLINED with a message, the amount approved and the card's details.
     ''' </summary>
@@ -24,6 +24,7 @@ Public Class Transaction
                 approved = Math.Min(amount, ApproveUpTo)
             Case "REVERSAL"
                 If Not Charges.TryGetValue(refID, approved) Then answer.Message = "NO SUCH TRANSACTION"
+                If approved <> 0 And amount <> approved Then approved = 0 : answer.Message = "AMOUNT DOES NOT MATCH THE CHARGE"
             Case "RETURN"
                 If amount <= ApproveUpTo Then approved = amount
             Case Else

@@ -299,6 +299,12 @@ Public Class TenderTests
             Assert.Empty(PayGuardian.Transaction.Charges)
             Assert.False(sale.Screen.IsDisposed)
         End Using
+        Using boxes As New ModalAnswers(DialogResult.Cancel), sale As New TenderFixture(12.5D, Sub(s) sys(16) = 4)
+            PayGuardian.Transaction.ApproveUpTo = 5D
+            sale.Type(2, "12.50")                                   ' the debit row: its partial charge is reversed for what was approved
+            sale.Screen.Button1.PerformClick()
+            Assert.Empty(PayGuardian.Transaction.Charges)
+        End Using
     End Sub
 
     <Fact>
