@@ -19,9 +19,10 @@ Module ModuleEmail
         Dim cred As New NetworkCredential(pubAuthenticationName, pubAuthenticationPassword)
 
         Dim Email As New System.Net.Mail.MailMessage
-        Dim fromEmail As New System.Net.Mail.MailAddress(pubFromEmailAddress)
+        Dim fromEmail As System.Net.Mail.MailAddress
         Dim CheckOut1 As String
         Dim att As System.Net.Mail.Attachment
+        Dim SetUp As Boolean = False
 
         Try
             With SMTP
@@ -56,6 +57,7 @@ Module ModuleEmail
 
 
             With Email
+                fromEmail = New System.Net.Mail.MailAddress(pubFromEmailAddress)
                 .From = fromEmail
                 ' A TypeEm other than 0 or 1 leaves the subject, attachments and recipients unset.
                 If TypeEm = 0 Then
@@ -96,14 +98,15 @@ Module ModuleEmail
                 End If
 
             End With
+            SetUp = True
 
         Catch ex As Exception
-            ' After a setup error, the send below is still attempted with whatever was filled in.
+            ' After a setup error nothing is sent.
             MessageBox.Show(ex.Message & " In Sub SendEmail", "Error", MessageBoxButtons.OK)
         End Try
 
         Try
-            SMTP.Send(Email)
+            If SetUp Then SMTP.Send(Email)
 
         Catch exc As Net.Mail.SmtpException
             ' Only SmtpException is caught here. Other errors propagate after pubRandomstr is
@@ -111,6 +114,10 @@ Module ModuleEmail
             MessageBox.Show(exc.Message & " In Sub SendEmail.", "Error", MessageBoxButtons.OK)
         Finally
             pubRandomstr = ""
+            ' The attachments are closed on their own, as the message's Dispose leaves them open under Mono.
+            Email.Attachments.Dispose()
+            Email.Dispose()
+            SMTP.Dispose()
         End Try
 
 
@@ -188,7 +195,7 @@ Module ModuleEmail
             g.Dispose()
             bm.Dispose()
             Application.DoEvents()
-        Catch exc As Net.Mail.SmtpException
+        Catch exc As Exception
             MessageBox.Show(exc.Message & "In Sub Put Image.", "Error", MessageBoxButtons.OK)
         Finally
         End Try

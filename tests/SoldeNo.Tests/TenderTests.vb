@@ -389,6 +389,17 @@ Public Class TenderTests
             Assert.Equal("<ann@example.test>", mail(1))
             Assert.Contains(sale.Marker, mail(2))
             Assert.Contains("Receipt" & TNumString & ".jpg", mail(2))
+            File.Open(Directory.GetFiles(LocalPath & "/TempData", "rcpt*.jpg").Single(), FileMode.Open, FileAccess.ReadWrite, FileShare.None).Dispose()   ' let go of once sent
+        End Using
+        Using boxes As New ModalAnswers(), sale As New TenderFixture(12.5D, Sub(s) s.Customer("ann@example.test"))
+            pubSMTP = "127.0.0.1" : sys(39) = 3 : pubFromEmailAddress = ""                 ' no sender set up
+            Directory.Delete(LocalPath & "/TempData", True)                            ' and the receipt image cannot be saved
+            Dim before = SmtpServer.SmtpStandIn.Mails.Count
+            sale.Screen.ToolStripButtonF3.PerformClick()
+            sale.Screen.Button1.PerformClick()
+            Assert.True(sale.Screen.IsDisposed)
+            Assert.Equal(2, boxes.Texts.Where(Function(t) t.Contains("In Sub")).Count())      ' the image's error, then the mail's
+            Assert.Equal(before, SmtpServer.SmtpStandIn.Mails.Count)                         ' and nothing sent
         End Using
     End Sub
 
