@@ -12,9 +12,10 @@ Public Class Transaction
     Private Shared lastId As Integer = 5000
 
     ''' <summary>
-    ''' Runs one transaction: a SALE of the amount, a REVERSAL of the charge refID (for its amount), or a RETURN of
-    ''' the amount (refID, where given, the original purchase), on a CREDIT or DEBIT card, and
-    ''' answers APPROVED or DECLINED with a message, the amount approved and the card's details.
+    ''' Runs one transaction: a SALE of the amount, a REVERSAL of the charge refID for its amount,
+    ''' or a RETURN of the amount (refID, where given, the original purchase), on a CREDIT or DEBIT
+    ''' card, and answers APPROVED or DECLINED with a message, the amount approved and the card's
+    ''' details.
     ''' </summary>
     Public Function ProcessTransaction(ByVal transType As String, ByVal tenderType As String, ByVal amount As Decimal, ByVal refID As String, ByVal invoiceNum As String) As Response
         Dim answer As New Response With {.ResultCode = "DECLINED", .Message = "DECLINED"}
