@@ -484,10 +484,12 @@ Public Class ItemEntryTests
             register.PoleDisplayExternal(2, 2.75D)
             register.PoleDisplayExternal(3, 7.25D)
             ClickOn(register.DeleteAbortCurrentTransactionToolStripMenuItem)
-            Dim shown As String() = {}
+            Dim shown As String() = {}, seen As String = Nothing
             For tries = 1 To 50
-                shown = If(File.Exists(log), File.ReadAllText(log), "").Split(ChrW(10)).Select(Function(line) line.TrimEnd()).ToArray()
-                If shown.Length >= 6 Then Exit For
+                Dim text = If(File.Exists(log), File.ReadAllText(log), "")
+                shown = text.Split(ChrW(10)).Select(Function(line) line.TrimEnd()).ToArray()
+                If shown.Length >= 6 And text = seen Then Exit For                 ' six lines, and the last one written out
+                seen = text
                 Threading.Thread.Sleep(100)
             Next
             Assert.Equal({"", "Item A1                             2.50", "TOTAL                               2.75", "CHANGE                              7.25", "", "REGISTER OPEN"}, shown)
